@@ -1,0 +1,7 @@
+Namespace My
+Partial Class MyApplication
+
+    
+
+End Class
+End Namespace

@@ -1,0 +1,4 @@
+Partial Class PmotEasy
+    Inherits System.Windows.Forms.Form
+
+End Class
