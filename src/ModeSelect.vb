@@ -91,6 +91,43 @@ Partial Public Class ModeSelect
     End Sub
 
     ''' <summary>
+    ''' Sets the language's title and images, and the hit rectangles of the choices.
+    ''' </summary>
+    Private Sub ModeSelect_Load(ByVal sender As Object, ByVal e As EventArgs)
+        My.Application.Log.WriteEntry("ModeSelect_Load", TraceEventType.Start)
+        Try
+            If My.Settings.MV_LanguageType Then
+                Me.Text = My.Resources.WinTitel_RA_SelectUS
+                _img(_ButtonViewType.Image_Off) = My.Resources.MS_BacImageOffUS
+                _img(_ButtonViewType.Image_On) = My.Resources.MS_BacImageOnUS
+                cmdHelp.OffImage = My.Resources.Help_B_OffUS
+                cmdHelp.OnImage = My.Resources.Help_B_OnUS
+                cmdHelp.NoEnabledImage = My.Resources.Help_B_NotUS
+            Else
+                Me.Text = My.Resources.WinTitel_RA_Select
+                _img(_ButtonViewType.Image_Off) = My.Resources.MS_BacImageOff
+                _img(_ButtonViewType.Image_On) = My.Resources.MS_BacImageOn
+            End If
+            PictureBox1.BackgroundImage = _img(_ButtonViewType.Image_Off)
+            PictureBox1.Size = _img(_ButtonViewType.Image_Off).Size
+            Me.ClientSize = PictureBox1.Size
+
+            ' The choices in the picture's 776 x 468 pixels: LEFT and RIGHT, each with its view
+            ' strip below, then BACK and QUIT at the bottom.
+            _recLC(0) = New Rectangle(40, 60, 330, 280)
+            _recLV(0) = New Rectangle(40, 340, 330, 30)
+            _recRC(0) = New Rectangle(406, 60, 330, 280)
+            _recRV(0) = New Rectangle(406, 340, 330, 30)
+            _recBack = New Rectangle(40, 395, 200, 50)
+            _recQuit = New Rectangle(536, 395, 200, 50)
+            My.Application.Log.WriteEntry("ModeSelect_Load", TraceEventType.Stop)
+        Catch ex As Exception
+            My.Application.Log.WriteException(ex, TraceEventType.Error, ":ModeSelect_Load")
+            Throw ex
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' マウスポインターがコントロールに入ったとき発生する
     ''' </summary>
     Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove

@@ -4,47 +4,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class PmotEasy
     Inherits System.Windows.Forms.Form
 
-#Region "メンバー変数"
-    Dim _cmd10key() As PictureBoxButton
-    Dim _cmdProg() As PictureBoxButton
-
-    Private _inputData() As String
-    Private _inputDataPoint As Int32
-    Private _bol10key As Boolean
-    Private _intInputType As _CmdInputType
-    Private _bolDirty As Boolean
-#End Region
-
-    Friend WithEvents radLineAfter As System.Windows.Forms.RadioButton
-    Friend WithEvents cmdKey8 As PictureBoxButton
-    Friend WithEvents cmdKey7 As PictureBoxButton
-    Friend WithEvents cmdKey9 As PictureBoxButton
-    Friend WithEvents cmdKey1 As PictureBoxButton
-    Friend WithEvents cmdKey6 As PictureBoxButton
-    Friend WithEvents cmdKey5 As PictureBoxButton
-    Friend WithEvents cmdKey4 As PictureBoxButton
-    Friend WithEvents cmdKey0 As PictureBoxButton
-    Friend WithEvents cmdKey3 As PictureBoxButton
-    Friend WithEvents cmdKey2 As PictureBoxButton
-    Friend WithEvents cmdFD As PictureBoxButton
-    Friend WithEvents cmdLT As PictureBoxButton
-    Friend WithEvents cmdFor As PictureBoxButton
-    Friend WithEvents cmdBK As PictureBoxButton
-    Friend WithEvents cmdStop As PictureBoxButton
-    Friend WithEvents cmdHI As PictureBoxButton
-    Friend WithEvents cmdLow As PictureBoxButton
-    Friend WithEvents cmdBuzz As PictureBoxButton
-    Friend WithEvents cmdRR As PictureBoxButton
-    Friend WithEvents cmdLR As PictureBoxButton
-    Friend WithEvents cmdRT As PictureBoxButton
-    Friend WithEvents cmdThen As PictureBoxButton
-    Friend WithEvents cmdIf As PictureBoxButton
-    Friend WithEvents cmdNext As PictureBoxButton
-    Friend WithEvents cmdLabel As PictureBoxButton
-    Friend WithEvents cmdEnter As PictureBoxButton
-    Friend WithEvents cmdElse As PictureBoxButton
-    Friend WithEvents lstList As System.Windows.Forms.ListBox
-    Friend WithEvents cmdEnd As PictureBoxButton
 
 #Region "イベントサブ"
     ''' <summary>

@@ -31,6 +31,37 @@ Partial Public Class PmotEasy
         InputEnd '              入力終了
     End Enum
 
+    ' Programボタンタイプ (_cmdProg の並び)---------------
+    Private Enum _CmdProgType As Integer
+        PMP_FD = 0
+        PMP_BK
+        PMP_LT
+        PMP_RT
+        PMP_LR
+        PMP_RR
+        PMP_Label
+        PMP_Next
+        PMP_End
+        PMP_Stop
+        PMP_For
+        PMP_If
+        PMP_Then
+        PMP_Else
+        PMP_Buzz
+        PMP_Low
+        PMP_Hi
+        PMP_Enter
+    End Enum
+
+    ' 送信状態 (Timer1_Tick が順に進める)------------------
+    Private Enum _SendStatusType As Integer
+        NON = 0 '               行の開始: モードを送る
+        DataSetup '             次の桁を取り出す
+        DataBusy '              Sensor0 = 0 を待って桁+16を送る
+        DataSend '              桁を送る
+        DataOK '                Sensor0 = 1 を待つ
+    End Enum
+
 
 
     ' 送信データ情報

@@ -24,7 +24,7 @@ Partial Class PmotSimulation
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
       Me.components = New System.ComponentModel.Container
-      Dim resources As System.ComponentModel.ComponentResourceManager = New ComponentModel.ComponentResourceManager(GetType(PmotSimulation))
+      Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PmotSimulation))
       Me.lstList = New ListBox
       Me.OpenFileDialog1 = New OpenFileDialog
       Me.txtTitle = New TextBox

@@ -131,10 +131,14 @@ Partial Public Class PmotSimulationArea
     End Property
 
     'ロボットの配置設定
-    Public ReadOnly Property Haiti() As Boolean
+    Public Property Haiti() As Boolean
         Get
             Return _PmotHaiti
         End Get
+        Set(ByVal value As Boolean)
+            _PmotHaiti = value
+            Me.Refresh()
+        End Set
     End Property
 
     '床の設定,壁の設定
@@ -263,6 +267,16 @@ Partial Public Class PmotSimulationArea
         ImageResize()
 
         MyBase.OnResize(e)
+    End Sub
+
+    '-------------------------------------------------------------------------------
+    '   機能:	描画エリアをフィールドと外周1ﾏｽの大きさにして再描画する
+    '   引数:   None
+    ' 戻り値:	None
+    '-------------------------------------------------------------------------------
+    Private Sub ImageResize()
+        _AreaRect = New Rectangle(0, 0, (_GridSu.X + 2) * _intGridSize, (_GridSu.Y + 2) * _intGridSize)
+        Me.Invalidate()
     End Sub
 
     '-------------------------------------------------------------------------------

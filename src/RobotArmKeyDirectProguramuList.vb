@@ -244,6 +244,26 @@ Partial Public Class RobotArmKeyDirectProguramuList
 
 
 #Region "ListMax大きさの再設定"
+    ''' <summary>タイル画像と項目のサイズを設定する
+    ''' Runs on every resize: the list's arrays are made only once, so the list is kept.
+    ''' </summary>
+    Private Sub InitItemSize()
+        If IsNothing(intMoveType) Then
+            ReDim intMoveType(1000, 4)
+            ReDim intMoveCount(1000, 4)
+            _udtCounter = New CounterView(My.Resources.Numbers10SSiro, 1)
+        End If
+        ' The tile sheet: 5 axis columns by 4 rows (normal, normal of type -1, selected, selected
+        ' of type -1).
+        If My.Settings.MV_LanguageType Then
+            _imgMove = My.Resources.Counter_List2US
+        Else
+            _imgMove = My.Resources.Counter_List2
+        End If
+        _ItemSize = New Size(_imgMove.Width \ 5, _imgMove.Height \ 4)
+        _PANEL_MARGIN = New Point(2, 2)
+    End Sub
+
     ''' <summary>アイテムサイズとMaxのサイズを変更する
     ''' </summary>
     Private Sub ReSizeListMax()

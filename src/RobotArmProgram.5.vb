@@ -15,6 +15,14 @@ Partial Public Class RobotArmProgram
         RAP_NON
     End Enum
     ''' <summary>
+    ''' A MOVE joint's direction: the column of _radListMove and the stored MoveType.
+    ''' </summary>
+    Enum RAP_Logical_Direction
+        Right = 0
+        Stop_ = 1
+        Left = 2
+    End Enum
+    ''' <summary>
     ''' Direction of the held scroll button; Non makes Timer2_Tick do nothing.
     ''' </summary>
     Enum RAP_UpDownButtonType

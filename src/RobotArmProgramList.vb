@@ -178,6 +178,25 @@ Public Class RobotArmProgramList
         ReSizeListMax()
         MyBase.OnResize(e)
     End Sub
+    ''' <summary>
+    ''' Sets PageMax to the pages the list needs: the lowest tile's bottom and the right-most tile's
+    ''' right edge, a MOVE tile's joint strip included, each with a margin.
+    ''' </summary>
+    Private Sub RePageListMax()
+        If _PageInitSize.Height = 0 Or _PageInitSize.Width = 0 Then Exit Sub
+        Dim right As Integer = 0
+        Dim bottom As Integer = 0
+        For index As Integer = 0 To _intMax
+            Dim rect As Rectangle = _data(index).ViewRect
+            If _data(index).ViewType = RAP_ViewType.RAP_Move Then
+                rect.Width += _imgMove.Width + _PANEL_MARGIN.X * 5
+            End If
+            right = Math.Max(right, rect.Right + _PANEL_MARGIN.X)
+            bottom = Math.Max(bottom, rect.Bottom + _PANEL_MARGIN.Y)
+        Next
+        PageMax = New Point(Math.Max(1, CInt(Math.Ceiling(right / _PageInitSize.Width))), _
+                            Math.Max(1, CInt(Math.Ceiling(bottom / _PageInitSize.Height))))
+    End Sub
     Private Sub ReSizeListMax()
         My.Application.Log.WriteEntry("ReSizeListMax", TraceEventType.Start)
         Try

@@ -98,7 +98,49 @@ Public Class RobotSelect
     End Sub
 
     ''' <summary>
-    ''' Groups are checked in the order robot, PMOT, then quit. The handler returns after the first
+    ''' Sets the language's title and images, and the hit rectangles of the choices.
+    ''' </summary>
+    Private Sub RobotSelect_Load(ByVal sender As Object, ByVal e As EventArgs)
+        My.Application.Log.WriteEntry("RobotSelect_Load", TraceEventType.Start)
+        Try
+            If My.Settings.MV_LanguageType Then
+                Me.Text = My.Resources.WinTitelRobotSelectUS
+                _img(_ButtonViewType.Image_Off) = My.Resources.RS_BacImageOffUS
+                _img(_ButtonViewType.Image_On) = My.Resources.RS_BacImageOnUS
+                cmdHelp.OffImage = My.Resources.Help_B_OffUS
+                cmdHelp.OnImage = My.Resources.Help_B_OnUS
+                cmdHelp.NoEnabledImage = My.Resources.Help_B_NotUS
+            Else
+                Me.Text = My.Resources.WinTitelRobotSelect
+                _img(_ButtonViewType.Image_Off) = My.Resources.RS_BacImageOff
+                _img(_ButtonViewType.Image_On) = My.Resources.RS_BacImageOn
+            End If
+            PictureBox1.BackgroundImage = _img(_ButtonViewType.Image_Off)
+            Me.ClientSize = _img(_ButtonViewType.Image_Off).Size
+
+            ' The choices in the picture's 776 x 468 pixels: the robot arm on the left, PMOT on the
+            ' right, each with its view strip below, then BACK and QUIT at the bottom.
+            For i As Integer = 0 To _recRA.Length - 1
+                _recRA(i) = New Rectangle(40 + (i Mod 3) * 110, 60 + (i \ 3) * 140, 110, 140)
+            Next
+            For i As Integer = 0 To _recPM.Length - 1
+                _recPM(i) = New Rectangle(406 + i * 110, 60, 110, 280)
+            Next
+            For i As Integer = 0 To 1
+                _recRAV(i) = New Rectangle(40 + i * 165, 340, 165, 30)
+                _recPMV(i) = New Rectangle(406 + i * 165, 340, 165, 30)
+            Next
+            _recBack = New Rectangle(40, 395, 200, 50)
+            _recQuit = New Rectangle(536, 395, 200, 50)
+            My.Application.Log.WriteEntry("RobotSelect_Load", TraceEventType.Stop)
+        Catch ex As Exception
+            My.Application.Log.WriteException(ex, TraceEventType.Error, ":RobotSelect_Load")
+            Throw ex
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Groups are checked in the order robot, PMOT, back, then quit. The handler returns after the first
     ''' group whose state changed, so at most one group is redrawn per move event, and a later group
     ''' catches up on the next move.
     ''' </summary>
@@ -131,6 +173,16 @@ Public Class RobotSelect
             If _inRec(1) <> wHover Then
                 _inRec(1) = wHover
                 DrawPMOT()
+                Exit Sub
+            End If
+            '戻る
+            wHover = _ButtonViewType.Image_Off
+            If _recBack.Contains(e.Location) Then
+                wHover = _ButtonViewType.Image_On
+            End If
+            If _inRec(2) <> wHover Then
+                _inRec(2) = wHover
+                DrawBack()
                 Exit Sub
             End If
             '閉じる

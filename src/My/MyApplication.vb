@@ -1,7 +1,0 @@
-Namespace My
-Partial Class MyApplication
-
-    
-
-End Class
-End Namespace

@@ -1,4 +1,0 @@
-Partial Class PmotEasy
-    Inherits System.Windows.Forms.Form
-
-End Class
