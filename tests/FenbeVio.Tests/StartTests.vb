@@ -1,0 +1,24 @@
+Public Class StartTests
+
+    <Fact>
+    Public Sub RobotSelectChoicesOpenTheirScreens()
+        My.Settings.MV_LanguageType = True
+        Dim robot As New RobotSelect()
+        robot.Show()
+        Assert.Equal(My.Resources.WinTitelRobotSelectUS, robot.Text)
+        Assert.Equal(New Size(776, 468), robot.ClientSize)
+
+        FormDriver.ClickAt(robot.PictureBox1, 100, 400)
+        Assert.True(robot.IsDisposed)
+        Dim language As LanguageSelect = AppConfig.Instance.FrmLanguageSelect
+        Assert.True(language.Visible)
+        language.Close()
+
+        robot = New RobotSelect()
+        robot.Show()
+        FormDriver.ClickAt(robot.PictureBox1, 500, 100)
+        Assert.True(AppConfig.Instance.FrmPmotSelect.Visible)
+        AppConfig.Instance.FrmPmotSelect.Close()
+    End Sub
+
+End Class
