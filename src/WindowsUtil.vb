@@ -10,9 +10,9 @@ Friend Module WindowsUtil
         Try
 
             ' Grow the height by the caption bar plus top and bottom borders, and the width by
-            ' both side borders, so the client area ends up at bkSize.
-            bkSize.Height += SystemInformation.CaptionHeight + (SystemInformation.BorderSize.Height * 2)
-            bkSize.Width += (SystemInformation.BorderSize.Width * 2)
+            ' both side borders of a FixedSingle window, so the client area ends up at bkSize.
+            bkSize.Height += SystemInformation.CaptionHeight + (SystemInformation.FixedFrameBorderSize.Height * 2)
+            bkSize.Width += (SystemInformation.FixedFrameBorderSize.Width * 2)
 
             Return bkSize
         Catch ex As Exception

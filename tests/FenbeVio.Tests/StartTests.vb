@@ -21,4 +21,15 @@ Public Class StartTests
         AppConfig.Instance.FrmPmotSelect.Close()
     End Sub
 
+    <Fact>
+    Public Sub LanguagePanelsSetTheLanguage()
+        Dim language As New LanguageSelect()
+        language.Show()
+        Assert.Equal(language.BackgroundImage.Size, language.ClientSize)
+        FormDriver.Press(language.PnlJP)
+        Assert.False(My.Settings.MV_LanguageType)
+        Assert.Equal(My.Resources.WinTitelRobotSelect, AppConfig.Instance.FrmRobotSelect.Text)
+        AppConfig.Instance.FrmRobotSelect.Close()
+    End Sub
+
 End Class
