@@ -714,32 +714,32 @@ Public Class PmotSimulation
 
 
     ''' <summary>
-    ''' A key press records only that key: Shift sets _KeyShift and clears _KeyCtrl, and any other
-    ''' key clears both.
+    ''' _KeyShift and _KeyCtrl follow whether Shift and Ctrl are held: a press sets its flag, a
+    ''' release clears it, and any other key leaves them as its modifiers say.
     ''' </summary>
     Private Sub PmotSimulation_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Windows.Forms.Keys.ShiftKey Then
             _KeyShift = True
         Else
-            _KeyShift = False
+            _KeyShift = e.Shift
         End If
         If e.KeyCode = Windows.Forms.Keys.ControlKey Then
             _KeyCtrl = True
         Else
-            _KeyCtrl = False
+            _KeyCtrl = e.Control
         End If
     End Sub
 
     Private Sub PmotSimulation_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         If e.KeyCode = Windows.Forms.Keys.ShiftKey Then
-            _KeyShift = True
-        Else
             _KeyShift = False
+        Else
+            _KeyShift = e.Shift
         End If
         If e.KeyCode = Windows.Forms.Keys.ControlKey Then
-            _KeyCtrl = True
-        Else
             _KeyCtrl = False
+        Else
+            _KeyCtrl = e.Control
         End If
     End Sub
 

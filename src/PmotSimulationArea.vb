@@ -42,7 +42,7 @@ Partial Public Class PmotSimulationArea
     ''' This holds the cell of the last edit during a drag, in _FloorType indices.
     ''' </summary>
     Private _MouseMoveP As Point        'MouseMoveごとの座標(1マスごと)
-    Private _bolDirty As Boolean        'true:初期化済み
+    Private _bolDirty As Boolean        'true:床,壁の変更あり
     Public Enum _DeathID
         Non
         Floor
@@ -61,6 +61,37 @@ Partial Public Class PmotSimulationArea
         Wall
         FloorPaint
     End Enum
+
+    '-------------------------------------------------------------------------------
+    '   機能:	コンストラクタ（配列、ロボットの大きさ、既定のﾏｽ目、イベント）
+    '   引数:   None
+    ' 戻り値:	None
+    '-------------------------------------------------------------------------------
+    Public Sub New()
+        MyBase.New()
+        ' 1[ﾏｽ] = 100. The outline is 1.5 cells, the width the robot picture is drawn at; the
+        ' floor sensors are a 1-cell square, the wheels half a cell either side of the centre.
+        _PmotSize = New SizeF(150, 150)
+        _UnderSensor = New SizeF(100, 100)
+        _UnderSensor_d = 1
+        _Wheel_d = 2
+        _WheelSize = New SizeF(100, 30)
+        _ForwardSensor = 100
+        _HoukouOld = -1
+        ReDim _PmotBase(7)
+        ReDim _PmotSensor(3)
+        ReDim _PmotWheel(1)
+        ReDim _PmotFL(2)
+        ReDim _PmotFR(2)
+        ' The designer sets CenterPoint before GridSize, so a grid must exist already.
+        _intGridSize = 15
+        _GridSu = New Point(29, 18)
+        ReDim _FloorType(_GridSu.X + 1, _GridSu.Y + 1)
+        initFloorType()
+        AddHandler Me.Paint, AddressOf PmotSimulationArea_Paint
+        AddHandler Me.MouseClick, AddressOf PmotSimulationArea_MouseClick
+        AddHandler Me.MouseMove, AddressOf PmotSimulationArea_MouseMove
+    End Sub
 
     'ﾏｽの大きさ[pixel]
     Public Property GridSize() As Integer
@@ -183,7 +214,7 @@ Partial Public Class PmotSimulationArea
         End Set
     End Property
 
-    'true:初期化済み
+    'true:床,壁の変更あり
     Public Property Dirty() As Boolean
         Get
             Return _bolDirty
@@ -353,8 +384,10 @@ Partial Public Class PmotSimulationArea
             If _MouseMoveP.X <> gx Or _MouseMoveP.Y <> gy Then
                 If e.Button = Windows.Forms.MouseButtons.Left Then
                     _FloorType(gx, gy) = _FloorID.FloorPaint
+                    _bolDirty = True
                 ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
                     _FloorType(gx, gy) = _FloorID.Non
+                    _bolDirty = True
                 End If
                 _MouseMoveP.X = gx : _MouseMoveP.Y = gy
                 Me.Refresh()
@@ -364,8 +397,10 @@ Partial Public Class PmotSimulationArea
             If _MouseMoveP.X <> gx Or _MouseMoveP.Y <> gy Then
                 If e.Button = Windows.Forms.MouseButtons.Left Then
                     _FloorType(gx, gy) = _FloorID.Wall
+                    _bolDirty = True
                 ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
                     _FloorType(gx, gy) = _FloorID.Non
+                    _bolDirty = True
                 End If
                 _MouseMoveP.X = gx : _MouseMoveP.Y = gy
                 Me.Refresh()
@@ -1467,15 +1502,15 @@ Partial Public Class PmotSimulationArea
         ' The first six entries of data are skipped. Entry 6 + i holds row i, with columns split
         ' on commas.
         For i = 0 To data.Length - 1 - 6
-            If i >= _FloorType.GetLength(0) Then Exit For
+            If i >= _FloorType.GetLength(1) Then Exit For
             d = Split(data(i + 6), ",")
             For j = 0 To d.Length - 1
-                If j >= _FloorType.GetLength(1) Then Exit For
+                If j >= _FloorType.GetLength(0) Then Exit For
                 ' An empty field becomes −1 and takes the out-of-range branch. A non-numeric field
                 ' throws on the conversion to Integer.
                 v = IIf(d(j) = "", "-1", d(j))
                 If v < 0 Or v > 3 Then
-                    If i < 1 Or j < 1 Or i >= _GridSu.X Or j >= _GridSu.Y Then
+                    If i < 1 Or j < 1 Or i > _GridSu.Y Or j > _GridSu.X Then
                         _FloorType(j, i) = _FloorID.Floor
                     Else
                         _FloorType(j, i) = _FloorID.Non
