@@ -114,6 +114,9 @@ Partial Public Class RobotArmProgram
             cmdHelp.Location = New Point(732, 8)
             cmdReset.Location = New Point(595, 2)
             cmdReset.Size = New Size(122, 20)
+            ' The chosen edit panel opens over the edit area between the two button columns.
+            _poiLogicalView = New Point(210, 405)
+            _poiLogicalSize = New Size(483, 136)
             ' True selects English: title, button images and labels are swapped. With False only
             ' the title is set, and the designer texts stay.
             If My.Settings.MV_LanguageType Then
@@ -241,6 +244,8 @@ Partial Public Class RobotArmProgram
             _plnLogical(3) = pnlFor
             'SelectIfの可視化
             chkSelectIf.Checked = False
+            'リストにStartとEndを置く
+            picProgramList.initData()
             ' This must follow the filling of _plnLogical and the unchecking of chkSelectIf, so
             ' every panel starts hidden.
             ViewLogicalPanel(RAP_ViewLogicalType.RAP_NON)

@@ -415,7 +415,7 @@ Partial Public Class RobotArmProgram
                 End If
             End If
             Dim stWrite As StreamWriter
-            stWrite = New StreamWriter((SaveFileDialog1.FileName) _
+            stWrite = New StreamWriter(FileName _
                                        , False, System.Text.Encoding.Default)
             For i = 0 To data.Length - 1
                 stWrite.WriteLine(data(i))

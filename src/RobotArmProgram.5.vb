@@ -323,11 +323,9 @@ Partial Public Class RobotArmProgram
             picProgramList.Location = point
         End If
     End Sub
-    Private Sub cboUsbIo_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboUsbIo.VisibleChanged
+    Private Sub cboUsbIo_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboUsbIo.ValueChanged
         My.Application.Log.WriteEntry("cboUsbIo_ValueChanged", TraceEventType.Start)
         Try
-            ' Handles VisibleChanged, so DevsNo takes the selector value whenever the selector's
-            ' visibility changes.
             UsbEK.Instance.DevsNo = cboUsbIo.Value
             My.Application.Log.WriteEntry("cboUsbIo_ValueChanged", TraceEventType.Stop)
         Catch ex As Exception

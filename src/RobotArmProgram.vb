@@ -19,6 +19,12 @@ Partial Public Class RobotArmProgram
     'Windows フォーム デザイナーで必要です。
     Private components As System.ComponentModel.IContainer
 
+    Public Sub New()
+        InitializeComponent()
+        AddHandler Load, AddressOf RobotArmProgram_Load
+        AddHandler FormClosing, AddressOf RobotArmProgram_FormClosing
+    End Sub
+
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents cmdNew As FenbeVio.PictureBoxButton
     Friend WithEvents cmdRun As FenbeVio.PictureBoxButton
@@ -45,18 +51,18 @@ Partial Public Class RobotArmProgram
     Friend WithEvents cmdReset As System.Windows.Forms.Button
 
     ''' <summary>
-    ''' These control arrays stay Nothing until they are filled, so any handler that indexes them
-    ''' before that throws a NullReferenceException.
+    ''' These control arrays are sized before InitializeComponent and filled in the load handler;
+    ''' a handler raised before that finds Nothing in them.
     ''' </summary>
-    Private _barMove As PictureBoxTrackBar()
-    Private _nupMove As NumericUpDown()
-    Private _radListMove As RadioButton(,)
-    Private _radLine As RadioButton()
+    Private _barMove(4) As PictureBoxTrackBar
+    Private _nupMove(4) As NumericUpDown
+    Private _radListMove(4, 2) As RadioButton
+    Private _radLine(2) As RadioButton
 
     Private _udtLogical As RAP_ViewLogicalType
-    Private _chkLogical As PictureBoxCheckBox()
-    Private _cmdLogical As PictureBoxButton()
-    Private _plnLogical As Panel()
+    Private _chkLogical(4) As PictureBoxCheckBox
+    Private _cmdLogical(10) As PictureBoxButton
+    Private _plnLogical(4) As Panel
     ''' <summary>
     ''' Point and Size are structures, so reading one of these fields yields a copy. Changing that
     ''' copy leaves the field as it was until it is assigned back.

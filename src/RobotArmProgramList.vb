@@ -12,10 +12,10 @@ Public Class RobotArmProgramList
     Private _PANEL_INDENT As Integer = 53           '字下げの長さ
 
     ' 画像データ読込み関連   プロパティー
-    Private _imgProList(,) As Image          'プログラムリスト画像データ  RAP_ViewType, OFF/ON
-    Private _imgSensor(,) As Image           'センサー記号画像データ        3,OFF/ON
+    Private _imgProList(8, 1) As Image         'プログラムリスト画像データ  RAP_ViewType, OFF/ON
+    Private _imgSensor(3, 1) As Image         'センサー記号画像データ        3,OFF/ON
     Private _imgMove As Image                'モーター動作の画像
-    Private _udtCounter() As CounterView     '回数記載オブジェクト
+    Private _udtCounter(2) As CounterView     '回数記載オブジェクト
 
     ' 表示関連
     Private _GRID_SIZE As Size = New Size(85, 80)   '大きさ
@@ -29,7 +29,7 @@ Public Class RobotArmProgramList
     Private _LogicError As Boolean               'ロジックのエラー
 
 #Region "プロパティー"
-    Private _data() As RobotArmProguramItem  'プログラムデータ
+    Private _data(1000) As RobotArmProguramItem  'プログラムデータ
     Private _intInsert As Integer           '挿入場所  0-1000
     Private _intMax As Integer              '最大のタスク数
 
