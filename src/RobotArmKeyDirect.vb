@@ -161,11 +161,13 @@ Public Class RobotArmKeyDirect
             '　USBポート取得
             '*****************
             UsbIoMax()
-            ' Each connected board is selected in turn and its gripper is set to stop.
+            ' Each connected board is selected in turn and its gripper is set to stop; then the
+            ' board the selector shows is selected again.
             For I As Integer = 0 To _intUsbMax - 1
                 UsbEK.Instance.DevsNo = I
                 UsbEK.Instance.Gripper = UsbEK.UnitMoveType.Teisi
             Next
+            UsbEK.Instance.DevsNo = Convert.ToInt32(cboUsbIo.Value)
             '*************************************
             '　初期設定
             '*************************************
@@ -182,7 +184,7 @@ Public Class RobotArmKeyDirect
     End Sub
 #End Region
 #Region "決定ボタン処理"
-    Private Sub cmdEnter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEnter.Click, cmdEnter.Click
+    Private Sub cmdEnter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEnter.Click
         My.Application.Log.WriteEntry("cmdEnter_Click", TraceEventType.Start)
         Try
             ' Only a left-button press acts. Any other button, or a click with no mouse button
@@ -996,7 +998,7 @@ Public Class RobotArmKeyDirect
             End If
             ' Encoding.Default is the system ANSI code page, which FileLoad and FileLoad2 also use
             ' to read the file back.
-            Dim objWrite As New System.IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.Default)
+            Dim objWrite As New System.IO.StreamWriter(FileName, False, System.Text.Encoding.Default)
             '***************************
             '　制御コマンドを書き込む
             '***************************
