@@ -22,6 +22,23 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub ModeSelectChoicesOpenTheirScreens()
+        Dim mode As New ModeSelect()
+        mode.Show()
+        Assert.Equal(New Size(776, 468), mode.ClientSize)
+        FormDriver.ClickAt(mode.PictureBox1, 100, 100)
+        Assert.True(AppConfig.Instance.FrmRobotArmKeyDirect.Visible)
+        AppConfig.Instance.FrmRobotArmKeyDirect.Dispose()
+
+        mode = New ModeSelect()
+        mode.Show()
+        FormDriver.ClickAt(mode.PictureBox1, 100, 400)
+        Assert.True(mode.IsDisposed)
+        Assert.True(AppConfig.Instance.FrmRobotSelect.Visible)
+        AppConfig.Instance.FrmRobotSelect.Close()
+    End Sub
+
+    <Fact>
     Public Sub LanguagePanelsSetTheLanguage()
         Dim language As New LanguageSelect()
         language.Show()
