@@ -256,6 +256,8 @@ Partial Public Class PmotEasy
                 UsbEK.Instance.DevsNo = i
                 UsbEK.Instance.Gripper = UsbEK.UnitMoveType.Teisi
             Next
+            ' Sends go to the board cboUsbIo shows.
+            UsbEK.Instance.DevsNo = Convert.ToInt32(cboUsbIo.Value)
 
             My.Application.Log.WriteEntry(METHOD_NAME, TraceEventType.Stop)
         Catch ex As Exception

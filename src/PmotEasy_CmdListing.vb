@@ -338,7 +338,7 @@ Partial Public Class PmotEasy
             Case 0
                 lstList.BeginUpdate()
                 For i = 0 To _CopyItemMax - 1
-                    lstList.Items.Add(_CopyItem(i))
+                    lstList.Items.Add(_CopyItem(i).Clone())
                 Next
                 lstList.EndUpdate()
                 ' After appending, the last pasted line becomes the selected line.
@@ -356,7 +356,7 @@ Partial Public Class PmotEasy
                 ' keeps its order and the selected line moves down below it. Copying A, B, C
                 ' inserts C, then B, then A at that index, leaving A, B, C.
                 For i = _CopyItemMax - 1 To 0 Step -1
-                    lstList.Items.Insert(intDelSelect, _CopyItem(i))
+                    lstList.Items.Insert(intDelSelect, _CopyItem(i).Clone())
                 Next
         End Select
 

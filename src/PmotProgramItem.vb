@@ -65,6 +65,11 @@ Public Class PmotProgramItem
         Return Format(_id, "00") + " " + _progStr
     End Function
 
+    ''' <summary>A copy of the line, so that a pasted line is an item of its own.</summary>
+    Public Function Clone() As PmotProgramItem
+        Return CType(MemberwiseClone(), PmotProgramItem)
+    End Function
+
     'ソースフォーマットに対応
     Public Sub SetFileData(ByVal value As String)
         ' An empty line keeps the previous tokens and outputs.
