@@ -63,6 +63,7 @@ Public Class PmotSimulationTests
 
     Private Function NewScreen() As PmotSimulation
         My.Settings.MV_LanguageType = True
+        My.Settings.EndSelectPas = Path.GetTempPath()
         _messages.Clear()
         Dim sim As New PmotSimulation()
         sim.Show()
