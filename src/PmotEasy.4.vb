@@ -681,6 +681,7 @@ Partial Public Class PmotEasy
             AppConfig.Instance().FrmPmotSimulation = New PmotSimulation()
             AppConfig.Instance().FrmPmotSimulation.Show()
             AppConfig.Instance().FrmPmotSimulation.SetProgramFileName(_SaveFileName)
+            _bolDirty = False   ' 保存の確認は済んでいる
             Me.Close()  '#Easy-220 20130520
 
             My.Application.Log.WriteEntry("cmdSimulation_Click", TraceEventType.Stop)

@@ -185,6 +185,23 @@ Public Class PmotEasyTests
         IO.Directory.Delete(folder, True)
     End Sub
 
+    <Fact>
+    Public Sub SimulationOpensTheSavedProgramAfterOneQuestion()
+        My.Settings.EndSelectPas = IO.Path.GetTempPath()
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "pmot-" & Guid.NewGuid().ToString("N") & ".txt")
+        Dim easy As PmotEasy = TypeProgram()
+        Answering(Sub() Keys(easy, "cmdSaveAs"), , easy.SaveFileDialog1, file)
+        Keys(easy, "cmdEnd", "cmdEnter")
+        _messages.Clear()
+        Answering(Sub() Keys(easy, "cmdSimulation"), DialogResult.No)
+        Assert.Equal(1, _messages.Count)
+        Assert.True(easy.IsDisposed)
+        Dim sim As PmotSimulation = AppConfig.Instance.FrmPmotSimulation
+        Assert.Equal(8, sim.lstList.Items.Count)
+        sim.Close()
+        IO.File.Delete(file)
+    End Sub
+
     ''' <summary>The values the stand-in logged for port 0 of the board.</summary>
     Private Function Writes(ByVal log As String, ByVal board As Integer) As String
         Dim values As New List(Of String)

@@ -18,7 +18,10 @@ Public Class StartTests
         robot.Show()
         FormDriver.ClickAt(robot.PictureBox1, 500, 100)
         Assert.True(AppConfig.Instance.FrmPmotSelect.Visible)
-        AppConfig.Instance.FrmPmotSelect.Close()
+        FormDriver.ClickAt(AppConfig.Instance.FrmPmotSelect.PictureBox1, 500, 100)
+        Assert.True(AppConfig.Instance.FrmPmotSelect.IsDisposed)
+        Assert.True(AppConfig.Instance.FrmPmotSimulation.Visible)
+        AppConfig.Instance.FrmPmotSimulation.Close()
     End Sub
 
     <Fact>
