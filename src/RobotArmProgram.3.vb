@@ -312,11 +312,13 @@ Partial Public Class RobotArmProgram
             UsbIoMax()
             Dim i As Integer
             ' With _intUsbMax at 0 the loop does nothing. Each pass points UsbEK.Instance at
-            ' device i before setting its gripper to Teisi, so these two lines keep their order.
+            ' device i before setting its gripper to Teisi, so these two lines keep their order;
+            ' then the board the selector shows is selected again.
             For i = 0 To _intUsbMax - 1
                 UsbEK.Instance.DevsNo = i
                 UsbEK.Instance.Gripper = UsbEK.UnitMoveType.Teisi
             Next
+            UsbEK.Instance.DevsNo = cboUsbIo.Value
             'リスト表示アイテムのコンテナコントロールを初期化する
             picProgramList.SetRoot(pnlList)
             'リスト表示アイテムの挿入モードを無効にする。
