@@ -1,36 +1,4 @@
-Imports System.Reflection
-
 Public Class PmotEasyTests
-
-    Private ReadOnly _messages As New List(Of String)
-
-    ''' <summary>Runs the action, answering each message box it shows (its text goes to _messages)
-    ''' and typing fileName into the file dialog when it shows.</summary>
-    Private Sub Answering(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal dialog As FileDialog = Nothing, Optional ByVal fileName As String = "")
-        Const ANY As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms
-                                   If f.Visible AndAlso f.GetType().Name = "MessageBoxForm" Then
-                                       _messages.Add(CStr(f.GetType().GetField("msgbox_text", ANY).GetValue(f)))
-                                       f.DialogResult = answer
-                                       Exit Sub
-                                   End If
-                               Next
-                               If dialog IsNot Nothing AndAlso CType(GetType(FileDialog).GetField("form", ANY).GetValue(dialog), Form).Visible Then
-                                   CType(GetType(FileDialog).GetField("fileNameComboBox", ANY).GetValue(dialog), ComboBox).Text = fileName
-                                   Dim ok As Button = CType(GetType(FileDialog).GetField("openSaveButton", ANY).GetValue(dialog), Button)
-                                   ok.BeginInvoke(New Action(AddressOf ok.PerformClick))
-                                   dialog = Nothing
-                               End If
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Dispose()
-        End Try
-    End Sub
 
     ''' <summary>Presses the form's buttons by name; each must be enabled.</summary>
     Private Sub Keys(ByVal form As Form, ByVal ParamArray names As String())
@@ -57,9 +25,7 @@ Public Class PmotEasyTests
 
     ''' <summary>Opens PmotEasy from PmotSelect and types eight lines, one of each kind.</summary>
     Private Function TypeProgram() As PmotEasy
-        My.Settings.MV_LanguageType = True
-        Dim menu As New PmotSelect()
-        menu.Show()
+        Dim menu As PmotSelect = FormDriver.ShowInEnglish(Of PmotSelect)()
         FormDriver.ClickAt(menu.PictureBox1, 200, 200)
         Dim easy As PmotEasy = AppConfig.Instance.FrmPmotEasy
         Keys(easy, "cmdLabel", "cmdKey1", "cmdEnter")
@@ -76,25 +42,11 @@ Public Class PmotEasyTests
     Private Const PROGRAM As String = "01 LABEL 1=1001, 02 FOR 2=7002, 03 BK L 5=F105, 04 RR 3=FD03, 05 NEXT=71FF, " &
         "06 BUZZ2 4=6204, 07 IF UBR OFF THEN 1 ELSE 1=EF11, 08 END=AAFF"
 
-    ''' <summary>Sets the USB-IO stand-in's variables for the action and restores them after.</summary>
-    Private Sub WithBoards(ByVal boards As String, ByVal log As String, ByVal action As Action)
-        Dim oldBoards As String = Environment.GetEnvironmentVariable("FENBEVIO_USBIO_BOARDS")
-        Dim oldLog As String = Environment.GetEnvironmentVariable("FENBEVIO_USBIO_LOG")
-        Environment.SetEnvironmentVariable("FENBEVIO_USBIO_BOARDS", boards)
-        Environment.SetEnvironmentVariable("FENBEVIO_USBIO_LOG", log)
-        Try
-            action()
-        Finally
-            Environment.SetEnvironmentVariable("FENBEVIO_USBIO_BOARDS", oldBoards)
-            Environment.SetEnvironmentVariable("FENBEVIO_USBIO_LOG", oldLog)
-        End Try
-    End Sub
-
     <Fact>
     Public Sub PmotSelectLeadsToTheEditorAndBack()
         Dim easy As PmotEasy = TypeProgram()
         Assert.Equal(My.Resources.WinTitel_PMPUS, easy.Text)
-        Answering(Sub() Keys(easy, "cmdClose"), DialogResult.No)
+        FormDriver.Answering(Sub() Keys(easy, "cmdClose"), DialogResult.No)
         Assert.True(easy.IsDisposed)
         Dim menu As PmotSelect = AppConfig.Instance.FrmPmotSelect
         Assert.Equal(My.Resources.WinTitel_PM_SelectUS, menu.Text)
@@ -129,7 +81,7 @@ Public Class PmotEasyTests
             "11 IF IRL ON THEN 10=E4AF, 12 FD M 7=F407", Lines(easy))
         SelectLine(easy, 10)
         Assert.Equal("If the left infrared sensor is ON THEN [LABEL10]", easy.lblRowInfo.Text)
-        Answering(Sub() easy.Close(), DialogResult.No)
+        FormDriver.Answering(Sub() easy.Close(), DialogResult.No)
     End Sub
 
     <Fact>
@@ -153,7 +105,7 @@ Public Class PmotEasyTests
         Keys(easy, "cmdDelete")
         Assert.Equal("01 BK L 5=F105, 02 BK L 5=F105, 03 LABEL 1=1001, 04 RR 3=FD03, 05 NEXT=71FF, " &
             "06 BUZZ2 4=6204, 07 IF UBR OFF THEN 1 ELSE 1=EF11, 08 END=AAFF, 09 LABEL 1=1001, 10 FOR 2=7002", Lines(easy))
-        Answering(Sub() easy.Close(), DialogResult.No)
+        FormDriver.Answering(Sub() easy.Close(), DialogResult.No)
     End Sub
 
     <Fact>
@@ -161,40 +113,35 @@ Public Class PmotEasyTests
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "pmot-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Dim file As String = IO.Path.Combine(folder, "walk.txt")
-        Dim oldFolder As String = My.Settings.EndSelectPas
-        My.Settings.EndSelectPas = folder
         Dim easy As PmotEasy = TypeProgram()
-        Answering(Sub() Keys(easy, "cmdSaveAs"), , easy.SaveFileDialog1, file)
+        Dim messages As List(Of String) = FormDriver.Answering(Sub() Keys(easy, "cmdSaveAs"), dialog:=easy.SaveFileDialog1, fileName:=file)
         Assert.Equal("walk", easy.txtTitle.Text)
         SelectLine(easy, 3)
         Keys(easy, "cmdDelete")
-        Answering(Sub() Keys(easy, "cmdSave"))
+        FormDriver.Answering(Sub() Keys(easy, "cmdSave"), texts:=messages)
         Assert.Equal(New String() {"PROGRAMTYPE P!MOT", "", "PROGRAMMODE EASY", "", "PROGRAMTITLE walk", "",
             "0010 LABEL 1", "0020 FOR 2", "0030 BK L 5", "0040 NEXT", "0050 BUZZ2 4", "0060 IF UBR OFF THEN 1 ELSE 1", "0070 END"},
             IO.File.ReadAllLines(file))
 
         Keys(easy, "cmdNew")
         Assert.Equal(0, easy.lstList.Items.Count)
-        Answering(Sub() Keys(easy, "cmdOpen"), , easy.OpenFileDialog1, file)
+        FormDriver.Answering(Sub() Keys(easy, "cmdOpen"), dialog:=easy.OpenFileDialog1, fileName:=file, texts:=messages)
         Assert.Equal("01 LABEL 1=1001, 02 FOR 2=7002, 03 BK L 5=F105, 04 NEXT=71FF, 05 BUZZ2 4=6204, " &
             "06 IF UBR OFF THEN 1 ELSE 1=EF11, 07 END=AAFF", Lines(easy))
         Assert.Equal("walk", easy.txtTitle.Text)
-        Assert.Equal(New String() {"Saved.", "Saved."}, _messages.ToArray())
+        Assert.Equal(New String() {"Saved.", "Saved."}, messages.ToArray())
         easy.Close()
-        My.Settings.EndSelectPas = oldFolder
         IO.Directory.Delete(folder, True)
     End Sub
 
     <Fact>
     Public Sub SimulationOpensTheSavedProgramAfterOneQuestion()
-        My.Settings.EndSelectPas = IO.Path.GetTempPath()
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "pmot-" & Guid.NewGuid().ToString("N") & ".txt")
         Dim easy As PmotEasy = TypeProgram()
-        Answering(Sub() Keys(easy, "cmdSaveAs"), , easy.SaveFileDialog1, file)
+        FormDriver.Answering(Sub() Keys(easy, "cmdSaveAs"), dialog:=easy.SaveFileDialog1, fileName:=file)
         Keys(easy, "cmdEnd", "cmdEnter")
-        _messages.Clear()
-        Answering(Sub() Keys(easy, "cmdSimulation"), DialogResult.No)
-        Assert.Equal(1, _messages.Count)
+        Dim messages As List(Of String) = FormDriver.Answering(Sub() Keys(easy, "cmdSimulation"), DialogResult.No)
+        Assert.Equal(1, messages.Count)
         Assert.True(easy.IsDisposed)
         Dim sim As PmotSimulation = AppConfig.Instance.FrmPmotSimulation
         Assert.Equal(8, sim.lstList.Items.Count)
@@ -203,9 +150,9 @@ Public Class PmotEasyTests
     End Sub
 
     ''' <summary>The values the stand-in logged for port 0 of the board.</summary>
-    Private Function Writes(ByVal log As String, ByVal board As Integer) As String
+    Private Shared Function Writes(ByVal boards As UsbBoards, ByVal board As Integer) As String
         Dim values As New List(Of String)
-        For Each line As String In IO.File.ReadAllLines(log)
+        For Each line As String In boards.LogLines()
             Dim f As String() = line.Split(" "c)
             If f(1) = CStr(board) AndAlso f(2) = "0" Then values.Add(f(3))
         Next
@@ -214,57 +161,49 @@ Public Class PmotEasyTests
 
     <Fact>
     Public Sub SendStrobesEachDigitThenTheEndMark()
-        Dim log As String = IO.Path.GetTempFileName()
-        WithBoards("1", log,
-            Sub()
-                Dim easy As PmotEasy = TypeProgram()
-                IO.File.Delete(log)
-                Answering(Sub()
-                              Keys(easy, "cmdSend")
-                              Dim clock As Stopwatch = Stopwatch.StartNew()
-                              Do Until _messages.Contains(My.Resources.Mes_PMP_DataSend02US) OrElse clock.ElapsedMilliseconds > 40000
-                                  FormDriver.Wait(100)
-                              Loop
-                          End Sub)
-                Assert.Equal(New String() {My.Resources.Mes_PMP_DataSend01US, My.Resources.Mes_PMP_DataSend02US}, _messages.ToArray())
-                Dim expected As String = "255"
-                For Each digit As Char In "10017002F105FD0371FF6204EF11AAFFAAAA"
-                    Dim n As Integer = Convert.ToInt32(digit.ToString(), 16)
-                    expected &= " 192 " & (n + 16) & " " & n
-                Next
-                Assert.Equal(expected & " 255", Writes(log, 0))
-                Assert.True(easy.cmdNew.Enabled)
-                Answering(Sub() easy.Close(), DialogResult.No)
-            End Sub)
-        IO.File.Delete(log)
+        Using boards As New UsbBoards(1)
+            Dim easy As PmotEasy = TypeProgram()
+            boards.ClearLog()
+            Dim messages As New List(Of String)
+            FormDriver.Answering(Sub()
+                                     Keys(easy, "cmdSend")
+                                     FormDriver.WaitUntil(Function() messages.Contains(My.Resources.Mes_PMP_DataSend02US), 40000)
+                                 End Sub, texts:=messages)
+            Assert.Equal(New String() {My.Resources.Mes_PMP_DataSend01US, My.Resources.Mes_PMP_DataSend02US}, messages.ToArray())
+            Dim expected As String = "255"
+            For Each digit As Char In "10017002F105FD0371FF6204EF11AAFFAAAA"
+                Dim n As Integer = Convert.ToInt32(digit.ToString(), 16)
+                expected &= " 192 " & (n + 16) & " " & n
+            Next
+            Assert.Equal(expected & " 255", Writes(boards, 0))
+            Assert.True(easy.cmdNew.Enabled)
+            FormDriver.Answering(Sub() easy.Close(), DialogResult.No)
+        End Using
     End Sub
 
     <Fact>
     Public Sub StopEndsASendToThePickedBoard()
-        Dim log As String = IO.Path.GetTempFileName()
-        WithBoards("2", log,
-            Sub()
-                Dim easy As PmotEasy = TypeProgram()
-                Assert.True(easy.cboUsbIo.Visible)
-                IO.File.Delete(log)
-                ' The board shown at the start, 0, is the one the send goes to.
-                Answering(Sub()
-                              Keys(easy, "cmdSend")
-                              FormDriver.Wait(700)
-                              Keys(easy, "cmdSend")
-                          End Sub)
-                FormDriver.Wait(500)
-                Assert.Equal(New String() {My.Resources.Mes_PMP_DataSend01US, My.Resources.Mes_PMP_SendStopUS}, _messages.ToArray())
-                Assert.StartsWith("255 192 17 1 192", Writes(log, 0))
-                Assert.Equal("", Writes(log, 1))
-                Assert.True(easy.cmdNew.Enabled)
+        Using boards As New UsbBoards(2)
+            Dim easy As PmotEasy = TypeProgram()
+            Assert.True(easy.cboUsbIo.Visible)
+            boards.ClearLog()
+            ' The board shown at the start, 0, is the one the send goes to.
+            Dim messages As List(Of String) = FormDriver.Answering(Sub()
+                                                                      Keys(easy, "cmdSend")
+                                                                      FormDriver.Wait(700)
+                                                                      Keys(easy, "cmdSend")
+                                                                  End Sub)
+            FormDriver.Wait(500)
+            Assert.Equal(New String() {My.Resources.Mes_PMP_DataSend01US, My.Resources.Mes_PMP_SendStopUS}, messages.ToArray())
+            Assert.StartsWith("255 192 17 1 192", Writes(boards, 0))
+            Assert.Equal("", Writes(boards, 1))
+            Assert.True(easy.cmdNew.Enabled)
 
-                easy.cboUsbIo.Value = 1
-                Answering(Sub() Keys(easy, "cmdSend"), DialogResult.Cancel)
-                Assert.Equal("255", Writes(log, 1))
-                Answering(Sub() easy.Close(), DialogResult.No)
-            End Sub)
-        IO.File.Delete(log)
+            easy.cboUsbIo.Value = 1
+            FormDriver.Answering(Sub() Keys(easy, "cmdSend"), DialogResult.Cancel)
+            Assert.Equal("255", Writes(boards, 1))
+            FormDriver.Answering(Sub() easy.Close(), DialogResult.No)
+        End Using
     End Sub
 
 End Class

@@ -1,9 +1,4 @@
-Imports System.Reflection
-
 Public Class PmotSimulationTests
-
-    Private ReadOnly _messages As New List(Of String)
-    Private _path As String
 
     ''' <summary>The program file: a FOR with a BUZZ, then forward half a cell at a time while the IF holds.</summary>
     Private Function WriteProgram(ByVal ifRow As String) As String
@@ -13,45 +8,10 @@ Public Class PmotSimulationTests
         Return file
     End Function
 
-    Private Shared Function Field(ByVal owner As Object, ByVal type As Type, ByVal name As String) As Object
-        Return type.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(owner)
-    End Function
-
-    ''' <summary>
-    ''' While it runs, answers the modal boxes as a user would: types _path into the screen's own file
-    ''' dialog and presses its Open/Save button; closes message boxes, keeping their texts.
-    ''' </summary>
-    Private Function Answering(ByVal sim As PmotSimulation) As Timer
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick,
-            Sub()
-                For Each dialog As FileDialog In New FileDialog() {sim.OpenFileDialog1, sim.SaveFileDialog1}
-                    Dim form As Form = Field(dialog, GetType(FileDialog), "form")
-                    If form IsNot Nothing AndAlso form.Visible Then
-                        DirectCast(Field(dialog, GetType(FileDialog), "fileNameComboBox"), ComboBox).Text = _path
-                        DirectCast(Field(dialog, GetType(FileDialog), "openSaveButton"), Button).PerformClick()
-                    End If
-                Next
-                For Each box As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                    If box.GetType().Name = "MessageBoxForm" Then
-                        _messages.Add(Field(box, box.GetType(), "msgbox_text"))
-                        box.Close()
-                    End If
-                Next
-            End Sub
-        t.Start()
-        Return t
-    End Function
-
-    Private Shared Sub Key(ByVal sim As PmotSimulation, ByVal method As String, ByVal keys As Keys)
-        GetType(Control).GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(sim, New Object() {New KeyEventArgs(keys)})
-    End Sub
-
     ''' <summary>Drags over the cells (field column, row) with the button held, then lets go on the last one.</summary>
     Private Shared Sub Drag(ByVal area As PmotSimulationArea, ByVal button As MouseButtons, ByVal ParamArray cells As Point())
-        Dim m As MethodInfo = GetType(Control).GetMethod("OnMouseMove", BindingFlags.Instance Or BindingFlags.NonPublic)
         For Each c As Point In cells
-            m.Invoke(area, New Object() {New MouseEventArgs(button, 0, c.X * 15 + 7, c.Y * 15 + 7, 0)})
+            FormDriver.Raise(area, "OnMouseMove", New MouseEventArgs(button, 0, c.X * 15 + 7, c.Y * 15 + 7, 0))
         Next
         Dim last As Point = cells(cells.Length - 1)
         FormDriver.ClickAt(area, last.X * 15 + 7, last.Y * 15 + 7, button)
@@ -61,22 +21,10 @@ Public Class PmotSimulationTests
         Return Split(area.GetWallInfo(row), ",")(column)
     End Function
 
-    Private Function NewScreen() As PmotSimulation
-        My.Settings.MV_LanguageType = True
-        My.Settings.EndSelectPas = Path.GetTempPath()
-        _messages.Clear()
-        Dim sim As New PmotSimulation()
-        sim.Show()
-        Return sim
-    End Function
-
     <Fact>
     Public Sub OpensAProgramPlacesAndTurnsTheRobot()
-        Dim sim As PmotSimulation = NewScreen()
-        _path = WriteProgram("IF UFL ON THEN 1 ELSE 2")
-        Using Answering(sim)
-            FormDriver.Press(sim.cmdRead)
-        End Using
+        Dim sim As PmotSimulation = FormDriver.ShowInEnglish(Of PmotSimulation)()
+        FormDriver.Answering(Sub() FormDriver.Press(sim.cmdRead), dialog:=sim.OpenFileDialog1, fileName:=WriteProgram("IF UFL ON THEN 1 ELSE 2"))
         Assert.Equal(8, sim.lstList.Items.Count)
         Assert.Equal("sample", sim.txtTitle.Text)
         Assert.Equal("E812", DirectCast(sim.lstList.Items(5), PmotProgramItem).SendData)
@@ -91,14 +39,14 @@ Public Class PmotSimulationTests
         FormDriver.Press(sim.cmdRight)
         Assert.Equal(15.0, area.Houkou)
         ' Held Shift turns 45, held Ctrl 90; once let go, a turn is 15 again.
-        Key(sim, "OnKeyDown", Keys.ShiftKey Or Keys.Shift)
+        FormDriver.Raise(sim, "OnKeyDown", New KeyEventArgs(Keys.ShiftKey Or Keys.Shift))
         FormDriver.Press(sim.cmdLeft)
         Assert.Equal(-30.0, area.Houkou)
-        Key(sim, "OnKeyUp", Keys.ShiftKey)
-        Key(sim, "OnKeyDown", Keys.ControlKey Or Keys.Control)
+        FormDriver.Raise(sim, "OnKeyUp", New KeyEventArgs(Keys.ShiftKey))
+        FormDriver.Raise(sim, "OnKeyDown", New KeyEventArgs(Keys.ControlKey Or Keys.Control))
         FormDriver.Press(sim.cmdRight)
         Assert.Equal(60.0, area.Houkou)
-        Key(sim, "OnKeyUp", Keys.ControlKey)
+        FormDriver.Raise(sim, "OnKeyUp", New KeyEventArgs(Keys.ControlKey))
         FormDriver.Press(sim.cmdLeft)
         Assert.Equal(45.0, area.Houkou)
 
@@ -110,7 +58,7 @@ Public Class PmotSimulationTests
 
     <Fact>
     Public Sub DrawnWallsSaveAndLoadBack()
-        Dim sim As PmotSimulation = NewScreen()
+        Dim sim As PmotSimulation = FormDriver.ShowInEnglish(Of PmotSimulation)()
         Dim area As PmotSimulationArea = sim.PmotSimulationArea1
         FormDriver.Press(sim.cmdWall)
         Assert.False(sim.cmdWallSave.Enabled)
@@ -118,12 +66,10 @@ Public Class PmotSimulationTests
         Assert.True(area.Dirty)
         Assert.True(sim.cmdWallSave.Enabled)
 
-        _path = Path.Combine(Path.GetTempPath(), "pmotwall_" & Guid.NewGuid().ToString("N") & ".txt")
-        Using Answering(sim)
-            FormDriver.Press(sim.cmdWallSave)
-        End Using
-        Assert.Equal({My.Resources.Mes_PMS_005US}, _messages)
-        Assert.Equal("PROGRAMMODE WALL", IO.File.ReadAllLines(_path)(2))
+        Dim file As String = Path.Combine(Path.GetTempPath(), "pmotwall_" & Guid.NewGuid().ToString("N") & ".txt")
+        Dim messages As List(Of String) = FormDriver.Answering(Sub() FormDriver.Press(sim.cmdWallSave), dialog:=sim.SaveFileDialog1, fileName:=file)
+        Assert.Equal({My.Resources.Mes_PMS_005US}, messages)
+        Assert.Equal("PROGRAMMODE WALL", IO.File.ReadAllLines(file)(2))
         Assert.False(sim.cmdWallSave.Enabled)
 
         Drag(area, MouseButtons.Right, New Point(25, 5))
@@ -132,9 +78,7 @@ Public Class PmotSimulationTests
         Assert.Equal("0", Cell(area, 25, 5))
         Assert.Equal("3", Cell(area, 10, 10))
 
-        Using Answering(sim)
-            FormDriver.Press(sim.cmdWallLoad)
-        End Using
+        FormDriver.Answering(Sub() FormDriver.Press(sim.cmdWallLoad), dialog:=sim.OpenFileDialog1, fileName:=file)
         Assert.Equal("2", Cell(area, 24, 5))
         Assert.Equal("2", Cell(area, 25, 5))
         Assert.Equal("2", Cell(area, 3, 2))
@@ -144,23 +88,23 @@ Public Class PmotSimulationTests
         sim.Close()
     End Sub
 
-    ''' <summary>Starts the program and lets the screen's own timer run it, faster, until it stops.</summary>
-    Private Sub Run(ByVal sim As PmotSimulation)
-        Using Answering(sim)
-            FormDriver.Press(sim.cmdStart)
-            Assert.True(sim.Timer2.Enabled)
-            sim.Timer2.Interval = 5
-            Dim clock As Stopwatch = Stopwatch.StartNew()
-            Do While sim.Timer2.Enabled And clock.ElapsedMilliseconds < 30000
-                FormDriver.Wait(20)
-            Loop
-            FormDriver.Wait(200)
-        End Using
-    End Sub
+    ''' <summary>
+    ''' Starts the program and lets the screen's own timer run it, faster, until it stops; returns the
+    ''' texts of the message boxes it showed.
+    ''' </summary>
+    Private Shared Function Run(ByVal sim As PmotSimulation) As List(Of String)
+        Return FormDriver.Answering(Sub()
+                                        FormDriver.Press(sim.cmdStart)
+                                        Assert.True(sim.Timer2.Enabled)
+                                        sim.Timer2.Interval = 5
+                                        FormDriver.WaitUntil(Function() Not sim.Timer2.Enabled)
+                                        FormDriver.Wait(200)
+                                    End Sub)
+    End Function
 
     <Fact>
     Public Sub RunMovesTheRobotUntilTheWallOrTheSensorStopsIt()
-        Dim sim As PmotSimulation = NewScreen()
+        Dim sim As PmotSimulation = FormDriver.ShowInEnglish(Of PmotSimulation)()
         Dim area As PmotSimulationArea = sim.PmotSimulationArea1
         ' The floor sensor stays on the floor, so the robot goes on east into a wall at column 11.
         sim.SetProgramFileName(WriteProgram("IF UFL ON THEN 1 ELSE 2"))
@@ -168,8 +112,8 @@ Public Class PmotSimulationTests
         FormDriver.ClickAt(area, 90, 90)
         FormDriver.Press(sim.cmdWall)
         Drag(area, MouseButtons.Left, New Point(11, 4), New Point(11, 5), New Point(11, 6), New Point(11, 7), New Point(11, 8))
-        Run(sim)
-        Assert.Equal({My.Resources.Mes_PMS_002US}, _messages)
+        Dim messages As List(Of String) = Run(sim)
+        Assert.Equal({My.Resources.Mes_PMS_002US}, messages)
         Assert.Equal(PmotSimulationArea._DeathID.Wall, area.PmotDeath)
         Assert.InRange(area.CenterPoint.X, 900.0F, 1000.0F)
         Assert.Equal(500.0F, area.CenterPoint.Y)
@@ -179,9 +123,8 @@ Public Class PmotSimulationTests
         sim.SetProgramFileName(WriteProgram("IF IRL OFF THEN 1 ELSE 2"))
         FormDriver.Press(sim.cmdHaiti)
         FormDriver.ClickAt(area, 90, 90)
-        _messages.Clear()
-        Run(sim)
-        Assert.Equal({My.Resources.Mes_PMS_004US}, _messages)
+        messages = Run(sim)
+        Assert.Equal({My.Resources.Mes_PMS_004US}, messages)
         Assert.Equal(PmotSimulationArea._DeathID.Non, area.PmotDeath)
         Assert.InRange(area.CenterPoint.X, 800.0F, 925.0F)
         area.Dirty = False

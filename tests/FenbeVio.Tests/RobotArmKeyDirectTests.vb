@@ -1,48 +1,37 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The direct-control screen driven through its own controls against the USB-IO stand-in.
 ''' </summary>
 Public Class RobotArmKeyDirectTests
 
-    Private ReadOnly _log As String = Path.GetTempFileName()
+    Private _boards As UsbBoards
 
     ''' <summary>Opens the screen with the given number of boards, logging the board writes.</summary>
     Private Function Open(Optional ByVal boards As Integer = 1) As RobotArmKeyDirect
-        My.Settings.MV_LanguageType = True
-        Environment.SetEnvironmentVariable("FENBEVIO_USBIO_BOARDS", CStr(boards))
-        Environment.SetEnvironmentVariable("FENBEVIO_USBIO_LOG", _log)
-        Dim form As New RobotArmKeyDirect()
-        form.Show()
+        _boards = New UsbBoards(boards)
+        Dim form As RobotArmKeyDirect = FormDriver.ShowInEnglish(Of RobotArmKeyDirect)()
         FormDriver.Wait(50)
-        File.WriteAllText(_log, "")
+        _boards.ClearLog()
         Return form
     End Function
 
     Private Sub Done(ByVal form As RobotArmKeyDirect)
         form.Dispose()
-        Environment.SetEnvironmentVariable("FENBEVIO_USBIO_BOARDS", Nothing)
-        Environment.SetEnvironmentVariable("FENBEVIO_USBIO_LOG", Nothing)
-        File.Delete(_log)
-    End Sub
-
-    Private Shared Sub Raise(ByVal target As Control, ByVal method As String, ByVal args As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {args.GetType()}, Nothing).Invoke(target, New Object() {args})
+        _boards.Dispose()
     End Sub
 
     ''' <summary>Holds a mouse button on a joint button for the given time.</summary>
     Private Shared Sub Hold(ByVal joint As RobotArmMoveButton, ByVal button As MouseButtons, ByVal milliseconds As Integer)
         Dim args As New MouseEventArgs(button, 1, 10, 10, 0)
-        Raise(joint, "OnMouseDown", args)
+        FormDriver.Raise(joint, "OnMouseDown", args)
         FormDriver.Wait(milliseconds)
-        Raise(joint, "OnMouseUp", args)
+        FormDriver.Raise(joint, "OnMouseUp", args)
     End Sub
 
     ''' <summary>Holds a key (with its modifiers) on the form for the given time.</summary>
     Private Shared Sub HoldKey(ByVal form As Form, ByVal key As Keys, ByVal milliseconds As Integer)
-        Raise(form, "OnKeyDown", New KeyEventArgs(key))
+        FormDriver.Raise(form, "OnKeyDown", New KeyEventArgs(key))
         FormDriver.Wait(milliseconds)
-        Raise(form, "OnKeyUp", New KeyEventArgs(key))
+        FormDriver.Raise(form, "OnKeyUp", New KeyEventArgs(key))
     End Sub
 
     ''' <summary>Presses a joint button briefly (one 200 ms count) and records it with Enter.</summary>
@@ -61,7 +50,7 @@ Public Class RobotArmKeyDirectTests
     Private Function Writes() As List(Of Integer())
         Dim out As New List(Of Integer())
         Dim port0 As Integer = 0
-        For Each line As String In File.ReadAllLines(_log)
+        For Each line As String In _boards.LogLines()
             Dim f As String() = line.Split(" "c)
             If f(2) = "0" Then port0 = CInt(f(3)) Else out.Add(New Integer() {CInt(f(0)), port0 + (CInt(f(3)) And 3) * 256})
         Next
@@ -83,26 +72,6 @@ Public Class RobotArmKeyDirectTests
             End If
         Next
         Return out
-    End Function
-
-    ''' <summary>Lets the playback timer run until it stops.</summary>
-    Private Shared Sub WaitPlayback(ByVal form As RobotArmKeyDirect)
-        Dim clock As Stopwatch = Stopwatch.StartNew()
-        Do While form.Timer1.Enabled AndAlso clock.ElapsedMilliseconds < 10000
-            FormDriver.Wait(20)
-        Loop
-    End Sub
-
-    ''' <summary>Closes the message boxes the next steps show, as a user clicking OK.</summary>
-    Private Shared Function AnswerMessageBoxes() As Timer
-        Dim answer As New Timer() With {.Interval = 100}
-        AddHandler answer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                        If f.GetType().Name.Contains("MessageBox") Then f.Close()
-                                    Next
-                                End Sub
-        answer.Start()
-        Return answer
     End Function
 
     <Fact>
@@ -177,13 +146,13 @@ Public Class RobotArmKeyDirectTests
             Record(form, form.cmdGripper, MouseButtons.Left)
             FormDriver.Press(form.cmdElbow, MouseButtons.Right)
             Record(form, form.cmdBase, MouseButtons.Left)
-            File.WriteAllText(_log, "")
+            _boards.ClearLog()
 
             FormDriver.Press(form.cmdTeach)
-            WaitPlayback(form)
+            FormDriver.WaitUntil(Function() Not form.Timer1.Enabled)
             Assert.Equal(1, form.picPList.Insert)
             FormDriver.Press(form.cmdOriginPosition)
-            WaitPlayback(form)
+            FormDriver.WaitUntil(Function() Not form.Timer1.Enabled)
             Assert.Equal(0, form.picPList.Insert)
 
             ' Gripper Left 400 ms; elbow Right with base Left 200 ms; then elbow Left with base
@@ -203,19 +172,20 @@ Public Class RobotArmKeyDirectTests
     Public Sub SaveWritesTheRowsAsMoveLinesAndCloseThenAsksNothing()
         Dim form As RobotArmKeyDirect = Open()
         Dim file As String = Path.GetTempFileName()
-        Dim answer As Timer = AnswerMessageBoxes()
         Try
-            Record(form, form.cmdGripper, MouseButtons.Left)
-            Record(form, form.cmdShoulder, MouseButtons.Right)
-            GetType(RobotArmKeyDirect).GetMethod("SaveFileData", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, New Object() {file})
-            Assert.Equal(New String() {"MOVE 1,0,0,0,0 200,0,0,0,0", "MOVE 0,0,0,-1,0 0,0,0,200,0"}, IO.File.ReadAllLines(file))
+            ' Boxes are answered Cancel, as closing them does: a question on Close would keep the screen.
+            FormDriver.Answering(Sub()
+                                     Record(form, form.cmdGripper, MouseButtons.Left)
+                                     Record(form, form.cmdShoulder, MouseButtons.Right)
+                                     FormDriver.SaveFileData(form, file)
+                                     Assert.Equal(New String() {"MOVE 1,0,0,0,0 200,0,0,0,0", "MOVE 0,0,0,-1,0 0,0,0,200,0"}, IO.File.ReadAllLines(file))
 
-            FormDriver.Press(form.cmdClose)
-            Assert.True(form.IsDisposed)
-            Assert.True(AppConfig.Instance.FrmModeSelect.Visible)
-            AppConfig.Instance.FrmModeSelect.Close()
+                                     FormDriver.Press(form.cmdClose)
+                                     Assert.True(form.IsDisposed)
+                                     Assert.True(AppConfig.Instance.FrmModeSelect.Visible)
+                                     AppConfig.Instance.FrmModeSelect.Close()
+                                 End Sub, DialogResult.Cancel)
         Finally
-            answer.Dispose()
             IO.File.Delete(file)
             Done(form)
         End Try
@@ -231,11 +201,11 @@ Public Class RobotArmKeyDirectTests
             FormDriver.Press(form.cmdGripper)
             form.cboUsbIo.Value = 1
             FormDriver.Press(form.cmdGripper)
-            Dim boards As String() = Array.ConvertAll(IO.File.ReadAllLines(_log), Function(l) l.Split(" "c)(1))
+            Dim boards As String() = Array.ConvertAll(_boards.LogLines(), Function(l) l.Split(" "c)(1))
             Assert.Equal("0", boards(0))
             Assert.Equal("1", boards(boards.Length - 1))
 
-            Environment.SetEnvironmentVariable("FENBEVIO_USBIO_BOARDS", "1")
+            _boards.SetBoards(1)
             form.cmdReset.PerformClick()
             Assert.False(form.cboUsbIo.Visible)
         Finally

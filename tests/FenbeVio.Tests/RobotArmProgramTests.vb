@@ -1,81 +1,23 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The robot arm's block-program screen, driven through its own controls. Message boxes are
-''' answered by Answer; Save is called with a file name (SaveFileData), and Open and Import hand the
-''' list the file's lines as their handlers do after the file dialog.
+''' answered by FormDriver.Answering; Save is called with a file name (SaveFileData), and Open and
+''' Import hand the list the file's lines as their handlers do after the file dialog.
 ''' </summary>
 Public Class RobotArmProgramTests
 
-    ''' <summary>Points the USB-IO stand-in at a log and an input file, with the given boards.</summary>
-    Private Class UsbBoards
-        Implements IDisposable
-        Public ReadOnly LogFile As String = Path.GetTempFileName()
-        Public ReadOnly InputFile As String = Path.GetTempFileName()
-
-        Public Sub New(ByVal boards As Integer)
-            Environment.SetEnvironmentVariable("FENBEVIO_USBIO_BOARDS", boards.ToString())
-            Environment.SetEnvironmentVariable("FENBEVIO_USBIO_LOG", LogFile)
-            Environment.SetEnvironmentVariable("FENBEVIO_USBIO_INPUT", InputFile)
-        End Sub
-
-        Public Sub Restart(ByVal sensors As String)
-            File.WriteAllText(InputFile, sensors)
-            File.WriteAllText(LogFile, "")
-        End Sub
-
-        ''' <summary>How often the joint (0 gripper to 4 base) was started with bits 1 Left or 2 Right.</summary>
-        Public Function Starts(ByVal joint As Integer, ByVal bits As Integer) As Integer
-            Dim last As Integer = 0
-            Dim count As Integer = 0
-            For Each line As String In File.ReadAllLines(LogFile)
-                Dim f As String() = line.Split(" "c)
-                If CInt(f(2)) <> If(joint = 4, 1, 0) Then Continue For
-                Dim state As Integer = (CInt(f(3)) >> If(joint = 4, 0, 2 * joint)) And 3
-                If state = bits And last <> bits Then count += 1
-                last = state
-            Next
-            Return count
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Environment.SetEnvironmentVariable("FENBEVIO_USBIO_BOARDS", Nothing)
-            Environment.SetEnvironmentVariable("FENBEVIO_USBIO_LOG", Nothing)
-            Environment.SetEnvironmentVariable("FENBEVIO_USBIO_INPUT", Nothing)
-            File.Delete(LogFile)
-            File.Delete(InputFile)
-        End Sub
-    End Class
-
-    Private Shared Function OpenForm() As RobotArmProgram
-        My.Settings.MV_LanguageType = True
-        Dim form As New RobotArmProgram()
-        form.Show()
-        Return form
-    End Function
-
-    ''' <summary>Runs action, answering each message box it shows; returns how many it showed.</summary>
-    Private Shared Function Answer(ByVal result As DialogResult, ByVal action As Action) As Integer
+    ''' <summary>How often the joint (0 gripper to 4 base) was started with bits 1 Left or 2 Right.</summary>
+    Private Shared Function Starts(ByVal usb As UsbBoards, ByVal joint As Integer, ByVal bits As Integer) As Integer
+        Dim last As Integer = 0
         Dim count As Integer = 0
-        Using clock As New Timer With {.Interval = 50}
-            AddHandler clock.Tick, Sub()
-                                       For i As Integer = Application.OpenForms.Count - 1 To 0 Step -1
-                                           Dim box As Form = Application.OpenForms(i)
-                                           If box.GetType().Name = "MessageBoxForm" AndAlso box.DialogResult = DialogResult.None Then
-                                               count += 1
-                                               box.DialogResult = result
-                                           End If
-                                       Next
-                                   End Sub
-            clock.Start()
-            action()
-        End Using
+        For Each line As String In usb.LogLines()
+            Dim f As String() = line.Split(" "c)
+            If CInt(f(2)) <> If(joint = 4, 1, 0) Then Continue For
+            Dim state As Integer = (CInt(f(3)) >> If(joint = 4, 0, 2 * joint)) And 3
+            If state = bits And last <> bits Then count += 1
+            last = state
+        Next
         Return count
     End Function
-
-    Private Shared Sub Save(ByVal form As RobotArmProgram, ByVal fileName As String)
-        form.GetType().GetMethod("SaveFileData", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, New Object() {fileName})
-    End Sub
 
     ''' <summary>The program as its file lines, joined by ";".</summary>
     Private Shared Function Program(ByVal form As RobotArmProgram) As String
@@ -95,10 +37,7 @@ Public Class RobotArmProgramTests
         AddHandler form.Timer1.Tick, follow
         FormDriver.Press(form.cmdRun)
         form.Timer1.Interval = 20
-        Dim clock As Stopwatch = Stopwatch.StartNew()
-        Do While form.Timer1.Enabled And clock.ElapsedMilliseconds < 30000
-            FormDriver.Wait(20)
-        Loop
+        FormDriver.WaitUntil(Function() Not form.Timer1.Enabled)
         RemoveHandler form.Timer1.Tick, follow
         Assert.False(form.Timer1.Enabled)
         Return rows
@@ -107,7 +46,7 @@ Public Class RobotArmProgramTests
     <Fact>
     Public Sub NewUserBuildsSavesOpensImportsAndRunsAProgram()
         Using usb As New UsbBoards(1)
-            Dim form As RobotArmProgram = OpenForm()
+            Dim form As RobotArmProgram = FormDriver.ShowInEnglish(Of RobotArmProgram)()
             Dim saved As String = Path.GetTempFileName()
             Try
                 ' A MOVE: gripper Left for 0.2 s typed in the box.
@@ -146,9 +85,9 @@ Public Class RobotArmProgramTests
                 Dim built As String = "MOVE 1,0,0,0,0 200,0,0,0,0;FOR 2;MOVE 0,-1,0,0,0 0,400,0,0,0;NEXT;IF 0,1;MOVE 0,0,1,0,0 0,0,200,0,0;ENDIF;LABEL 1"
                 Assert.Equal(built, Program(form))
 
-                Assert.Equal(1, Answer(DialogResult.OK, Sub() Save(form, saved)))
+                Assert.Equal(1, FormDriver.Answering(Sub() FormDriver.SaveFileData(form, saved)).Count)
                 Assert.Equal(built.Split(";"c), File.ReadAllLines(saved))
-                Assert.Equal(0, Answer(DialogResult.Cancel, Sub() FormDriver.Press(form.cmdNew)))
+                Assert.Equal(0, FormDriver.Answering(Sub() FormDriver.Press(form.cmdNew), DialogResult.Cancel).Count)
                 Assert.Equal("", Program(form))
                 form.picProgramList.initData()
                 form.picProgramList.AddItemFile(2, File.ReadAllLines(saved))
@@ -158,9 +97,10 @@ Public Class RobotArmProgramTests
                 Assert.Equal(built & ";MOVE 0,0,0,0,1 0,0,0,0,400", Program(form))
 
                 For Each sensor As Integer In New Integer() {1, 0}
-                    usb.Restart(sensor & "0")
+                    usb.SetPins(sensor & "0")
+                    usb.ClearLog()
                     Dim rows As List(Of Integer) = Run(form)
-                    Assert.Equal(New Integer() {1, 2, sensor, 1}, New Integer() {usb.Starts(0, 1), usb.Starts(1, 2), usb.Starts(2, 1), usb.Starts(4, 1)})
+                    Assert.Equal(New Integer() {1, 2, sensor, 1}, New Integer() {Starts(usb, 0, 1), Starts(usb, 1, 2), Starts(usb, 2, 1), Starts(usb, 4, 1)})
                     Assert.Equal(sensor = 1, rows.Contains(6))
                     Assert.Contains(3, rows)
                     Assert.Equal(form.picProgramList.ListMax, rows(rows.Count - 1))
@@ -175,7 +115,7 @@ Public Class RobotArmProgramTests
 
     <Fact>
     Public Sub BlocksAreInsertedSelectedOverwrittenDeletedAndALabelNumberTakenOnce()
-        Dim form As RobotArmProgram = OpenForm()
+        Dim form As RobotArmProgram = FormDriver.ShowInEnglish(Of RobotArmProgram)()
         Try
             FormDriver.Press(form.chkFor)
             FormDriver.Press(form.cmdEnter)
@@ -184,7 +124,7 @@ Public Class RobotArmProgramTests
             FormDriver.Press(form.chkLabel)
             FormDriver.Press(form.cmdEnter)
             FormDriver.Press(form.chkLabel)
-            Assert.Equal(1, Answer(DialogResult.OK, Sub() FormDriver.Press(form.cmdEnter)))
+            Assert.Equal(1, FormDriver.Answering(Sub() FormDriver.Press(form.cmdEnter)).Count)
             form.chkSelectIf.Checked = True
             FormDriver.Press(form.cmdNext)
             FormDriver.Press(form.cmdEndIf)
@@ -220,14 +160,14 @@ Public Class RobotArmProgramTests
 
     <Fact>
     Public Sub SaveIsRefusedForAnEmptyOrUnbalancedProgram()
-        Dim form As RobotArmProgram = OpenForm()
+        Dim form As RobotArmProgram = FormDriver.ShowInEnglish(Of RobotArmProgram)()
         Dim target As String = Path.GetTempFileName()
         File.Delete(target)
         Try
             For Each lines As String() In New String()() {New String() {}, New String() {"FOR 2", "MOVE 1,0,0,0,0 200,0,0,0,0"}, New String() {"IF 0,1"}, New String() {"MOVE 1,0,0,0,0 200,0,0,0,0", "ENDIF"}}
                 form.picProgramList.initData()
                 form.picProgramList.AddItemFile(2, lines)
-                Assert.Equal(1, Answer(DialogResult.OK, Sub() Save(form, target)))
+                Assert.Equal(1, FormDriver.Answering(Sub() FormDriver.SaveFileData(form, target)).Count)
                 Assert.False(File.Exists(target))
             Next
         Finally
@@ -238,14 +178,14 @@ Public Class RobotArmProgramTests
     <Fact>
     Public Sub GotoJumpsToItsLabelAndAMissingLabelStopsTheRun()
         Using usb As New UsbBoards(1)
-            Dim form As RobotArmProgram = OpenForm()
+            Dim form As RobotArmProgram = FormDriver.ShowInEnglish(Of RobotArmProgram)()
             Try
                 form.picProgramList.AddItemFile(2, New String() {"GOTO 1", "MOVE 0,0,0,-1,0 0,0,0,200,0", "LABEL 1", "MOVE 1,0,0,0,0 200,0,0,0,0"})
-                usb.Restart("00")
+                usb.ClearLog()
                 Run(form)
-                Assert.Equal(New Integer() {0, 1}, New Integer() {usb.Starts(3, 2), usb.Starts(0, 1)})
+                Assert.Equal(New Integer() {0, 1}, New Integer() {Starts(usb, 3, 2), Starts(usb, 0, 1)})
                 form.picProgramList.AddItemFile(2, New String() {"GOTO 2"})
-                Assert.Equal(1, Answer(DialogResult.OK, Sub() FormDriver.Press(form.cmdRun)))
+                Assert.Equal(1, FormDriver.Answering(Sub() FormDriver.Press(form.cmdRun)).Count)
                 Assert.False(form.Timer1.Enabled)
             Finally
                 form.Dispose()
@@ -257,16 +197,16 @@ Public Class RobotArmProgramTests
     Public Sub TheBoardPickedAndPortResetDriveTheChosenBoard()
         Using usb As New UsbBoards(2)
             My.Settings.RAP_Reset_Button = True
-            Dim form As RobotArmProgram = OpenForm()
+            Dim form As RobotArmProgram = FormDriver.ShowInEnglish(Of RobotArmProgram)()
             Try
                 Assert.True(form.cboUsbIo.Visible)
                 Assert.True(form.cmdReset.Visible)
                 form.cboUsbIo.Value = 1
-                usb.Restart("00")
-                Environment.SetEnvironmentVariable("FENBEVIO_USBIO_BOARDS", "1")
+                usb.ClearLog()
+                usb.SetBoards(1)
                 form.cmdReset.PerformClick()
-                Assert.All(File.ReadAllLines(usb.LogFile), Sub(line) Assert.Equal("1", line.Split(" "c)(1)))
-                Assert.NotEmpty(File.ReadAllLines(usb.LogFile))
+                Assert.All(usb.LogLines(), Sub(line) Assert.Equal("1", line.Split(" "c)(1)))
+                Assert.NotEmpty(usb.LogLines())
                 Assert.False(form.cboUsbIo.Visible)
             Finally
                 form.cboUsbIo.Value = 0
@@ -286,9 +226,9 @@ Public Class RobotArmProgramTests
         FormDriver.Press(form.chkFor)
         FormDriver.Press(form.cmdEnter)
         ' The window's own close asks too; Cancel keeps the screen.
-        Assert.Equal(1, Answer(DialogResult.Cancel, Sub() form.Close()))
+        Assert.Equal(1, FormDriver.Answering(Sub() form.Close(), DialogResult.Cancel).Count)
         Assert.False(form.IsDisposed)
-        Assert.Equal(1, Answer(DialogResult.No, Sub() FormDriver.Press(form.cmdClose)))
+        Assert.Equal(1, FormDriver.Answering(Sub() FormDriver.Press(form.cmdClose), DialogResult.No).Count)
         Assert.True(form.IsDisposed)
         Assert.True(AppConfig.Instance.FrmModeSelect.Visible)
         AppConfig.Instance.FrmModeSelect.Close()
