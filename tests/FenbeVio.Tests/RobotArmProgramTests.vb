@@ -201,6 +201,7 @@ Public Class RobotArmProgramTests
             Try
                 Assert.True(form.cboUsbIo.Visible)
                 Assert.True(form.cmdReset.Visible)
+                Assert.Equal(0, UsbEK.Instance.DevsNo)
                 form.cboUsbIo.Value = 1
                 usb.ClearLog()
                 usb.SetBoards(1)
