@@ -307,6 +307,8 @@ Partial Public Class PmotSimulationArea
     '-------------------------------------------------------------------------------
     Private Sub ImageResize()
         _AreaRect = New Rectangle(0, 0, (_GridSu.X + 2) * _intGridSize, (_GridSu.Y + 2) * _intGridSize)
+        ' The control takes the field's size; the same size raises no further resize.
+        If _intGridSize > 0 Then Me.Size = _AreaRect.Size
         Me.Invalidate()
     End Sub
 

@@ -24,6 +24,7 @@ Public Class PmotSimulationTests
     <Fact>
     Public Sub OpensAProgramPlacesAndTurnsTheRobot()
         Dim sim As PmotSimulation = FormDriver.ShowInEnglish(Of PmotSimulation)()
+        Assert.Equal(New Size(465, 300), sim.PmotSimulationArea1.Size)
         FormDriver.Answering(Sub() FormDriver.Press(sim.cmdRead), dialog:=sim.OpenFileDialog1, fileName:=WriteProgram("IF UFL ON THEN 1 ELSE 2"))
         Assert.Equal(8, sim.lstList.Items.Count)
         Assert.Equal("sample", sim.txtTitle.Text)
