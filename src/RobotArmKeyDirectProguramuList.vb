@@ -245,14 +245,13 @@ Partial Public Class RobotArmKeyDirectProguramuList
 
 #Region "ListMax大きさの再設定"
     ''' <summary>タイル画像と項目のサイズを設定する
-    ''' Runs on every resize: the list's arrays are made only once, so the list is kept.
+    ''' Runs on every resize but works only the first time, so the list is kept.
     ''' </summary>
     Private Sub InitItemSize()
-        If IsNothing(intMoveType) Then
-            ReDim intMoveType(1000, 4)
-            ReDim intMoveCount(1000, 4)
-            _udtCounter = New CounterView(My.Resources.Numbers10SSiro, 1)
-        End If
+        If Not IsNothing(intMoveType) Then Exit Sub
+        ReDim intMoveType(1000, 4)
+        ReDim intMoveCount(1000, 4)
+        _udtCounter = New CounterView(My.Resources.Numbers10SSiro, 1)
         ' The tile sheet: 5 axis columns by 4 rows (normal, normal of type -1, selected, selected
         ' of type -1).
         If My.Settings.MV_LanguageType Then
