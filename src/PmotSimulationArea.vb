@@ -320,8 +320,8 @@ Partial Public Class PmotSimulationArea
     '-------------------------------------------------------------------------------
     Private Sub PmotSimulationArea_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         'エリアのチェック
-        If e.X < 1 Or e.X > Me.Width Then Exit Sub
-        If e.Y < 0 Or e.Y > Me.Height Then Exit Sub
+        If e.X < 1 Or e.X >= Me.Width Then Exit Sub
+        If e.Y < 0 Or e.Y >= Me.Height Then Exit Sub
 
         'ロボットの配置設定モードのとき
         If _PmotHaiti = True Then
@@ -340,10 +340,10 @@ Partial Public Class PmotSimulationArea
         End If
 
         '床と壁の設定モードのとき
-        If _Floor Then
-
-        ElseIf _Wall Then
-
+        If _Floor Or _Wall Then
+            ' A click edits the cell under the pointer as a drag does, even the cell a drag left.
+            _MouseMoveP = New Point(-1, -1)
+            PmotSimulationArea_MouseMove(sender, e)
         End If
     End Sub
 
@@ -365,8 +365,8 @@ Partial Public Class PmotSimulationArea
     '-------------------------------------------------------------------------------
     Private Sub PmotSimulationArea_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         '範囲のチェック
-        If e.X < 1 Or e.X > Me.Width Then Exit Sub
-        If e.Y < 0 Or e.Y > Me.Height Then Exit Sub
+        If e.X < 1 Or e.X >= Me.Width Then Exit Sub
+        If e.Y < 0 Or e.Y >= Me.Height Then Exit Sub
 
         'ロボットの配置設定モードのとき
         Dim gx As Integer = e.X \ _intGridSize
@@ -1322,7 +1322,7 @@ Partial Public Class PmotSimulationArea
                     For i = 0 To _PmotFL.Length - 1
                         x = _PmotFL(i).X \ _intGridSize
                         y = _PmotFL(i).Y \ _intGridSize
-                        If x < 0 Or y < 0 Or x > _GridSu.X Or y > _GridSu.Y Then Exit For
+                        If x < 0 Or y < 0 Or x > _GridSu.X Or y > _GridSu.Y Then Continue For
                         If _FloorType(x, y) = _FloorID.Wall Then Return True
                     Next
                     Return False
@@ -1333,7 +1333,7 @@ Partial Public Class PmotSimulationArea
                     For i = 0 To _PmotFL.Length - 1
                         x = _PmotFL(i).X \ _intGridSize
                         y = _PmotFL(i).Y \ _intGridSize
-                        If x < 0 Or y < 0 Or x > _GridSu.X Or y > _GridSu.Y Then Exit For
+                        If x < 0 Or y < 0 Or x > _GridSu.X Or y > _GridSu.Y Then Continue For
                         If _FloorType(x, y) = _FloorID.Wall Then Return False
                     Next
                     Return True
@@ -1344,7 +1344,7 @@ Partial Public Class PmotSimulationArea
                     For i = 0 To _PmotFR.Length - 1
                         x = _PmotFR(i).X \ _intGridSize
                         y = _PmotFR(i).Y \ _intGridSize
-                        If x < 0 Or y < 0 Or x > _GridSu.X Or y > _GridSu.Y Then Exit For
+                        If x < 0 Or y < 0 Or x > _GridSu.X Or y > _GridSu.Y Then Continue For
                         If _FloorType(x, y) = _FloorID.Wall Then Return True
                     Next
                     Return False
@@ -1355,7 +1355,7 @@ Partial Public Class PmotSimulationArea
                     For i = 0 To _PmotFR.Length - 1
                         x = _PmotFR(i).X \ _intGridSize
                         y = _PmotFR(i).Y \ _intGridSize
-                        If x < 0 Or y < 0 Or x > _GridSu.X Or y > _GridSu.Y Then Exit For
+                        If x < 0 Or y < 0 Or x > _GridSu.X Or y > _GridSu.Y Then Continue For
                         If _FloorType(x, y) = _FloorID.Wall Then Return False
                     Next
                     Return True

@@ -62,6 +62,7 @@ Public Class RobotArmKeyDirect
             cmdReset.Location = New Point(587, 2)
             cmdReset.Size = New Size(122, 20)
             cmdHelp.Location = New Point(726, 5)
+            cboUsbIo.Location = New Point(625, 344)
             '言語選択
             If My.Settings.MV_LanguageType = True Then
                 Me.Text = My.Resources.WinTitel_RAKDUS
@@ -998,7 +999,7 @@ Public Class RobotArmKeyDirect
             End If
             ' Encoding.Default is the system ANSI code page, which FileLoad and FileLoad2 also use
             ' to read the file back.
-            Dim objWrite As New System.IO.StreamWriter(FileName, False, System.Text.Encoding.Default)
+            Dim objWrite As New System.IO.StreamWriter(If(FileName = "", SaveFileDialog1.FileName, FileName), False, System.Text.Encoding.Default)
             '***************************
             '　制御コマンドを書き込む
             '***************************

@@ -244,11 +244,12 @@ Public Class RobotArmMoveButton
         Try
             ' A press stops the move instead of starting one in two cases: Esc (e = 0), and any
             ' press without Shift while a Shift-started move is held. Both set blnMouseDownStop,
-            ' so the next release is swallowed and raises no second stop. A press with Shift
-            ' latches the move, so releasing the key or button leaves it running.
+            ' so the next release is swallowed and raises no second stop; Esc sets it only on the
+            ' button whose key or button is still held down. A press with Shift latches the move,
+            ' so releasing the key or button leaves it running.
             If e = 0 Then
+                blnMouseDownStop = intLRFlag <> 0 And Not blnHolding
                 MoveStop()
-                blnMouseDownStop = True
                 Exit Sub
             ElseIf Not blnSift And blnHolding Then
                 MoveStop()

@@ -415,7 +415,7 @@ Partial Public Class RobotArmProgram
                 End If
             End If
             Dim stWrite As StreamWriter
-            stWrite = New StreamWriter(FileName _
+            stWrite = New StreamWriter(If(FileName = "", SaveFileDialog1.FileName, FileName) _
                                        , False, System.Text.Encoding.Default)
             For i = 0 To data.Length - 1
                 stWrite.WriteLine(data(i))
@@ -546,8 +546,8 @@ Partial Public Class RobotArmProgram
             For i = 0 To _RunMoveType.Length - 1
                 If _RunMoveCount(i) > 0 Then
                     ' A count above zero maps to a field value as (count - 200) / 1000. For
-                    ' example, 3800 gives 3.6 and 200 gives 0.
-                    Dim dec1 As Decimal = (_RunMoveCount(i) - 200) / 1000
+                    ' example, 3800 gives 3.6 and 200 or 100 gives 0.
+                    Dim dec1 As Decimal = Math.Max(0, (_RunMoveCount(i) - 200) / 1000)
                     _nupMove(i).Value = dec1
                     If _radListMove(i, _RunMoveType(i)).Checked = False Then
                         _radListMove(i, _RunMoveType(i)).Checked = True

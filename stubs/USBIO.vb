@@ -5,7 +5,8 @@
 '   FENBEVIO_USBIO_LOG     file to which each output write appends a line: elapsed ms, board, port, value.
 '   FENBEVIO_USBIO_INPUT   file read anew at each input read; its first two 0/1 characters are the
 '                          board's two input pins, port 1 bits 2 and 3.
-' It also plays a PMOT listening on port 0: when the last write to a board went to port 0, the PMOT
+' A board number at or past the number of boards is not connected: it takes no write, logs nothing
+' and reads its inputs as 0. It also plays a PMOT listening on port 0: when the last write to a board went to port 0, the PMOT
 ' drives the pin of port 1 bit 2, its busy line: 1 after a strobe pair (n+16, then n), else 0.
 Public Module USBIO
 
@@ -34,6 +35,7 @@ Public Module USBIO
     End Sub
 
     Public Sub uio_out(ByVal port As Integer, ByVal value As Integer)
+        If Not Connected() Then Return
         Dim last As Integer() = LastWrites()
         last(0) = last(1)
         last(1) = port * 256 + (value And 255)
@@ -47,6 +49,7 @@ Public Module USBIO
         value = &HFF
         If port <> 1 Then Return
         value = value And Not &HC
+        If Not Connected() Then Return
         Dim inputFile As String = Environment.GetEnvironmentVariable("FENBEVIO_USBIO_INPUT")
         If Not String.IsNullOrEmpty(inputFile) AndAlso IO.File.Exists(inputFile) Then
             Dim pins As String = IO.File.ReadAllText(inputFile).Replace(" ", "").Trim()
@@ -59,6 +62,11 @@ Public Module USBIO
             If last(0) = last(1) + 16 AndAlso last(1) < 16 Then value = value Or 4
         End If
     End Sub
+
+    ''' <summary>A board number at or past the number of boards is not connected.</summary>
+    Private Function Connected() As Boolean
+        Return _devNo >= 0 AndAlso _devNo < uio_getdevs()
+    End Function
 
     Private Function LastWrites() As Integer()
         If Not _lastWrites.ContainsKey(_devNo) Then

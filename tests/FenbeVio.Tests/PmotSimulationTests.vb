@@ -63,7 +63,10 @@ Public Class PmotSimulationTests
         Dim area As PmotSimulationArea = sim.PmotSimulationArea1
         FormDriver.Press(sim.cmdWall)
         Assert.False(sim.cmdWallSave.Enabled)
-        Drag(area, MouseButtons.Left, New Point(24, 5), New Point(25, 5), New Point(3, 2))
+        Drag(area, MouseButtons.Left, New Point(24, 5), New Point(25, 5))
+        ' A drag past the field's right and bottom edge; a single click draws its cell.
+        FormDriver.Raise(area, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, area.Width, area.Height, 0))
+        FormDriver.ClickAt(area, 3 * 15 + 7, 2 * 15 + 7)
         Assert.True(area.Dirty)
         Assert.True(sim.cmdWallSave.Enabled)
 
@@ -73,7 +76,7 @@ Public Class PmotSimulationTests
         Assert.Equal("PROGRAMMODE WALL", IO.File.ReadAllLines(file)(2))
         Assert.False(sim.cmdWallSave.Enabled)
 
-        Drag(area, MouseButtons.Right, New Point(25, 5))
+        FormDriver.ClickAt(area, 25 * 15 + 7, 5 * 15 + 7, MouseButtons.Right)
         FormDriver.Press(sim.cmdFloor)
         Drag(area, MouseButtons.Left, New Point(10, 10))
         Assert.Equal("0", Cell(area, 25, 5))
@@ -128,6 +131,11 @@ Public Class PmotSimulationTests
         Assert.Equal({My.Resources.Mes_PMS_004US}, messages)
         Assert.Equal(PmotSimulationArea._DeathID.Non, area.PmotDeath)
         Assert.InRange(area.CenterPoint.X, 800.0F, 925.0F)
+        ' It sees a wall at the field's edge too, where its ray reaches past the field.
+        FormDriver.ClickAt(area, 29 * 15 + 7, 9 * 15 + 7)
+        FormDriver.Press(sim.cmdHaiti)
+        FormDriver.ClickAt(area, 425, 151)
+        Assert.True(area.GetSensor("E4"))
         area.Dirty = False
         sim.Close()
     End Sub

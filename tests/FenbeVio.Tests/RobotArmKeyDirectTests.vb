@@ -93,6 +93,9 @@ Public Class RobotArmKeyDirectTests
             Assert.InRange(form.cmdGripper.MoveTimeMax, 600, 800)
             Assert.Equal(1, form.cmdGripper.MoveFlag)
             Assert.Equal(-1, form.cmdElbow.MoveFlag)
+            ' After Esc, a joint again stops on its own release.
+            Hold(form.cmdGripper, MouseButtons.Left, 10)
+            Assert.False(form.cmdGripper.isTimerEnabled())
             FormDriver.Press(form.cmdClear)
             Assert.Equal(0, form.cmdGripper.MoveTimeMax + form.cmdElbow.MoveTimeMax + form.cmdBase.MoveTimeMax)
         Finally
@@ -171,13 +174,13 @@ Public Class RobotArmKeyDirectTests
     <Fact>
     Public Sub SaveWritesTheRowsAsMoveLinesAndCloseThenAsksNothing()
         Dim form As RobotArmKeyDirect = Open()
-        Dim file As String = Path.GetTempFileName()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".dat")
         Try
             ' Boxes are answered Cancel, as closing them does: a question on Close would keep the screen.
             FormDriver.Answering(Sub()
                                      Record(form, form.cmdGripper, MouseButtons.Left)
                                      Record(form, form.cmdShoulder, MouseButtons.Right)
-                                     FormDriver.SaveFileData(form, file)
+                                     FormDriver.Answering(Sub() FormDriver.Press(form.cmdSaveAs), dialog:=form.SaveFileDialog1, fileName:=file)
                                      Assert.Equal(New String() {"MOVE 1,0,0,0,0 200,0,0,0,0", "MOVE 0,0,0,-1,0 0,0,0,200,0"}, IO.File.ReadAllLines(file))
 
                                      FormDriver.Press(form.cmdClose)
@@ -198,6 +201,7 @@ Public Class RobotArmKeyDirectTests
         Try
             Assert.True(form.cboUsbIo.Visible)
             Assert.True(form.cmdReset.Visible)
+            Assert.True(form.cboUsbIo.Bottom <= form.cmdSaveAs.Top)
             FormDriver.Press(form.cmdGripper)
             form.cboUsbIo.Value = 1
             FormDriver.Press(form.cmdGripper)

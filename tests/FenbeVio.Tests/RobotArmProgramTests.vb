@@ -159,7 +159,7 @@ Public Class RobotArmProgramTests
     End Sub
 
     <Fact>
-    Public Sub SaveIsRefusedForAnEmptyOrUnbalancedProgram()
+    Public Sub SaveIsRefusedForAnEmptyOrUnbalancedProgramAndWritesAnyNameChosen()
         Dim form As RobotArmProgram = FormDriver.ShowInEnglish(Of RobotArmProgram)()
         Dim target As String = Path.GetTempFileName()
         File.Delete(target)
@@ -170,8 +170,14 @@ Public Class RobotArmProgramTests
                 Assert.Equal(1, FormDriver.Answering(Sub() FormDriver.SaveFileData(form, target)).Count)
                 Assert.False(File.Exists(target))
             Next
+            ' A name chosen in the dialog is written, whatever its extension.
+            form.picProgramList.initData()
+            form.picProgramList.AddItemFile(2, New String() {"MOVE 1,0,0,0,0 200,0,0,0,0"})
+            FormDriver.Answering(Sub() FormDriver.Press(form.cmdSave), dialog:=form.SaveFileDialog1, fileName:=target)
+            Assert.Equal({"MOVE 1,0,0,0,0 200,0,0,0,0"}, File.ReadAllLines(target))
         Finally
             form.Dispose()
+            File.Delete(target)
         End Try
     End Sub
 
@@ -187,6 +193,12 @@ Public Class RobotArmProgramTests
                 form.picProgramList.AddItemFile(2, New String() {"GOTO 2"})
                 Assert.Equal(1, FormDriver.Answering(Sub() FormDriver.Press(form.cmdRun)).Count)
                 Assert.False(form.Timer1.Enabled)
+                ' A MOVE in odd tenths runs out and the program goes on.
+                form.picProgramList.initData()
+                form.picProgramList.AddItemFile(2, New String() {"MOVE -1,0,0,0,0 300,0,0,0,0", "MOVE 0,0,0,-1,0 0,0,0,200,0"})
+                usb.ClearLog()
+                Run(form)
+                Assert.Equal(New Integer() {1, 1}, New Integer() {Starts(usb, 0, 2), Starts(usb, 3, 2)})
             Finally
                 form.Dispose()
             End Try
@@ -204,10 +216,11 @@ Public Class RobotArmProgramTests
                 Assert.Equal(0, UsbEK.Instance.DevsNo)
                 form.cboUsbIo.Value = 1
                 usb.ClearLog()
-                usb.SetBoards(1)
                 form.cmdReset.PerformClick()
                 Assert.All(usb.LogLines(), Sub(line) Assert.Equal("1", line.Split(" "c)(1)))
                 Assert.NotEmpty(usb.LogLines())
+                usb.SetBoards(1)
+                form.cmdReset.PerformClick()
                 Assert.False(form.cboUsbIo.Visible)
             Finally
                 form.cboUsbIo.Value = 0
