@@ -6,8 +6,9 @@
 '   FENBEVIO_USBIO_INPUT   file read anew at each input read; its first two 0/1 characters are the
 '                          board's two input pins, port 1 bits 2 and 3.
 ' A board number at or past the number of boards is not connected: it takes no write, logs nothing
-' and reads its inputs as 0. It also plays a PMOT listening on port 0: when the last write to a board went to port 0, the PMOT
-' drives the pin of port 1 bit 2, its busy line: 1 after a strobe pair (n+16, then n), else 0.
+' and reads its inputs as 0. It also plays a PMOT listening on port 0: when the last write to a
+' board went to port 0, the PMOT drives the pin of port 1 bit 2, its busy line: 1 after a strobe
+' pair (n+16, then n), else 0.
 Public Module USBIO
 
     Private ReadOnly _clock As Stopwatch = Stopwatch.StartNew()
