@@ -50,6 +50,8 @@ Module FileUtil
             ex = exp
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":" & sTrace)
             Throw ex
+        Finally
+            If ReadObj IsNot Nothing Then ReadObj.Close()
         End Try
 
     End Function

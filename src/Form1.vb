@@ -216,5 +216,6 @@ Public Class Form1
             Case Else
                 ci.setCount(g, BasePoint, txtCount.Text, CounterView.CounterAlign.Right)
         End Select
+        g.Dispose()
     End Sub
 End Class

@@ -233,6 +233,7 @@ Partial Public Class ModeSelect
                             , System.Drawing.GraphicsUnit.Pixel _
                             )
             Next
+            g.Dispose()
             My.Application.Log.WriteEntry("DrawLeft", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":DrawLeft")
@@ -261,6 +262,7 @@ Partial Public Class ModeSelect
                             )
             Next
 
+            g.Dispose()
             My.Application.Log.WriteEntry("DrawRight", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":DrawRight")
@@ -280,6 +282,7 @@ Partial Public Class ModeSelect
                         , System.Drawing.GraphicsUnit.Pixel _
                         )
 
+            g.Dispose()
             My.Application.Log.WriteEntry("DrawBack", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":DrawBack")
@@ -297,6 +300,7 @@ Partial Public Class ModeSelect
                         , _recQuit _
                         , System.Drawing.GraphicsUnit.Pixel _
                         )
+            g.Dispose()
             My.Application.Log.WriteEntry("DrawQuit", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":DrawQuit")

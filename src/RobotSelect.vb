@@ -216,6 +216,7 @@ Public Class RobotSelect
             For i As Integer = 0 To _recRAV.Length - 1
                 _g.DrawImage(_img(_inRec(0)), _recRAV(i), _recRAV(i), GraphicsUnit.Pixel)
             Next
+            _g.Dispose()
             My.Application.Log.WriteEntry("DrawRobot", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":DrawRobot")
@@ -234,6 +235,7 @@ Public Class RobotSelect
             For i As Integer = 0 To _recPMV.Length - 1
                 _g.DrawImage(_img(_inRec(1)), _recPMV(i), _recPMV(i), GraphicsUnit.Pixel)
             Next
+            _g.Dispose()
             My.Application.Log.WriteEntry("DrawPMOT", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":DrawPMOT")
@@ -247,6 +249,7 @@ Public Class RobotSelect
             Dim _g As Graphics
             _g = Me.PictureBox1.CreateGraphics
             _g.DrawImage(_img(_inRec(2)), _recBack, _recBack, GraphicsUnit.Pixel)
+            _g.Dispose()
             My.Application.Log.WriteEntry("DrawBack", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":DrawBack")
@@ -260,6 +263,7 @@ Public Class RobotSelect
             Dim _g As Graphics
             _g = Me.PictureBox1.CreateGraphics
             _g.DrawImage(_img(_inRec(3)), _recQuit, _recQuit, GraphicsUnit.Pixel)
+            _g.Dispose()
             My.Application.Log.WriteEntry("DrawQuit", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":DrawQuit")
