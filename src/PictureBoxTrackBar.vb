@@ -47,29 +47,29 @@ Public Class PictureBoxTrackBar
             Return _intValue
         End Get
         Set(ByVal Value As Integer)
-            ' Zero resets Value and the fill to zero whatever Min is.
-            If Value = 0 Then
+            ' Min resets Value to Min and the fill to zero.
+            If Value = _intMin Then
                 _intPoint = 0
-                _intValue = _intPoint
+                _intValue = _intMin
             ElseIf _intMin <= Value And _intMax >= Value Then
                 _intValue = Value
                 ' Converts Value to pixels. Example: Width 200, Min 0, Max 10, Value 5 gives 100.
-                _intPoint = CInt(Width * Value / (_intMax - _intMin))
+                _intPoint = CInt(Width * (Value - _intMin) / (_intMax - _intMin))
             ElseIf _intMax < Value Then
-                _intPoint = _intMax
-                _intValue = _intPoint
+                _intPoint = Width
+                _intValue = _intMax
             Else
                 _intPoint = 0
-                _intValue = _intPoint
+                _intValue = _intMin
             End If
             Refresh()
         End Set
     End Property
 
     Private Sub setValue()
-        ' Inverse of the Value setter's mapping. Example: point 100, Width 200, range 10 gives 5.
-        ' CInt rounds to the nearest whole number.
-        _intValue = CInt((_intMax - _intMin) * _intPoint / Width)
+        ' Inverse of the Value setter's mapping. Example: point 100, Width 200, Min 0, Max 10
+        ' gives 5. CInt rounds to the nearest whole number.
+        _intValue = _intMin + CInt((_intMax - _intMin) * _intPoint / Width)
     End Sub
 
     Private Sub PictureBoxTrackBar_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown

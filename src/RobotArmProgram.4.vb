@@ -334,8 +334,8 @@ Partial Public Class RobotArmProgram
             If cmdNew.NowMouseButtons <> MouseButtons.Left Then
                 Exit Sub
             End If
-            ' Yes saves and then discards, No discards, and Cancel keeps the current program
-            ' untouched.
+            ' Yes saves and then discards, No discards, and Cancel, or a save that is refused or
+            ' cancelled, keeps the current program untouched.
             If _bolDirty = True Then
                 Dim ret As Integer = MessageBox.Show(GetMesJP_US((My.Resources.Mes_RAKD_SaveFile01 & vbNewLine & My.Resources.Mes_RAKD_SaveFile02), My.Resources.Mes_RAKD_SaveFile02US), _
                                 My.Resources.MesBoxTitle_RAP, MessageBoxButtons. _
@@ -343,6 +343,8 @@ Partial Public Class RobotArmProgram
 
                 If ret = vbYes Then
                     SaveFileData("")
+                    ' SaveFileData clears _bolDirty only when the file was written.
+                    If _bolDirty = True Then Exit Sub
                 ElseIf ret = vbCancel Then
                     Exit Sub
                 End If
@@ -423,7 +425,7 @@ Partial Public Class RobotArmProgram
             stWrite.Close()
             MessageBox.Show(GetMesJP_US(My.Resources.Mes_RAKD_003, My.Resources.Mes_RAKD_003US), My.Resources.MesBoxTitle_RAP)
             _bolDirty = False
-            _SaveFileName = FileName
+            _SaveFileName = If(FileName = "", SaveFileDialog1.FileName, FileName)
             My.Application.Log.WriteEntry("SaveFileData", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":SaveFileData")
@@ -444,6 +446,7 @@ Partial Public Class RobotArmProgram
 
                 If ret = vbYes Then
                     SaveFileData("")
+                    If _bolDirty = True Then Exit Sub
                 ElseIf ret = vbCancel Then
                     Exit Sub
                 End If

@@ -90,8 +90,8 @@ Partial Public Class RobotArmProgram
                 Exit Sub
             End If
 
-            ' Yes saves and goes on closing, No closes without saving, Cancel returns with the
-            ' form open and the flag still set.
+            ' Yes saves and goes on closing, No closes without saving, Cancel, or a save that is
+            ' refused or cancelled, returns with the form open and the flag still set.
             If _bolDirty = True Then
                 Dim iResult As Integer = _
                 MessageBox.Show(TextUtil.GetMesJP_US(My.Resources.Mes_RAKD_SaveFile01 & vbNewLine & My.Resources.Mes_RAKD_SaveFile02, My.Resources.Mes_RAKD_SaveFile01US & vbNewLine & My.Resources.Mes_RAKD_SaveFile02US), My.Resources.MesBoxTitle_RAP, _
@@ -101,6 +101,7 @@ Partial Public Class RobotArmProgram
                 If iResult = DialogResult.Yes Then
                     '保存処理
                     SaveFileData("")
+                    If _bolDirty = True Then Exit Sub
 
                 ElseIf iResult = DialogResult.Cancel Then
                     'NoClose
@@ -239,10 +240,12 @@ Partial Public Class RobotArmProgram
             pnlList.AutoScrollPosition = point
         Else
             point = New Point(picProgramList.Location.X, picProgramList.Location.Y)
-            If (point.Y - _CHANGING_LINE.Y - pnlList.Height) <= sList.Height Then
+            ' Location.Y is the negated offset, so the same clamp reads -Y as the offset and never
+            ' moves the list below the top.
+            If (-point.Y + _CHANGING_LINE.Y + pnlList.Height) <= sList.Height Then
                 point.Y = point.Y - _CHANGING_LINE.Y
             Else
-                point.Y = sList.Height - pnlList.Height
+                point.Y = Math.Min(0, pnlList.Height - sList.Height)
             End If
             picProgramList.Location = point
         End If
@@ -315,10 +318,11 @@ Partial Public Class RobotArmProgram
             pnlList.AutoScrollPosition = point
         Else
             point = New Point(picProgramList.Location.X, picProgramList.Location.Y)
-            If (point.X - _CHANGING_LINE.X - pnlList.Width) <= sList.Width Then
+            ' Likewise -X is the offset here.
+            If (-point.X + _CHANGING_LINE.X + pnlList.Width) <= sList.Width Then
                 point.X = point.X - _CHANGING_LINE.X
             Else
-                point.X = sList.Width - pnlList.Width
+                point.X = Math.Min(0, pnlList.Width - sList.Width)
             End If
             picProgramList.Location = point
         End If
@@ -488,7 +492,8 @@ Partial Public Class RobotArmProgram
 
     Private Sub RobotArmProgram_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
         If _bolDirty = True Then
-            ' Cancel keeps the form open and leaves _bolDirty set, so the next close asks again.
+            ' Cancel, or a save that is refused or cancelled, keeps the form open and leaves
+            ' _bolDirty set, so the next close asks again.
             Dim iResult As Integer = _
                 MessageBox.Show(TextUtil.GetMesJP_US(My.Resources.Mes_RAKD_SaveFile01 & vbNewLine & My.Resources.Mes_RAKD_SaveFile02, My.Resources.Mes_RAKD_SaveFile01US & vbNewLine & My.Resources.Mes_RAKD_SaveFile02US), My.Resources.MesBoxTitle_RAP, _
                                     MessageBoxButtons.YesNoCancel, _
@@ -497,6 +502,10 @@ Partial Public Class RobotArmProgram
             If iResult = DialogResult.Yes Then
                 '保存処理
                 SaveFileData("")
+                If _bolDirty = True Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
 
             ElseIf iResult = DialogResult.Cancel Then
                 'NoClose

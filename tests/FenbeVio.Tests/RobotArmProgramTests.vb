@@ -114,6 +114,41 @@ Public Class RobotArmProgramTests
     End Sub
 
     <Fact>
+    Public Sub YesToSavingKeepsTheProgramWhenTheSaveIsRefused()
+        Dim form As RobotArmProgram = FormDriver.ShowInEnglish(Of RobotArmProgram)()
+        Dim target As String = Path.GetTempFileName()
+        File.Delete(target)
+        Dim other As String = target & ".txt"
+        File.WriteAllLines(other, New String() {"MOVE 1,0,0,0,0 200,0,0,0,0"})
+        Try
+            ' A lone NEXT after FOR and its NEXT: the program does not balance, so Save is refused.
+            FormDriver.Press(form.chkFor)
+            FormDriver.Press(form.cmdEnter)
+            FormDriver.Press(form.cmdNext)
+            Dim built As String = "FOR 1;NEXT;NEXT"
+            ' Yes, then the refusal: New, Open, Close and the window's close keep the program.
+            Assert.Equal(2, FormDriver.Answering(Sub() FormDriver.Press(form.cmdNew), DialogResult.Yes).Count)
+            Assert.Equal(built, Program(form))
+            FormDriver.Answering(Sub() FormDriver.Press(form.cmdOpen), DialogResult.Yes, form.OpenFileDialog1, other)
+            Assert.Equal(built, Program(form))
+            FormDriver.Answering(Sub() FormDriver.Press(form.cmdClose), DialogResult.Yes)
+            Assert.False(form.IsDisposed)
+            FormDriver.Answering(Sub() form.Close(), DialogResult.Yes)
+            Assert.False(form.IsDisposed)
+            ' Without the lone NEXT the save is written and New goes on.
+            SelectBlock(form, 3)
+            FormDriver.Press(form.cmdDel)
+            FormDriver.Answering(Sub() FormDriver.Press(form.cmdNew), DialogResult.Yes, form.SaveFileDialog1, target)
+            Assert.Equal({"FOR 1", "NEXT"}, File.ReadAllLines(target))
+            Assert.Equal("", Program(form))
+        Finally
+            form.Dispose()
+            File.Delete(other)
+            File.Delete(target)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BlocksAreInsertedSelectedOverwrittenDeletedAndALabelNumberTakenOnce()
         Dim form As RobotArmProgram = FormDriver.ShowInEnglish(Of RobotArmProgram)()
         Try
