@@ -765,7 +765,7 @@ Public Class RobotArmProgramList
                 commandLine = Split(data(loopCount), " ", -1)
                 Select Case commandLine(0)
                     Case "MOVE"
-                        If commandLine.Length < 2 Then Continue For
+                        If commandLine.Length < 3 Then Continue For
                         strPram1 = Split(commandLine(1), ",", -1)
                         strPram2 = Split(commandLine(2), ",", -1)
                         '軸は５種類
@@ -785,7 +785,7 @@ Public Class RobotArmProgramList
                         item.MoveType = prog1
                         item.MoveCount = prog2
                     Case "IF"
-                        If commandLine.Length < 1 Then Continue For
+                        If commandLine.Length < 2 Then Continue For
                         strPram1 = Split(commandLine(1), ",", -1)
                         If strPram1.Length <> 2 Then Continue For
                         item = New RobotArmProguramItem  '初期化
@@ -798,7 +798,7 @@ Public Class RobotArmProgramList
                         item.ViewType = RAP_ViewType.RAP_ENDIF
                         item.ViewSize = getViewSize(RAP_ViewType.RAP_ENDIF)
                     Case "FOR"
-                        If commandLine.Length < 1 Then Continue For
+                        If commandLine.Length < 2 Then Continue For
                         strPram1 = Split(commandLine(1), ",", -1)
                         If strPram1.Length <> 1 Then Continue For
                         item = New RobotArmProguramItem  '初期化
@@ -810,7 +810,7 @@ Public Class RobotArmProgramList
                         item.ViewType = RAP_ViewType.RAP_NEXT
                         item.ViewSize = getViewSize(RAP_ViewType.RAP_NEXT)
                     Case "GOTO"
-                        If commandLine.Length < 1 Then Continue For
+                        If commandLine.Length < 2 Then Continue For
                         strPram1 = Split(commandLine(1), ",", -1)
                         If strPram1.Length <> 1 Then Continue For
                         item = New RobotArmProguramItem  '初期化
@@ -818,7 +818,7 @@ Public Class RobotArmProgramList
                         item.ViewSize = getViewSize(RAP_ViewType.RAP_GOTO)
                         item.GotoNo = strPram1(0)
                     Case "LABEL"
-                        If commandLine.Length < 1 Then Continue For
+                        If commandLine.Length < 2 Then Continue For
                         strPram1 = Split(commandLine(1), ",", -1)
                         If strPram1.Length <> 1 Then Continue For
                         item = New RobotArmProguramItem  '初期化
@@ -898,10 +898,12 @@ Public Class RobotArmProgramList
             intLevel -= 1
 
             writeIndex = intLevel
-            ' Walking back toward Start, each FOR or IF found fills the next slot down until slot
-            ' 0 is filled. The last slot holds value itself.
+            ' Walking back toward Start, each FOR or IF left of the item last found encloses it and
+            ' fills the next slot down until slot 0 is filled; a FOR or IF closed before it stands at
+            ' its X or further right and is passed over. The last slot holds value itself.
             For i2 = value - 1 To 1 Step -1
-                If _data(i2).ViewType = RAP_ViewType.RAP_FOR Or _data(i2).ViewType = RAP_ViewType.RAP_IF Then
+                If (_data(i2).ViewType = RAP_ViewType.RAP_FOR Or _data(i2).ViewType = RAP_ViewType.RAP_IF) And _
+                   _data(i2).Left < _data(levelVsItem(writeIndex + 1)).Left Then
                     levelVsItem(writeIndex) = i2
                     writeIndex -= 1
                     If writeIndex < 0 Then Exit For
@@ -995,8 +997,8 @@ Public Class RobotArmProgramList
                             moveX = _data(0).ViewPoint.X   'Startを表示
                         End If
                     End If
-                    ' 自動スクロールをセットする
-                    _root.AutoScrollPosition = New Point(moveX, moveY)
+                    ' 自動スクロールをセットする   コンテナがNothingの時はスクロールしない
+                    If Not IsNothing(_root) Then _root.AutoScrollPosition = New Point(moveX, moveY)
                 End If
             End If
 

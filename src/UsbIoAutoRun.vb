@@ -464,7 +464,8 @@ Public Class UsbIoAutoRun
             End If
         End If
         ' While a GOTO target is pending (GoToNo not -1) the child is neither counted nor
-        ' replaced, so the loop does not step past the GOTO row.
+        ' replaced, so the loop does not step past the GOTO row; once that child has quit, this
+        ' FOR quits too, so the root rebuilds the chain down to the label.
         If AppConfig.Instance.GoToNo = -1 AndAlso _child.isQuit Then     '初回のGoToで処理が戻ってきた場合は強制的に終了
             If _rowNow >= _rowEnd Then          '終了条件
                 ' With ForKaisu 0 the count never rises, so the 9 set in initFor is never reached
@@ -500,6 +501,8 @@ Public Class UsbIoAutoRun
                 _child = Nothing
                 _child = New UsbIoAutoRun(Me, _proList, _rowNow)
             End If
+        ElseIf _child.isQuit Then           'GoTo発生　Rootで飛び先へ移動させる為、終了
+            _quit = True
         End If
         _log = "RefreshFor(" & _row & "):For(" & _intForMax & "):" & _intForCount
         My.Application.Log.WriteEntry(_log, TraceEventType.Transfer)
@@ -535,12 +538,15 @@ Public Class UsbIoAutoRun
             _quit = True
             Return _rowNow
         End If
-        ' Same rule as in RefreshFor: with a jump pending, the child is not replaced.
+        ' Same rule as in RefreshFor: with a jump pending, the child is not replaced, and this IF
+        ' quits once the child has, so the root performs the jump.
         If AppConfig.Instance.GoToNo = -1 AndAlso _child.isQuit Then    '初回のGoToで処理が戻ってきた場合は強制的に終了
 
             _rowNow = _rowNow + 1       '次の行へ
             _child = Nothing            '子供シフト実行中のクラスを削除
             _child = New UsbIoAutoRun(Me, _proList, _rowNow)
+        ElseIf _child.isQuit Then       'GoTo発生　Rootで飛び先へ移動させる為、終了
+            _quit = True
         End If
 
         _log = "RefreshIf:Start(" & _row & "):" & GetViewTypeString(_viewType) & ":GoToNo:" & AppConfig.Instance.GoToNo
