@@ -89,9 +89,11 @@ Partial Public Class PmotEasy
                                           My.Resources.MesBoxTitle_PMP, MessageBoxButtons.YesNoCancel, _
                                           MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                 ' MsgBoxResult and DialogResult share numeric values, so comparing the MessageBox
-                ' result works. Yes saves first, No drops the changes, and Cancel aborts the open.
+                ' result works. Yes saves first, No drops the changes, and Cancel aborts the open,
+                ' as does a save that was cancelled or failed (the flag is still set).
                 If result = MsgBoxResult.Yes Then
                     SaveFileData(_SaveFileName)
+                    If _bolDirty Then Exit Sub
                 Else
                     If result = MsgBoxResult.Cancel Then Exit Sub
                 End If
@@ -375,9 +377,10 @@ Partial Public Class PmotEasy
     '   IFの検索
     Private Function isIFCheck() As Integer
 
-        ' Label table: up to 30 labels, each holding its row index in column 0 and its label
-        ' number in column 1. Slots start at -1, which never equals a label number (0-255).
-        Dim itemID(29, 1) As Integer
+        ' Label table: one slot per list row (at most 60), each holding its row index in column 0
+        ' and its label number in column 1. Slots start at -1, which never equals a label
+        ' number (0-255).
+        Dim itemID(59, 1) As Integer
         Dim itemCount As Integer
         itemCount = 0
         '   初期化
@@ -443,6 +446,7 @@ Partial Public Class PmotEasy
                 ' Only second-target values 0-10 are looked up in the label table; nibbles 11-15
                 ' skip the lookup.
                 If intID2 < 11 Then
+                    intFoundID = -1
                     For iCount2 = 0 To itemID.GetLength(0) - 1
                         If itemID(iCount2, 1) = intID2 Then
                             intFoundID = itemID(iCount2, 0)
@@ -669,6 +673,8 @@ Partial Public Class PmotEasy
                                          MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                 If result = MsgBoxResult.Yes Then
                     SaveFileData(_SaveFileName)
+                    ' A save that was cancelled or failed stops here, as Cancel does.
+                    If _bolDirty Then Exit Sub
                 Else
                     If result = MsgBoxResult.Cancel Then Exit Sub
 
@@ -954,6 +960,8 @@ Partial Public Class PmotEasy
             If result = MsgBoxResult.Yes Then
                 'Save
                 SaveFileData(_SaveFileName)
+                ' A save that was cancelled or failed keeps the form open, as Cancel does.
+                If _bolDirty Then e.Cancel = True
 
             Else
                 ' Cancel keeps the form open. No closes it without saving.

@@ -101,7 +101,7 @@ Partial Class PmotEasy
     Private _log As String
     Private _ForCount As Integer
     Private _NextCount As Integer
-    Private _ForData(29, 3) As Integer
+    Private _ForData(59, 3) As Integer
     Private _oldListRow As Integer
 
     Public Sub New()

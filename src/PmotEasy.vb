@@ -303,12 +303,14 @@ Partial Public Class PmotEasy
                     ' value 6, and Option Strict Off allows the comparison.
                     Case vbYes
                         Call SaveFileData(_SaveFileName)
+                        ' A save that was cancelled or failed keeps the editor open, as Cancel does.
+                        If _bolDirty Then Exit Sub
                     ' Cancel keeps the editor open and leaves the dirty flag set.
                     Case vbCancel
                         Exit Sub
                 End Select
-                ' This is reached after Yes or No. When the answer is No, unsaved changes are
-                ' dropped.
+                ' This is reached after a saved Yes or after No. When the answer is No, unsaved
+                ' changes are dropped.
                 _bolDirty = False
             End If
 

@@ -70,7 +70,7 @@ Partial Public Class PmotEasy
 
             '1-9
             IF_ConditionData = "F"
-            ' Without a token at index 4 the IF value stays "F".
+            ' Without a digit at index 4 the IF value stays "F".
             If _inputDataPoint >= 4 Then
                 ' Asc looks only at the first character of the token, so any token that begins
                 ' with a digit passes this test.
@@ -78,12 +78,12 @@ Partial Public Class PmotEasy
                     IF_ConditionData = _inputData(4)
                 End If
                 'Decade.
-                If _inputDataPoint >= 5 Then
+                If _inputDataPoint >= 5 And IF_ConditionData <> "F" Then
                     If Asc(_inputData(5)) >= Asc("0") And Asc(_inputData(5)) <= Asc("9") Then
                         IF_ConditionData &= _inputData(5)
                     End If
                 End If
-                If IF_ConditionData <> "" Then
+                If IF_ConditionData <> "F" Then
                     ' The one- or two-digit decimal value is stored as hex. For example, "1" and
                     ' "2" give 12, which becomes "C", and 25 becomes "19". Values up to 15 give
                     ' one hex digit and 16 to 99 give two.
@@ -488,12 +488,11 @@ Partial Public Class PmotEasy
 
             ' Append is False, so an existing file is overwritten. Encoding.Default writes in the
             ' system's ANSI code page.
-            Dim sw As New System.IO.StreamWriter(FileName, False, System.Text.Encoding.Default)
-
-            For i As Integer = 0 To strPrintDataN.Length - 1
-                sw.WriteLine(strPrintDataN(i))
-            Next
-            sw.Close()
+            Using sw As New System.IO.StreamWriter(FileName, False, System.Text.Encoding.Default)
+                For i As Integer = 0 To strPrintDataN.Length - 1
+                    sw.WriteLine(strPrintDataN(i))
+                Next
+            End Using
 
             MessageBox.Show(TextUtil.GetMesJP_US(My.Resources.Mes_RAKD_003, My.Resources.Mes_RAKD_003US), My.Resources.MesBoxTitle_PMP)
 
@@ -589,9 +588,10 @@ Partial Public Class PmotEasy
                 ' changes.
                 Select Case DialogReturn
                     Case 6
-                        ' The list is cleared after this whatever the save did, including when the
-                        ' save dialog is cancelled.
+                        ' A save that was cancelled or failed leaves the flag set and keeps the
+                        ' list, as Cancel does.
                         SaveFileData(_SaveFileName)
+                        If _bolDirty Then Exit Sub
 
                     Case 2
                         Exit Sub

@@ -1002,14 +1002,13 @@ Public Class PmotProgramItem
             data_Num = _data.Substring(2, 2)
             data_Num = " " & Convert.ToInt32(data_Num, 16)
 
-            data_then_Num = _data.Substring(2, 1)
-            If data_then_Num <> "F" Then
-                data_then_Num = " THEN " & Convert.ToInt32(data_then_Num, 16)
+            ' An IF label nibble of F means no label and gives no text.
+            If _data.Substring(2, 1) <> "F" Then
+                data_then_Num = " THEN " & Convert.ToInt32(_data.Substring(2, 1), 16)
             End If
 
-            data_else_Num = _data.Substring(3, 1)
-            If data_else_Num <> "F" Then
-                data_else_Num = " ELSE " & Convert.ToInt32(data_else_Num, 16)
+            If _data.Substring(3, 1) <> "F" Then
+                data_else_Num = " ELSE " & Convert.ToInt32(_data.Substring(3, 1), 16)
             End If
         End If
 
@@ -1049,7 +1048,7 @@ Public Class PmotProgramItem
             Case "10"
                 retStr = "LABEL" & data_Num
             Case "71"
-                retStr = "NEXT" & data_Num
+                retStr = "NEXT"
             Case "AA"
                 retStr = "END"
             Case "00"
@@ -1065,7 +1064,7 @@ Public Class PmotProgramItem
             Case "64"
                 retStr = "BUZZ4" & data_Num
             Case "E4"
-                retStr = "IF IRL ON" & data_Num
+                retStr = "IF IRL ON" & data_then_Num & data_else_Num
         End Select
 
         Return retStr

@@ -149,6 +149,42 @@ Public Class PmotEasyTests
         IO.File.Delete(file)
     End Sub
 
+    <Fact>
+    Public Sub AFailedSaveKeepsTheProgramInTheEditor()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "pmot-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim easy As PmotEasy = TypeProgram()
+        FormDriver.Answering(Sub() Keys(easy, "cmdSaveAs"), dialog:=easy.SaveFileDialog1, fileName:=IO.Path.Combine(folder, "walk.txt"))
+        ' The saved file's folder is gone, so the next save fails.
+        IO.Directory.Delete(folder, True)
+        Keys(easy, "cmdEnd", "cmdEnter")
+        Dim sim As PmotSimulation = AppConfig.Instance.FrmPmotSimulation
+        For Each button As String In New String() {"cmdNew", "cmdSimulation", "cmdClose"}
+            Dim name As String = button
+            ' The save question and the failed save's error.
+            Assert.Equal(2, FormDriver.Answering(Sub() Keys(easy, name), DialogResult.Yes).Count)
+            Assert.False(easy.IsDisposed, name)
+            Assert.Equal(9, easy.lstList.Items.Count)
+        Next
+        Assert.Same(sim, AppConfig.Instance.FrmPmotSimulation)
+        FormDriver.Answering(Sub() easy.Close(), DialogResult.Yes)
+        Assert.False(easy.IsDisposed)
+        FormDriver.Answering(Sub() easy.Close(), DialogResult.No)
+        Assert.True(easy.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub AnIfToAMissingElseLabelIsNotSent()
+        Dim easy As PmotEasy = TypeProgram()
+        Keys(easy, "cmdIf", "cmdKey7", "cmdKey8", "cmdThen", "cmdKey1", "cmdElse", "cmdKey2", "cmdEnter")
+        Dim line As PmotProgramItem = CType(easy.lstList.Items(8), PmotProgramItem)
+        Assert.Equal("IF IRL ON THEN 1 ELSE 2=E412", line.ProgramData & "=" & line.SendData)
+        Assert.Equal(line.ProgramData, line.getProgramStr())
+        Dim messages As List(Of String) = FormDriver.Answering(Sub() Keys(easy, "cmdSend"), DialogResult.Cancel)
+        Assert.Equal(New String() {My.Resources.Mes_PMP_IF_LabelErrUS}, messages.ToArray())
+        FormDriver.Answering(Sub() easy.Close(), DialogResult.No)
+    End Sub
+
     ''' <summary>The values the stand-in logged for port 0 of the board.</summary>
     Private Shared Function Writes(ByVal boards As UsbBoards, ByVal board As Integer) As String
         Dim values As New List(Of String)
