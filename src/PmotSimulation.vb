@@ -197,6 +197,8 @@ Public Class PmotSimulation
                 If intRet = DialogResult.Yes Then
                     'OK(上書き保存)
                     SaveWallData("")
+                    ' A save that failed or was cancelled leaves Dirty set and keeps the form open.
+                    If PmotSimulationArea1.Dirty Then Exit Sub
                 ElseIf intRet = DialogResult.Cancel Then
                     Exit Sub
                 End If
@@ -1064,7 +1066,7 @@ Public Class PmotSimulation
                 SaveFileDialog1.InitialDirectory = My.Settings.EndSelectPas
                 SaveFileDialog1.Filter = TextUtil.GetMesJP_US(My.Resources.FileTypePMWall_Save, My.Resources.FileTypePMWall_Save_US)
                 SaveFileDialog1.FilterIndex = 1
-                If txtWallTitle.Text <> "" Then SaveFileDialog1.FileName = TextUtil.GetMesJP_US(My.Resources.Mes_PMSWall_FileTitle, My.Resources.Mes_PMSWall_FileTitleUS) + My.Resources.FileTypePMWall_SaveID
+                If txtWallTitle.Text <> "" Then SaveFileDialog1.FileName = txtWallTitle.Text + My.Resources.FileTypePMWall_SaveID
 
                 If SaveFileDialog1.ShowDialog = DialogResult.OK Then
                     My.Settings.EndSelectPas = Path.GetDirectoryName(SaveFileDialog1.FileName)
@@ -1077,7 +1079,7 @@ Public Class PmotSimulation
                 End If
             End If
 
-            Dim strFileName As String = TextUtil.GetMesJP_US(My.Resources.Mes_PMSWall_FileTitle, My.Resources.Mes_PMP_FileTitleUS)
+            Dim strFileName As String = TextUtil.GetMesJP_US(My.Resources.Mes_PMSWall_FileTitle, My.Resources.Mes_PMSWall_FileTitleUS)
             ' A title still at the placeholder is replaced by the file name.
             If txtWallTitle.Text = strFileName Then
                 Dim strFileName2 As String = Path.GetFileNameWithoutExtension(FileName)
@@ -1237,6 +1239,8 @@ Public Class PmotSimulation
             If intRet = DialogResult.Yes Then
                 'OK(上書き保存)
                 SaveWallData("")
+                ' A save that failed or was cancelled leaves Dirty set and keeps the form open.
+                If PmotSimulationArea1.Dirty Then e.Cancel = True
             ElseIf intRet = DialogResult.Cancel Then
                 ' Cancel keeps the form open, and No closes it and discards the changes.
                 e.Cancel = True

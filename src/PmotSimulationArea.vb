@@ -377,6 +377,8 @@ Partial Public Class PmotSimulationArea
             Me.Refresh()
             Exit Sub
         End If
+        ' Only field cells are edited; the ring around them stays a fall.
+        If gx < 1 Or gy < 1 Or gx > _GridSu.X Or gy > _GridSu.Y Then Exit Sub
 
         '床の設定モードの時のとき
         If _Floor Then
@@ -464,6 +466,7 @@ Partial Public Class PmotSimulationArea
                 pos = _intGridSize * (l + 1)
                 g.DrawLine(p, pos, _AreaRect.Top, pos, _AreaRect.Bottom - 1)
             Next
+            p.Dispose()
 
             My.Application.Log.WriteEntry("DrawPaintBack", TraceEventType.Stop)
         Catch ex As Exception
@@ -512,6 +515,7 @@ Partial Public Class PmotSimulationArea
         '向きの変更が発生した時の処理
         If _HoukouOld <> _Houkou Then
             'ロボットの画像を設定
+            If _img IsNot Nothing Then _img.Dispose()
             _img = MovePmotRotateImg(Math.Round(Me._Houkou, 0), Color.Transparent)
             _HoukouOld = _Houkou
         End If
@@ -519,7 +523,9 @@ Partial Public Class PmotSimulationArea
         ' This scale makes the unrotated image one and a half cells wide. The rotated bitmap is
         ' larger than the original but uses the same scale, so the robot keeps its size at every
         ' heading. Example: GridSize 40 and a base image 80 wide give d2 0.75.
-        Dim d2 = _intGridSize / 2 * 3 / My.Resources.PMS_Img0P.Width
+        Dim img0 As Image = My.Resources.PMS_Img0P
+        Dim d2 = _intGridSize / 2 * 3 / img0.Width
+        img0.Dispose()
         Dim rec As New Rectangle(_CenterPoint.X * d - (_img.Width / 2 * d2) + _intGridSize, _
                                 _CenterPoint.Y * d - (_img.Height / 2 * d2) + _intGridSize, _
                                  _img.Width * d2, _
@@ -582,6 +588,9 @@ Partial Public Class PmotSimulationArea
 
             'ロボットの車輪情報のガイドの表示
             g.DrawLine(pW, _PmotWheel(0), _PmotWheel(1))
+            p.Dispose()
+            pF.Dispose()
+            pW.Dispose()
         End If
     End Sub
 
@@ -688,7 +697,7 @@ Partial Public Class PmotSimulationArea
             r = 1 / Math.Sin(ToRadian(45)) * (_PmotSize.Width / 2)
             le = 1 / Math.Sin(ToRadian(45)) * (_UnderSensor.Height / 2) * _UnderSensor_d
             l = _PmotSize.Width / 2
-            k = _UnderSensor.Height / _Wheel_d
+            k = _UnderSensor.Width / _Wheel_d
             deg = Degree + 45
             deg2 = Degree
             For i = 0 To _PmotSensor.Length - 1
@@ -912,11 +921,11 @@ Partial Public Class PmotSimulationArea
     '-------------------------------------------------------------------------------
     Private Shared Function ToDegree(ByVal Degrees As Double) As Double
         If Degrees < 0 Then
-            Return 360 - ((-Degrees) Mod 360)
+            Return (360 - ((-Degrees) Mod 360)) Mod 360
         End If
 
-        If (Degrees > 360) Then
-            Return Degrees - 360
+        If (Degrees >= 360) Then
+            Return Degrees Mod 360
         End If
 
         Return Degrees
@@ -1220,7 +1229,10 @@ Partial Public Class PmotSimulationArea
         Dim myMatrix As Drawing2D.Matrix    '座標変換行列
         Dim w, h As Integer                 '移動後の新創画像の幅
         Dim we As Single                   '移動後の午前の幅
-        Dim img1 As Image = My.Resources.PMS_Img0P.Clone
+        ' Each read of the resource makes a new bitmap, so it is released once cloned.
+        Dim img0 As Image = My.Resources.PMS_Img0P
+        Dim img1 As Image = img0.Clone
+        img0.Dispose()
 
         ' Whole quarter turns are done with RotateFlip on the clone, which loses no pixels. The
         ' matrix then only has to turn the image by the remainder, 0 to 89 degrees.
@@ -1246,7 +1258,9 @@ Partial Public Class PmotSimulationArea
         g = Graphics.FromImage(bmpD)
         myMatrix = New Drawing2D.Matrix()
 
-        g.FillRectangle(New SolidBrush(BackColor), bmpD.GetBounds(GraphicsUnit.Pixel))
+        Using br As New SolidBrush(BackColor)
+            g.FillRectangle(br, bmpD.GetBounds(GraphicsUnit.Pixel))
+        End Using
 
         ' The Rotate is applied to the points before this shift. Turning about the top-left corner
         ' moves the left edge to x = −H·sin, so shifting right by we keeps the whole image inside
@@ -1256,6 +1270,9 @@ Partial Public Class PmotSimulationArea
 
         g.Transform = myMatrix
         g.DrawImage(img1, New Point(0, 0))
+        g.Dispose()
+        myMatrix.Dispose()
+        img1.Dispose()
 
         Return bmpD
     End Function
@@ -1276,6 +1293,7 @@ Partial Public Class PmotSimulationArea
             If _HoukouOld = _Houkou Then Exit Sub
 
             'ロボットの画像を設定
+            If _img IsNot Nothing Then _img.Dispose()
             _img = MovePmotRotateImg(Math.Round(_Houkou, 0), Color.Transparent)
 
             d = _intGridSize / 15

@@ -92,6 +92,49 @@ Public Class PmotSimulationTests
         sim.Close()
     End Sub
 
+    <Fact>
+    Public Sub DragsOverTheRingLeaveItAFall()
+        Dim sim As PmotSimulation = FormDriver.ShowInEnglish(Of PmotSimulation)()
+        Dim area As PmotSimulationArea = sim.PmotSimulationArea1
+        FormDriver.Press(sim.cmdWall)
+        Drag(area, MouseButtons.Left, New Point(29, 18), New Point(30, 18), New Point(30, 19))
+        FormDriver.Press(sim.cmdFloor)
+        Drag(area, MouseButtons.Right, New Point(0, 3), New Point(0, 4))
+        Drag(area, MouseButtons.Left, New Point(1, 1), New Point(0, 0))
+        Assert.Equal("2", Cell(area, 29, 18))
+        Assert.Equal("3", Cell(area, 1, 1))
+        Assert.Equal("1", Cell(area, 30, 18))
+        Assert.Equal("1", Cell(area, 30, 19))
+        Assert.Equal("1", Cell(area, 0, 3))
+        Assert.Equal("1", Cell(area, 0, 4))
+        Assert.Equal("1", Cell(area, 0, 0))
+        area.Dirty = False
+        sim.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AFailedWallSaveKeepsTheScreenOpen()
+        Dim sim As PmotSimulation = FormDriver.ShowInEnglish(Of PmotSimulation)()
+        Dim area As PmotSimulationArea = sim.PmotSimulationArea1
+        FormDriver.Press(sim.cmdWall)
+        FormDriver.ClickAt(area, 5 * 15 + 7, 5 * 15 + 7)
+        ' Yes to saving, then a name the wall save does not take: the save fails.
+        Dim badName As String = Path.Combine(Path.GetTempPath(), "pmotwall_" & Guid.NewGuid().ToString("N") & ".png")
+        Dim messages As List(Of String) = FormDriver.Answering(Sub() FormDriver.Press(sim.cmdClose), DialogResult.Yes, sim.SaveFileDialog1, badName)
+        Assert.Equal(2, messages.Count)
+        Assert.False(sim.IsDisposed)
+        Assert.True(area.Dirty)
+        FormDriver.Answering(Sub() sim.Close(), DialogResult.Yes, sim.SaveFileDialog1, badName)
+        Assert.False(sim.IsDisposed)
+        Assert.True(area.Dirty)
+
+        Dim file As String = Path.Combine(Path.GetTempPath(), "pmotwall_" & Guid.NewGuid().ToString("N") & ".txt")
+        FormDriver.Answering(Sub() FormDriver.Press(sim.cmdClose), DialogResult.Yes, sim.SaveFileDialog1, file)
+        Assert.Equal("2", Split(IO.File.ReadAllLines(file)(11), ",")(5))
+        Assert.True(sim.IsDisposed)
+        AppConfig.Instance.FrmPmotSelect.Close()
+    End Sub
+
     ''' <summary>
     ''' Starts the program and lets the screen's own timer run it, faster, until it stops; returns the
     ''' texts of the message boxes it showed.
