@@ -122,11 +122,12 @@ Public Class CounterView
             If CounterCount <= 0 Then Return
 
 #Region "桁数 - 2= 小数 0移動が無限表示になる為　任意に設定"
-            ' Values below one get a leading "0." and two more glyphs. With one decimal digit, 500
-            ' becomes "0.500" and is then trimmed to "0.5".
+            ' Values below one get a leading "0." and are padded to three fractional digits, so
+            ' "0." and the kept digits are drawn. With one decimal digit, 500 becomes "0.500" and
+            ' is then trimmed to "0.5"; with two, 50 becomes "0.050" and then "0.05".
             If (CounterCount - _intKetaIka) <= 0 Then
-                CounterCount = CounterCount + 2
-                NumberStrings = "0." & NumberStrings
+                CounterCount = _intKetaIka + 2
+                NumberStrings = "0." & NumberStrings.PadLeft(3, "0"c)
             Else
                 If _intKetaIka > 0 Then
                     Dim strBun1 As String
@@ -149,6 +150,7 @@ Public Class CounterView
 
 #Region "サイズ計算(ImageFont使用)"
             Dim rectSize As New Font("", 12, FontStyle.Regular)
+            rectSize.Dispose()
             Dim lngWidthBase As Integer
             ' Half the string's width, used for centering. Four glyphs of 20 px give 40. The
             ' division can give a half, which is rounded to the nearest even number on assignment.
@@ -170,9 +172,9 @@ Public Class CounterView
                     Case CounterAlign.Left
                         ViewX = 0
                     Case CounterAlign.Right
-                        ViewX = _imgInfinity.Width
+                        ViewX = -_imgInfinity.Width
                     Case Else
-                        ViewX = _imgInfinity.Width
+                        ViewX = -_imgInfinity.Width
                 End Select
 
                 ' Like the digits, the image sits above ViewPint.

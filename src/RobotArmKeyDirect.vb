@@ -213,9 +213,9 @@ Public Class RobotArmKeyDirect
             If radLineEnd.Checked = True Then
                 intType = 2
             ElseIf radLineAfter.Checked = True Then
-                ' Inserting is refused once _intMax reaches 999, which keeps the row count inside
-                ' the 1000-line limit of _strData.
-                If _intMax >= 999 Then
+                ' Inserting is refused once the list's last index reaches 999, which keeps the row
+                ' count inside the list's 1000-row limit.
+                If picPList.ListMax >= 999 Then
                     MessageBox.Show(TextUtil.GetMesJP_US(My.Resources.Mes_RAKD_001, My.Resources.Mes_RAKD_001US), My.Resources.MesBoxTitle_RAKD)
                     Exit Sub
                 Else
@@ -418,7 +418,9 @@ Public Class RobotArmKeyDirect
             End Select
             ' CreateGraphics draws immediately instead of waiting for a Paint event, and the draw
             ' also sends the new joint command to the board.
-            DrawRobotArm(Me.CreateGraphics)
+            Using g As Graphics = Me.CreateGraphics
+                DrawRobotArm(g)
+            End Using
             ViewButton()
             My.Application.Log.WriteEntry("cmdMove_ClickEvent", TraceEventType.Stop)
         Catch ex As Exception
@@ -803,7 +805,9 @@ Public Class RobotArmKeyDirect
             ' Drawing also pushes the joint commands to the board through UsbDataSend, so the
             ' tick's direction changes are sent here. Removing or skipping this call would leave
             ' the hardware on the previous commands.
-            DrawRobotArm(Me.CreateGraphics)
+            Using g As Graphics = Me.CreateGraphics
+                DrawRobotArm(g)
+            End Using
             For I As Integer = 0 To _udtMove.Length - 1
                 _udtMove(I).SetMoveData(_intMoveType(I), _intMoveCount(I), _intMoveCountMax(I))
             Next
@@ -999,20 +1003,21 @@ Public Class RobotArmKeyDirect
             End If
             ' Encoding.Default is the system ANSI code page, which FileLoad and FileLoad2 also use
             ' to read the file back.
-            Dim objWrite As New System.IO.StreamWriter(If(FileName = "", SaveFileDialog1.FileName, FileName), False, System.Text.Encoding.Default)
-            '***************************
-            '　制御コマンドを書き込む
-            '***************************
-            For I As Integer = 0 To strProgramul.Length - 1
-                ' Each row is written as "MOVE " followed by its data. FileLoad keeps only lines
-                ' whose first space-separated field is MOVE.
-                objWrite.Write("MOVE ")
-                objWrite.WriteLine(strProgramul(I))
-            Next
-            '********************************************
-            'Close
-            '********************************************
-            objWrite.Close()
+            Using objWrite As New System.IO.StreamWriter(If(FileName = "", SaveFileDialog1.FileName, FileName), False, System.Text.Encoding.Default)
+                '***************************
+                '　制御コマンドを書き込む
+                '***************************
+                For I As Integer = 0 To strProgramul.Length - 1
+                    ' Each row is written as "MOVE " followed by its data. FileLoad keeps only lines
+                    ' whose first space-separated field is MOVE.
+                    objWrite.Write("MOVE ")
+                    objWrite.WriteLine(strProgramul(I))
+                Next
+                '********************************************
+                'Close
+                '********************************************
+                objWrite.Close()
+            End Using
             MessageBox.Show(TextUtil.GetMesJP_US(My.Resources.Mes_RAKD_003, My.Resources.Mes_RAKD_003US), My.Resources.MesBoxTitle_RAKD)
 
             ' The unsaved flag is cleared only after the writer has been closed and the message
@@ -1022,8 +1027,8 @@ Public Class RobotArmKeyDirect
             My.Application.Log.WriteEntry("SaveFileData", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":SaveFileData")
-            ' Errors here are logged and shown, not rethrown, so callers such as cmdClose_Click
-            ' carry on after a failed save.
+            ' Errors here are logged and shown, not rethrown; callers such as cmdClose_Click see
+            ' a failed save by the unsaved flag still being set.
             MessageBox.Show(ex.ToString)
         End Try
     End Sub
@@ -1191,6 +1196,8 @@ Public Class RobotArmKeyDirect
                 If screen = 6 Then
                     '保存
                     SaveFileData(_SaveFileName)
+                    ' A save that failed or was cancelled leaves the flag set: stay, as Cancel does.
+                    If _bolDirty Then Exit Sub
                 ElseIf screen = 2 Then
                     '中止
                     Exit Sub
@@ -1346,6 +1353,11 @@ Public Class RobotArmKeyDirect
                 If screen = 6 Then
                     '保存
                     SaveFileData(_SaveFileName)
+                    ' A save that failed or was cancelled leaves the flag set: stay, as Cancel does.
+                    If _bolDirty Then
+                        e.Cancel = True
+                        Exit Sub
+                    End If
                 ElseIf screen = 2 Then
                     '中止
                     e.Cancel = True

@@ -225,7 +225,8 @@ Public Class RobotArmKeyDirectProguramu
     End Sub
 
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
-        DrawImageButton(e.Graphics)
+        ' The Paint handler below draws, and only while UpdateFlag is True.
+        MyBase.OnPaint(e)
     End Sub
     ''' <summary>
     ''' Control.Paintイベントを発生、描画処理を行う
@@ -240,7 +241,6 @@ Public Class RobotArmKeyDirectProguramu
                 Exit Sub
             End If
             DrawImageButton(e.Graphics)
-            e.Graphics.Dispose()
             My.Application.Log.WriteEntry("RobotArmKeyDirectProguramu_Paint", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":RobotArmKeyDirectProguramu_Paint")

@@ -234,6 +234,7 @@ Partial Public Class RobotArmKeyDirectProguramuList
                 End If
 
             Next
+            fnt.Dispose()
 
             My.Application.Log.WriteEntry("DrawPicList", TraceEventType.Stop)
         Catch ex As Exception
@@ -438,6 +439,7 @@ Partial Public Class RobotArmKeyDirectProguramuList
                 _intInsert = _intInsert
             End If
 
+            Call ReSizeListMax()
             Me.Refresh()
 
             My.Application.Log.WriteEntry("DelItem", TraceEventType.Stop)
@@ -528,14 +530,14 @@ Partial Public Class RobotArmKeyDirectProguramuList
                 dat = Split(data(i), " ")
 
                 ' A line is used only if its first space-separated word is exactly "MOVE" and both
-                ' value lists have exactly five entries. Other lines are skipped. A non-numeric
-                ' value makes CInt throw.
+                ' value lists have exactly five numeric entries. Other lines are skipped, so the
+                ' saved rows are still put back after them.
                 Select Case dat(0)
                     Case "MOVE"
                         If dat.Length >= 3 Then
                             vals1 = Split(dat(1), ",")
                             vals2 = Split(dat(2), ",")
-                            If vals1.Length = 5 And vals2.Length = 5 Then
+                            If vals1.Length = 5 And vals2.Length = 5 AndAlso Array.TrueForAll(vals1, AddressOf IsNumeric) AndAlso Array.TrueForAll(vals2, AddressOf IsNumeric) Then
                                 For j = 0 To 4
                                     intMoveType(_intMax, j) = CInt(vals1(j))
                                     intMoveCount(_intMax, j) = CInt(vals2(j))
@@ -562,6 +564,7 @@ Partial Public Class RobotArmKeyDirectProguramuList
             End If
 
 
+            Call ReSizeListMax()
             Me.Refresh()
 
             My.Application.Log.WriteEntry("AddItemFile", TraceEventType.Stop)

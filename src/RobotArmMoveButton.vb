@@ -309,8 +309,8 @@ Public Class RobotArmMoveButton
             If blnHolding Then
                 Exit Sub
             End If
-            ' Consumes the flag left by a press that stopped the move, so its release raises no
-            ' second stop event.
+            ' Consumes the flag left by a press or a drag-off that stopped the move, so its
+            ' release raises no second stop event.
             If blnMouseDownStop Then
                 blnMouseDownStop = False
                 Exit Sub
@@ -772,9 +772,11 @@ Public Class RobotArmMoveButton
             'ボタンが押している時に、外にマウスがでた場合
             If Not (_ButtonRect.Contains(e.X, e.Y)) Then
                 ' Cleared first so MoveUp does not ignore the release. Dragging off the button
-                ' stops even a Shift-held move.
+                ' stops even a Shift-held move. The button's own release later is swallowed, so
+                ' it raises no second stop.
                 blnHolding = False
                 MoveUp(1)
+                blnMouseDownStop = True
             End If
         End If
     End Sub

@@ -195,6 +195,72 @@ Public Class RobotArmKeyDirectTests
     End Sub
 
     <Fact>
+    Public Sub AFailedSaveOnCloseKeepsTheScreenAndItsRows()
+        Dim form As RobotArmKeyDirect = Open()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
+        Try
+            FormDriver.Answering(Sub() Record(form, form.cmdGripper, MouseButtons.Left), DialogResult.Cancel)
+            ' Yes to saving, a place where no file can be made, and the error box: the screen stays.
+            FormDriver.Answering(Sub() FormDriver.Press(form.cmdClose), DialogResult.Yes, form.SaveFileDialog1, "/proc/arm.txt")
+            Assert.False(form.IsDisposed)
+            FormDriver.Answering(Sub() form.Close(), DialogResult.Yes, form.SaveFileDialog1, "/proc/arm.txt")
+            Assert.False(form.IsDisposed)
+            Assert.Equal("1,0,0,0,0 200,0,0,0,0", Rows(form))
+
+            ' A save that works still closes.
+            FormDriver.Answering(Sub() FormDriver.Press(form.cmdClose), DialogResult.Yes, form.SaveFileDialog1, file)
+            Assert.True(form.IsDisposed)
+            Assert.Equal(New String() {"MOVE 1,0,0,0,0 200,0,0,0,0"}, IO.File.ReadAllLines(file))
+            AppConfig.Instance.FrmModeSelect.Close()
+        Finally
+            IO.File.Delete(file)
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RowsLoadedFromAFileGetRoomInTheList()
+        Dim form As RobotArmKeyDirect = Open()
+        Try
+            ' Six rows are more than a page of the list: it grows to two pages, as Enter does.
+            Dim lines(5) As String
+            For i As Integer = 0 To 5
+                lines(i) = "MOVE 1,0,0,0,0 200,0,0,0,0"
+            Next
+            form.picPList.AddItemFile(2, lines)
+            Assert.Equal(5, form.picPList.ListMax)
+            Assert.Equal(500, form.picPList.Height)
+        Finally
+            Done(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheCounterPreviewKeepsLeadingFractionalZeros()
+        Dim test As New Form1()
+        test.Show()
+        Try
+            ' 50 thousandths with two decimals is "0.05": four 8-px glyphs of the flat 104-px strip,
+            ' drawn right-aligned to the left of the preview's point (60, 350).
+            test.cmbCountIka.Value = 2
+            test.txtCount.Text = "50"
+            test.cmdCount.PerformClick()
+            Using shot As New Bitmap(60, 1)
+                Using g As Graphics = Graphics.FromImage(shot)
+                    g.CopyFromScreen(test.PointToScreen(New Point(0, 345)), Point.Empty, shot.Size)
+                End Using
+                Dim glyphs As Integer = 0
+                For x As Integer = 0 To shot.Width - 1
+                    If shot.GetPixel(x, 0).ToArgb() = Color.FromArgb(40, 40, 40).ToArgb() Then glyphs += 1
+                Next
+                Assert.Equal(4 * 8, glyphs)
+            End Using
+        Finally
+            test.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TheShownBoardIsTheDrivenOneAndPortResetProbesAgain()
         My.Settings.RAKD_Reset_Button = True
         Dim form As RobotArmKeyDirect = Open(2)
