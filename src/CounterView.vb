@@ -122,9 +122,9 @@ Public Class CounterView
             If CounterCount <= 0 Then Return
 
 #Region "桁数 - 2= 小数 0移動が無限表示になる為　任意に設定"
-            ' Values below one get a leading "0." and are padded to three fractional digits, so
-            ' "0." and the kept digits are drawn. With one decimal digit, 500 becomes "0.500" and
-            ' is then trimmed to "0.5"; with two, 50 becomes "0.050" and then "0.05".
+            ' Values below one are padded to three fractional digits behind a leading "0.". With
+            ' one decimal digit, 500 becomes "0.500" and is then trimmed to "0.5"; with two, 50
+            ' becomes "0.050" and then "0.05".
             If (CounterCount - _intKetaIka) <= 0 Then
                 CounterCount = _intKetaIka + 2
                 NumberStrings = "0." & NumberStrings.PadLeft(3, "0"c)
