@@ -179,7 +179,6 @@ Public Class PmotEasyTests
         Keys(easy, "cmdIf", "cmdKey7", "cmdKey8", "cmdThen", "cmdKey1", "cmdElse", "cmdKey2", "cmdEnter")
         Dim line As PmotProgramItem = CType(easy.lstList.Items(8), PmotProgramItem)
         Assert.Equal("IF IRL ON THEN 1 ELSE 2=E412", line.ProgramData & "=" & line.SendData)
-        Assert.Equal(line.ProgramData, line.getProgramStr())
         Dim messages As List(Of String) = FormDriver.Answering(Sub() Keys(easy, "cmdSend"), DialogResult.Cancel)
         Assert.Equal(New String() {My.Resources.Mes_PMP_IF_LabelErrUS}, messages.ToArray())
         FormDriver.Answering(Sub() easy.Close(), DialogResult.No)

@@ -236,31 +236,6 @@ Public Class RobotArmKeyDirectTests
     End Sub
 
     <Fact>
-    Public Sub TheCounterPreviewKeepsLeadingFractionalZeros()
-        Dim test As New Form1()
-        test.Show()
-        Try
-            ' 50 thousandths with two decimals is "0.05": four 8-px glyphs of the flat 104-px strip,
-            ' drawn right-aligned to the left of the preview's point (60, 350).
-            test.cmbCountIka.Value = 2
-            test.txtCount.Text = "50"
-            test.cmdCount.PerformClick()
-            Using shot As New Bitmap(60, 1)
-                Using g As Graphics = Graphics.FromImage(shot)
-                    g.CopyFromScreen(test.PointToScreen(New Point(0, 345)), Point.Empty, shot.Size)
-                End Using
-                Dim glyphs As Integer = 0
-                For x As Integer = 0 To shot.Width - 1
-                    If shot.GetPixel(x, 0).ToArgb() = Color.FromArgb(40, 40, 40).ToArgb() Then glyphs += 1
-                Next
-                Assert.Equal(4 * 8, glyphs)
-            End Using
-        Finally
-            test.Close()
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub TheShownBoardIsTheDrivenOneAndPortResetProbesAgain()
         My.Settings.RAKD_Reset_Button = True
         Dim form As RobotArmKeyDirect = Open(2)

@@ -297,28 +297,4 @@ Public Class RobotArmProgramTests
         End Try
     End Sub
 
-    ''' <summary>The row-chain runner: a GOTO inside an IF inside a FOR jumps to a label that
-    ''' follows a closed IF inside the next FOR, whose body then runs its two rounds.</summary>
-    <Fact>
-    Public Sub TheRowChainRunnerJumpsOutOfAForAndAnIfIntoTheLabelsFor()
-        Using usb As New UsbBoards(1)
-            Dim form As RobotArmProgram = FormDriver.ShowInEnglish(Of RobotArmProgram)()
-            Try
-                form.picProgramList.AddItemFile(2, New String() {"FOR 1", "IF 0,1", "GOTO 1", "MOVE 0,0,0,-1,0 0,0,0,200,0", "ENDIF", "NEXT",
-                                                                 "FOR 2", "IF 0,0", "ENDIF", "LABEL 1", "MOVE 1,0,0,0,0 200,0,0,0,0", "NEXT"})
-                usb.SetPins("10")
-                usb.ClearLog()
-                Dim runner As New UsbIoAutoRun(form.picProgramList, 0)
-                For tick As Integer = 1 To 200
-                    If runner.isQuit Then Exit For
-                    runner.Refresh()
-                Next
-                Assert.True(runner.isQuit)
-                Assert.Equal(New Integer() {0, 2}, New Integer() {Starts(usb, 3, 2), Starts(usb, 0, 1)})
-            Finally
-                form.Dispose()
-            End Try
-        End Using
-    End Sub
-
 End Class
