@@ -73,9 +73,9 @@ Partial Class PmotEasy
     Private Const _USB_SEND_ALL_HI As Integer = 255
 
     Private _cmd10key(9) As PictureBoxButton
-    Private _cmdFile(5) As PictureBoxButton
-    Private _cmdEdit(3) As PictureBoxButton
-    Private _cmdProg(17) As PictureBoxButton
+    Private _cmdFile(_CmdFileType.PMP_Send) As PictureBoxButton
+    Private _cmdEdit(_CmdEditType.PMP_Delete) As PictureBoxButton
+    Private _cmdProg(_CmdProgType.PMP_Enter) As PictureBoxButton
     Private _keyMode1 As _CmdProgType
     Private _keyLebel As Integer
     Private _inputData(10) As String

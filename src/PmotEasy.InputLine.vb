@@ -30,24 +30,24 @@ Partial Public Class PmotEasy
     ''' usable.
     ''' </summary>
     Private Sub ViewButton10Key0Only()
-        _cmdProg(0).Enabled = False
-        _cmdProg(1).Enabled = False
-        _cmdProg(9).Enabled = False
-        _cmdProg(14).Enabled = False
-        _cmdProg(2).Enabled = False
-        _cmdProg(3).Enabled = False
-        _cmdProg(4).Enabled = False
-        _cmdProg(5).Enabled = False
-        _cmdProg(15).Enabled = False
-        _cmdProg(16).Enabled = False
-        _cmdProg(10).Enabled = False
-        _cmdProg(7).Enabled = False
-        _cmdProg(11).Enabled = False
-        _cmdProg(12).Enabled = False
-        _cmdProg(13).Enabled = False
-        _cmdProg(17).Enabled = True
-        _cmdProg(6).Enabled = False
-        _cmdProg(8).Enabled = False
+        _cmdProg(_CmdProgType.PMP_FD).Enabled = False
+        _cmdProg(_CmdProgType.PMP_BK).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Stop).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Buzz).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Low).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Hi).Enabled = False
+        _cmdProg(_CmdProgType.PMP_For).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Next).Enabled = False
+        _cmdProg(_CmdProgType.PMP_If).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Then).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Else).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Enter).Enabled = True
+        _cmdProg(_CmdProgType.PMP_Label).Enabled = False
+        _cmdProg(_CmdProgType.PMP_End).Enabled = False
 
         _cmd10key(0).Enabled = True
         _cmd10key(1).Enabled = False
@@ -65,24 +65,24 @@ Partial Public Class PmotEasy
     ''' Only keypad keys 1 to 4 are usable and every program key is off.
     ''' </summary>
     Private Sub ViewButton10Key1to4()
-        _cmdProg(0).Enabled = False
-        _cmdProg(1).Enabled = False
-        _cmdProg(9).Enabled = False
-        _cmdProg(14).Enabled = False
-        _cmdProg(2).Enabled = False
-        _cmdProg(3).Enabled = False
-        _cmdProg(4).Enabled = False
-        _cmdProg(5).Enabled = False
-        _cmdProg(15).Enabled = False
-        _cmdProg(16).Enabled = False
-        _cmdProg(10).Enabled = False
-        _cmdProg(7).Enabled = False
-        _cmdProg(11).Enabled = False
-        _cmdProg(12).Enabled = False
-        _cmdProg(13).Enabled = False
-        _cmdProg(17).Enabled = False
-        _cmdProg(6).Enabled = False
-        _cmdProg(8).Enabled = False
+        _cmdProg(_CmdProgType.PMP_FD).Enabled = False
+        _cmdProg(_CmdProgType.PMP_BK).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Stop).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Buzz).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Low).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Hi).Enabled = False
+        _cmdProg(_CmdProgType.PMP_For).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Next).Enabled = False
+        _cmdProg(_CmdProgType.PMP_If).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Then).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Else).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Enter).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Label).Enabled = False
+        _cmdProg(_CmdProgType.PMP_End).Enabled = False
 
         _cmd10key(0).Enabled = False
         _cmd10key(1).Enabled = True
@@ -97,24 +97,24 @@ Partial Public Class PmotEasy
     End Sub
 
     Private Sub ViewButtonIf()
-        _cmdProg(0).Enabled = False
-        _cmdProg(1).Enabled = False
-        _cmdProg(9).Enabled = False
-        _cmdProg(14).Enabled = False
-        _cmdProg(2).Enabled = False
-        _cmdProg(3).Enabled = False
-        _cmdProg(4).Enabled = False
-        _cmdProg(5).Enabled = False
-        _cmdProg(15).Enabled = False
-        _cmdProg(16).Enabled = False
-        _cmdProg(10).Enabled = False
-        _cmdProg(7).Enabled = False
-        _cmdProg(11).Enabled = False
-        _cmdProg(12).Enabled = False
-        _cmdProg(13).Enabled = False
-        _cmdProg(17).Enabled = False
-        _cmdProg(6).Enabled = False
-        _cmdProg(8).Enabled = False
+        _cmdProg(_CmdProgType.PMP_FD).Enabled = False
+        _cmdProg(_CmdProgType.PMP_BK).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Stop).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Buzz).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Low).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Hi).Enabled = False
+        _cmdProg(_CmdProgType.PMP_For).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Next).Enabled = False
+        _cmdProg(_CmdProgType.PMP_If).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Then).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Else).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Enter).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Label).Enabled = False
+        _cmdProg(_CmdProgType.PMP_End).Enabled = False
 
         ' Sensor faces are loaded only when the keypad still shows numbers, so the images are not
         ' reloaded on every call.
@@ -136,24 +136,24 @@ Partial Public Class PmotEasy
     End Sub
 
     Private Sub ViewButtonIfOnOff()
-        _cmdProg(0).Enabled = False
-        _cmdProg(1).Enabled = False
-        _cmdProg(9).Enabled = False
-        _cmdProg(14).Enabled = False
-        _cmdProg(2).Enabled = False
-        _cmdProg(3).Enabled = False
-        _cmdProg(4).Enabled = False
-        _cmdProg(5).Enabled = False
-        _cmdProg(15).Enabled = False
-        _cmdProg(16).Enabled = False
-        _cmdProg(10).Enabled = False
-        _cmdProg(7).Enabled = False
-        _cmdProg(11).Enabled = False
-        _cmdProg(12).Enabled = False
-        _cmdProg(13).Enabled = False
-        _cmdProg(17).Enabled = False
-        _cmdProg(6).Enabled = False
-        _cmdProg(8).Enabled = False
+        _cmdProg(_CmdProgType.PMP_FD).Enabled = False
+        _cmdProg(_CmdProgType.PMP_BK).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Stop).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Buzz).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Low).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Hi).Enabled = False
+        _cmdProg(_CmdProgType.PMP_For).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Next).Enabled = False
+        _cmdProg(_CmdProgType.PMP_If).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Then).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Else).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Enter).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Label).Enabled = False
+        _cmdProg(_CmdProgType.PMP_End).Enabled = False
 
         ' The face mode is not changed here, so keys 5 and 8 show whichever set the last
         ' Replacement call loaded.
@@ -170,24 +170,24 @@ Partial Public Class PmotEasy
     End Sub
 
     Private Sub ViewButtonIfThen()
-        _cmdProg(0).Enabled = False
-        _cmdProg(1).Enabled = False
-        _cmdProg(9).Enabled = False
-        _cmdProg(14).Enabled = False
-        _cmdProg(2).Enabled = False
-        _cmdProg(3).Enabled = False
-        _cmdProg(4).Enabled = False
-        _cmdProg(5).Enabled = False
-        _cmdProg(15).Enabled = False
-        _cmdProg(16).Enabled = False
-        _cmdProg(10).Enabled = False
-        _cmdProg(7).Enabled = False
-        _cmdProg(11).Enabled = False
-        _cmdProg(12).Enabled = True
-        _cmdProg(13).Enabled = False
-        _cmdProg(17).Enabled = False
-        _cmdProg(6).Enabled = False
-        _cmdProg(8).Enabled = False
+        _cmdProg(_CmdProgType.PMP_FD).Enabled = False
+        _cmdProg(_CmdProgType.PMP_BK).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Stop).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Buzz).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Low).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Hi).Enabled = False
+        _cmdProg(_CmdProgType.PMP_For).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Next).Enabled = False
+        _cmdProg(_CmdProgType.PMP_If).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Then).Enabled = True
+        _cmdProg(_CmdProgType.PMP_Else).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Enter).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Label).Enabled = False
+        _cmdProg(_CmdProgType.PMP_End).Enabled = False
 
         ' Leaving the condition returns the keypad to numbers; only program key 12 stays usable.
         If _bol10key Then
@@ -206,24 +206,24 @@ Partial Public Class PmotEasy
     End Sub
 
     Private Sub ViewButtonIf0KeyOrEnterOrElse()
-        _cmdProg(0).Enabled = False
-        _cmdProg(1).Enabled = False
-        _cmdProg(9).Enabled = False
-        _cmdProg(14).Enabled = False
-        _cmdProg(2).Enabled = False
-        _cmdProg(3).Enabled = False
-        _cmdProg(4).Enabled = False
-        _cmdProg(5).Enabled = False
-        _cmdProg(15).Enabled = False
-        _cmdProg(16).Enabled = False
-        _cmdProg(10).Enabled = False
-        _cmdProg(7).Enabled = False
-        _cmdProg(11).Enabled = False
-        _cmdProg(12).Enabled = False
-        _cmdProg(13).Enabled = True
-        _cmdProg(17).Enabled = True
-        _cmdProg(6).Enabled = False
-        _cmdProg(8).Enabled = False
+        _cmdProg(_CmdProgType.PMP_FD).Enabled = False
+        _cmdProg(_CmdProgType.PMP_BK).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Stop).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Buzz).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Low).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Hi).Enabled = False
+        _cmdProg(_CmdProgType.PMP_For).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Next).Enabled = False
+        _cmdProg(_CmdProgType.PMP_If).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Then).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Else).Enabled = True
+        _cmdProg(_CmdProgType.PMP_Enter).Enabled = True
+        _cmdProg(_CmdProgType.PMP_Label).Enabled = False
+        _cmdProg(_CmdProgType.PMP_End).Enabled = False
 
         _cmd10key(0).Enabled = True
         _cmd10key(1).Enabled = False
@@ -241,24 +241,24 @@ Partial Public Class PmotEasy
     ''' Same as ViewButtonIf0KeyOrEnterOrElse, but with keypad 0 off as well.
     ''' </summary>
     Private Sub ViewButtonIfEnterOrElse()
-        _cmdProg(0).Enabled = False
-        _cmdProg(1).Enabled = False
-        _cmdProg(9).Enabled = False
-        _cmdProg(14).Enabled = False
-        _cmdProg(2).Enabled = False
-        _cmdProg(3).Enabled = False
-        _cmdProg(4).Enabled = False
-        _cmdProg(5).Enabled = False
-        _cmdProg(15).Enabled = False
-        _cmdProg(16).Enabled = False
-        _cmdProg(10).Enabled = False
-        _cmdProg(7).Enabled = False
-        _cmdProg(11).Enabled = False
-        _cmdProg(12).Enabled = False
-        _cmdProg(13).Enabled = True
-        _cmdProg(17).Enabled = True
-        _cmdProg(6).Enabled = False
-        _cmdProg(8).Enabled = False
+        _cmdProg(_CmdProgType.PMP_FD).Enabled = False
+        _cmdProg(_CmdProgType.PMP_BK).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Stop).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Buzz).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Low).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Hi).Enabled = False
+        _cmdProg(_CmdProgType.PMP_For).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Next).Enabled = False
+        _cmdProg(_CmdProgType.PMP_If).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Then).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Else).Enabled = True
+        _cmdProg(_CmdProgType.PMP_Enter).Enabled = True
+        _cmdProg(_CmdProgType.PMP_Label).Enabled = False
+        _cmdProg(_CmdProgType.PMP_End).Enabled = False
 
         _cmd10key(0).Enabled = False
         _cmd10key(1).Enabled = False

@@ -219,9 +219,6 @@ Partial Public Class PmotEasy
                     Exit Sub
             End Select
 
-            For i As Int32 = 0 To _inputData.Length - 1
-            Next
-
             ' The listing is refreshed before InitInputData, so it still sees the finished line
             ' including ENTER.
             ViewInputList()
@@ -433,26 +430,26 @@ Partial Public Class PmotEasy
         ' Every state method below writes all 18 _cmdProg entries and all 10 _cmd10key entries, so
         ' the result never depends on the previous state. A new button must be set in each of
         ' them, and the arrays need at least those sizes.
-        _cmdProg(0).Enabled = True      ' 移動
-        _cmdProg(1).Enabled = True      ' 移動
-        _cmdProg(9).Enabled = True      ' 追加
-        _cmdProg(14).Enabled = True      ' 追加
-        _cmdProg(2).Enabled = True      ' 待機
-        _cmdProg(3).Enabled = True      ' 待機
-        _cmdProg(4).Enabled = True      ' 待機
-        _cmdProg(5).Enabled = True      ' 待機
-        _cmdProg(15).Enabled = True     ' 追加
-        _cmdProg(16).Enabled = True     ' 追加
-        _cmdProg(10).Enabled = True     ' 追加
-        _cmdProg(7).Enabled = True      ' 制御の高度
-        _cmdProg(11).Enabled = True     ' 制御の高度
+        _cmdProg(_CmdProgType.PMP_FD).Enabled = True      ' 移動
+        _cmdProg(_CmdProgType.PMP_BK).Enabled = True      ' 移動
+        _cmdProg(_CmdProgType.PMP_Stop).Enabled = True      ' 追加
+        _cmdProg(_CmdProgType.PMP_Buzz).Enabled = True      ' 追加
+        _cmdProg(_CmdProgType.PMP_LT).Enabled = True      ' 待機
+        _cmdProg(_CmdProgType.PMP_RT).Enabled = True      ' 待機
+        _cmdProg(_CmdProgType.PMP_LR).Enabled = True      ' 待機
+        _cmdProg(_CmdProgType.PMP_RR).Enabled = True      ' 待機
+        _cmdProg(_CmdProgType.PMP_Low).Enabled = True     ' 追加
+        _cmdProg(_CmdProgType.PMP_Hi).Enabled = True     ' 追加
+        _cmdProg(_CmdProgType.PMP_For).Enabled = True     ' 追加
+        _cmdProg(_CmdProgType.PMP_Next).Enabled = True      ' 制御の高度
+        _cmdProg(_CmdProgType.PMP_If).Enabled = True     ' 制御の高度
         ' _cmdProg 12, 13 and 17 stay off at the start of a line; 17 is the one entry
         ' ViewButtonEnter turns on.
-        _cmdProg(12).Enabled = False    ' 制御の高度
-        _cmdProg(13).Enabled = False     ' 制御の高度
-        _cmdProg(17).Enabled = False
-        _cmdProg(6).Enabled = True     ' End
-        _cmdProg(8).Enabled = True     ' End
+        _cmdProg(_CmdProgType.PMP_Then).Enabled = False    ' 制御の高度
+        _cmdProg(_CmdProgType.PMP_Else).Enabled = False     ' 制御の高度
+        _cmdProg(_CmdProgType.PMP_Enter).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Label).Enabled = True     ' End
+        _cmdProg(_CmdProgType.PMP_End).Enabled = True     ' End
 
         ' 数字のアイコン変更
         If _bol10key Then
@@ -480,24 +477,24 @@ Partial Public Class PmotEasy
     ''' </summary>
     Private Sub ViewButtonBasic()
         ' 制御の高度
-        _cmdProg(0).Enabled = False
-        _cmdProg(1).Enabled = False
-        _cmdProg(9).Enabled = False
-        _cmdProg(14).Enabled = False
-        _cmdProg(2).Enabled = False
-        _cmdProg(3).Enabled = False
-        _cmdProg(4).Enabled = False
-        _cmdProg(5).Enabled = False
-        _cmdProg(15).Enabled = False
-        _cmdProg(16).Enabled = False
-        _cmdProg(10).Enabled = False
-        _cmdProg(7).Enabled = False
-        _cmdProg(11).Enabled = False
-        _cmdProg(12).Enabled = False
-        _cmdProg(13).Enabled = False
-        _cmdProg(17).Enabled = False
-        _cmdProg(6).Enabled = False
-        _cmdProg(8).Enabled = False
+        _cmdProg(_CmdProgType.PMP_FD).Enabled = False
+        _cmdProg(_CmdProgType.PMP_BK).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Stop).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Buzz).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Low).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Hi).Enabled = False
+        _cmdProg(_CmdProgType.PMP_For).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Next).Enabled = False
+        _cmdProg(_CmdProgType.PMP_If).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Then).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Else).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Enter).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Label).Enabled = False
+        _cmdProg(_CmdProgType.PMP_End).Enabled = False
 
         ' 数字を有効にする
         _cmd10key(0).Enabled = True
@@ -518,24 +515,24 @@ Partial Public Class PmotEasy
     ''' </summary>
     Private Sub ViewButtonBasicLowHi()
         ' 制御の高度
-        _cmdProg(0).Enabled = True
-        _cmdProg(1).Enabled = True
-        _cmdProg(9).Enabled = False
-        _cmdProg(14).Enabled = False
-        _cmdProg(2).Enabled = True
-        _cmdProg(3).Enabled = True
-        _cmdProg(4).Enabled = False
-        _cmdProg(5).Enabled = False
-        _cmdProg(15).Enabled = False
-        _cmdProg(16).Enabled = False
-        _cmdProg(10).Enabled = False
-        _cmdProg(7).Enabled = False
-        _cmdProg(11).Enabled = False
-        _cmdProg(12).Enabled = False
-        _cmdProg(13).Enabled = False
-        _cmdProg(17).Enabled = False
-        _cmdProg(6).Enabled = False
-        _cmdProg(8).Enabled = False
+        _cmdProg(_CmdProgType.PMP_FD).Enabled = True
+        _cmdProg(_CmdProgType.PMP_BK).Enabled = True
+        _cmdProg(_CmdProgType.PMP_Stop).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Buzz).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LT).Enabled = True
+        _cmdProg(_CmdProgType.PMP_RT).Enabled = True
+        _cmdProg(_CmdProgType.PMP_LR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Low).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Hi).Enabled = False
+        _cmdProg(_CmdProgType.PMP_For).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Next).Enabled = False
+        _cmdProg(_CmdProgType.PMP_If).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Then).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Else).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Enter).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Label).Enabled = False
+        _cmdProg(_CmdProgType.PMP_End).Enabled = False
 
         ' 数字を無効にする
         _cmd10key(0).Enabled = False
@@ -555,26 +552,26 @@ Partial Public Class PmotEasy
     ''' </summary>
     Private Sub ViewButtonEnter()
         ' 制御の高度
-        _cmdProg(0).Enabled = False
-        _cmdProg(1).Enabled = False
-        _cmdProg(9).Enabled = False
-        _cmdProg(14).Enabled = False
-        _cmdProg(2).Enabled = False
-        _cmdProg(3).Enabled = False
-        _cmdProg(4).Enabled = False
-        _cmdProg(5).Enabled = False
-        _cmdProg(15).Enabled = False
-        _cmdProg(16).Enabled = False
-        _cmdProg(10).Enabled = False
-        _cmdProg(7).Enabled = False
-        _cmdProg(11).Enabled = False
-        _cmdProg(12).Enabled = False
-        _cmdProg(13).Enabled = False
-        ' Only _cmdProg(17) stays on; ViewButton uses this state wherever a line takes no further
+        _cmdProg(_CmdProgType.PMP_FD).Enabled = False
+        _cmdProg(_CmdProgType.PMP_BK).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Stop).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Buzz).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Low).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Hi).Enabled = False
+        _cmdProg(_CmdProgType.PMP_For).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Next).Enabled = False
+        _cmdProg(_CmdProgType.PMP_If).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Then).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Else).Enabled = False
+        ' Only _cmdProg(_CmdProgType.PMP_Enter) stays on; ViewButton uses this state wherever a line takes no further
         ' operand.
-        _cmdProg(17).Enabled = True
-        _cmdProg(6).Enabled = False
-        _cmdProg(8).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Enter).Enabled = True
+        _cmdProg(_CmdProgType.PMP_Label).Enabled = False
+        _cmdProg(_CmdProgType.PMP_End).Enabled = False
 
         ' 数字を無効にする
         _cmd10key(0).Enabled = False
@@ -595,24 +592,24 @@ Partial Public Class PmotEasy
     ''' </summary>
     Private Sub ViewButton10Key()
         ' 制御の高度
-        _cmdProg(0).Enabled = False
-        _cmdProg(1).Enabled = False
-        _cmdProg(9).Enabled = False
-        _cmdProg(14).Enabled = False
-        _cmdProg(2).Enabled = False
-        _cmdProg(3).Enabled = False
-        _cmdProg(4).Enabled = False
-        _cmdProg(5).Enabled = False
-        _cmdProg(15).Enabled = False
-        _cmdProg(16).Enabled = False
-        _cmdProg(10).Enabled = False
-        _cmdProg(7).Enabled = False
-        _cmdProg(11).Enabled = False
-        _cmdProg(12).Enabled = False
-        _cmdProg(13).Enabled = False
-        _cmdProg(17).Enabled = False
-        _cmdProg(6).Enabled = False
-        _cmdProg(8).Enabled = False
+        _cmdProg(_CmdProgType.PMP_FD).Enabled = False
+        _cmdProg(_CmdProgType.PMP_BK).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Stop).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Buzz).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Low).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Hi).Enabled = False
+        _cmdProg(_CmdProgType.PMP_For).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Next).Enabled = False
+        _cmdProg(_CmdProgType.PMP_If).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Then).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Else).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Enter).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Label).Enabled = False
+        _cmdProg(_CmdProgType.PMP_End).Enabled = False
 
         ' 数字を有効にする
         _cmd10key(0).Enabled = True
@@ -632,26 +629,26 @@ Partial Public Class PmotEasy
     ''' </summary>
     Private Sub ViewButton10KeyOrEnter()
         ' 制御の高度
-        _cmdProg(0).Enabled = False
-        _cmdProg(1).Enabled = False
-        _cmdProg(9).Enabled = False
-        _cmdProg(14).Enabled = False
-        _cmdProg(2).Enabled = False
-        _cmdProg(3).Enabled = False
-        _cmdProg(4).Enabled = False
-        _cmdProg(5).Enabled = False
-        _cmdProg(15).Enabled = False
-        _cmdProg(16).Enabled = False
-        _cmdProg(10).Enabled = False
-        _cmdProg(7).Enabled = False
-        _cmdProg(11).Enabled = False
-        _cmdProg(12).Enabled = False
-        _cmdProg(13).Enabled = False
-        ' Same as ViewButton10Key plus _cmdProg(17), for a number that may take one more digit or
+        _cmdProg(_CmdProgType.PMP_FD).Enabled = False
+        _cmdProg(_CmdProgType.PMP_BK).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Stop).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Buzz).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RT).Enabled = False
+        _cmdProg(_CmdProgType.PMP_LR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_RR).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Low).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Hi).Enabled = False
+        _cmdProg(_CmdProgType.PMP_For).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Next).Enabled = False
+        _cmdProg(_CmdProgType.PMP_If).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Then).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Else).Enabled = False
+        ' Same as ViewButton10Key plus _cmdProg(_CmdProgType.PMP_Enter), for a number that may take one more digit or
         ' end here.
-        _cmdProg(17).Enabled = True
-        _cmdProg(6).Enabled = False
-        _cmdProg(8).Enabled = False
+        _cmdProg(_CmdProgType.PMP_Enter).Enabled = True
+        _cmdProg(_CmdProgType.PMP_Label).Enabled = False
+        _cmdProg(_CmdProgType.PMP_End).Enabled = False
 
         ' 数字を有効にする
         _cmd10key(0).Enabled = True

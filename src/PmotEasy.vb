@@ -198,38 +198,38 @@ Partial Public Class PmotEasy
             _cmd10key(8) = cmdKey8
             _cmd10key(9) = cmdKey9
 
-            _cmdFile(0) = cmdNew
-            _cmdFile(1) = cmdOpen
-            _cmdFile(2) = cmdSave
-            _cmdFile(3) = cmdSaveAs
-            _cmdFile(4) = cmdClose
-            _cmdFile(5) = cmdSend
+            _cmdFile(_CmdFileType.PMP_New) = cmdNew
+            _cmdFile(_CmdFileType.PMP_Open) = cmdOpen
+            _cmdFile(_CmdFileType.PMP_Save) = cmdSave
+            _cmdFile(_CmdFileType.PMP_SaveAs) = cmdSaveAs
+            _cmdFile(_CmdFileType.PMP_Close) = cmdClose
+            _cmdFile(_CmdFileType.PMP_Send) = cmdSend
 
-            _cmdEdit(0) = cmdCut
-            _cmdEdit(1) = cmdCopy
-            _cmdEdit(2) = cmdPaste
-            _cmdEdit(3) = cmdDelete
+            _cmdEdit(_CmdEditType.PMP_Cut) = cmdCut
+            _cmdEdit(_CmdEditType.PMP_Copy) = cmdCopy
+            _cmdEdit(_CmdEditType.PMP_Paste) = cmdPaste
+            _cmdEdit(_CmdEditType.PMP_Delete) = cmdDelete
 
             ' Slots 0 to 17 are filled. Buzz is assigned last but takes slot 14, between Else and
             ' Low.
-            _cmdProg(0) = cmdFD
-            _cmdProg(1) = cmdBK
-            _cmdProg(2) = cmdLT
-            _cmdProg(3) = cmdRT
-            _cmdProg(4) = cmdLR
-            _cmdProg(5) = cmdRR
-            _cmdProg(6) = cmdLabel
-            _cmdProg(7) = cmdNext
-            _cmdProg(8) = cmdEnd
-            _cmdProg(9) = cmdStop
-            _cmdProg(10) = cmdFor
-            _cmdProg(11) = cmdIf
-            _cmdProg(12) = cmdThen
-            _cmdProg(13) = cmdElse
-            _cmdProg(15) = cmdLow
-            _cmdProg(16) = cmdHI
-            _cmdProg(17) = cmdEnter
-            _cmdProg(14) = cmdBuzz
+            _cmdProg(_CmdProgType.PMP_FD) = cmdFD
+            _cmdProg(_CmdProgType.PMP_BK) = cmdBK
+            _cmdProg(_CmdProgType.PMP_LT) = cmdLT
+            _cmdProg(_CmdProgType.PMP_RT) = cmdRT
+            _cmdProg(_CmdProgType.PMP_LR) = cmdLR
+            _cmdProg(_CmdProgType.PMP_RR) = cmdRR
+            _cmdProg(_CmdProgType.PMP_Label) = cmdLabel
+            _cmdProg(_CmdProgType.PMP_Next) = cmdNext
+            _cmdProg(_CmdProgType.PMP_End) = cmdEnd
+            _cmdProg(_CmdProgType.PMP_Stop) = cmdStop
+            _cmdProg(_CmdProgType.PMP_For) = cmdFor
+            _cmdProg(_CmdProgType.PMP_If) = cmdIf
+            _cmdProg(_CmdProgType.PMP_Then) = cmdThen
+            _cmdProg(_CmdProgType.PMP_Else) = cmdElse
+            _cmdProg(_CmdProgType.PMP_Low) = cmdLow
+            _cmdProg(_CmdProgType.PMP_Hi) = cmdHI
+            _cmdProg(_CmdProgType.PMP_Enter) = cmdEnter
+            _cmdProg(_CmdProgType.PMP_Buzz) = cmdBuzz
 
             ' Starting insertion mode. Exactly one of the three options is checked from the start.
             radLineEnd.Checked = True		 '行頭に追加
