@@ -148,26 +148,26 @@ Public Class PictureBox10Key
         End Try
     End Sub
 
-    Private Sub PictureBoxButton_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
+    Private Sub PictureBox10Key_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
 
         DrawImageButton(ButtonInfo.NoEnabled)
     End Sub
     ''' <summary>
     ''' No right-button check here; any button shows the On picture.
     ''' </summary>
-    Private Sub PictureBoxButton_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub PictureBox10Key_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
 
         DrawImageButton(ButtonInfo.MouseDown)
     End Sub
-    Private Sub PictureBoxButton_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter
+    Private Sub PictureBox10Key_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter
 
         DrawImageButton(ButtonInfo.MouseEnter)
     End Sub
-    Private Sub PictureBoxButton_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
+    Private Sub PictureBox10Key_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
 
         DrawImageButton(ButtonInfo.MouseLeave)
     End Sub
-    Private Sub PictureBoxButton_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
+    Private Sub PictureBox10Key_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
 
         DrawImageButton(ButtonInfo.MouseUp)
     End Sub

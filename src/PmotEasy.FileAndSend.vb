@@ -147,10 +147,6 @@ Partial Public Class PmotEasy
                     End While
                     sr.Close()
 
-                    Dim I As Integer
-                    For I = 0 To strRead.Length - 1
-                    Next
-
                     'ヘッドを読み込み---------------------------------------------
                     Dim strPMODEL As String
                     strPMODEL = strRead(0)
@@ -394,23 +390,23 @@ Partial Public Class PmotEasy
         Dim pSelectedData As PmotProgramItem
         Dim iCount As Integer
         Dim iCount2 As Integer
-        Dim intWork As String
-        Dim intID As String
-        Dim intLabel As String
+        Dim strWork As String
+        Dim strID As String
+        Dim strLabel As String
 
         '   IFラベル
         For iCount = 0 To lstList.Items.Count - 1
             pSelectedData = lstList.Items(iCount)
-            intWork = pSelectedData.SendData
+            strWork = pSelectedData.SendData
             '前1byte取得
-            intID = intWork.Substring(0, 2)
-            intLabel = intWork.Substring(2, 2)
+            strID = strWork.Substring(0, 2)
+            strLabel = strWork.Substring(2, 2)
             ' Label rows start with "10"; the next byte is the label number. For example, "1003"
             ' defines label 3.
-            If intID = "10" Then
+            If strID = "10" Then
                 'ラベル名称の保存
                 itemID(itemCount, 0) = iCount
-                itemID(itemCount, 1) = Convert.ToInt32(intLabel, 16)
+                itemID(itemCount, 1) = Convert.ToInt32(strLabel, 16)
                 itemCount += 1
             End If
         Next
@@ -418,18 +414,18 @@ Partial Public Class PmotEasy
         '   If.Thenの検索
         For iCount = 0 To lstList.Items.Count - 1
             pSelectedData = lstList.Items(iCount)
-            intWork = pSelectedData.SendData
-            intID = intWork.Substring(0, 1)
+            strWork = pSelectedData.SendData
+            strID = strWork.Substring(0, 1)
 
             ' IF rows start with "E". The third and fourth hex characters are two target label
             ' numbers. For example, "E035" refers to labels 3 and 5.
-            If intID = "E" Then
+            If strID = "E" Then
                 '1行目のID
                 '2Byte
                 Dim intID1 As Integer
                 Dim intID2 As Integer
-                intID1 = Convert.ToInt32(intWork.Substring(2, 1), 16)
-                intID2 = Convert.ToInt32(intWork.Substring(3, 1), 16)
+                intID1 = Convert.ToInt32(strWork.Substring(2, 1), 16)
+                intID2 = Convert.ToInt32(strWork.Substring(3, 1), 16)
 
                 '最終行のID
                 '対象IDの行番号を調べる
@@ -507,10 +503,10 @@ Partial Public Class PmotEasy
 
                     '----------------------------------------------------
                 Case _SendStatusType.DataSetup
-                    Dim intWork As String
+                    Dim strWork As String
                     ' 1バイトのHEX読み込み
-                    intWork = _sendDataList(_sendRow).Substring(_sendByte, 1)
-                    _sendData = Convert.ToInt32(intWork, 16)
+                    strWork = _sendDataList(_sendRow).Substring(_sendByte, 1)
+                    _sendData = Convert.ToInt32(strWork, 16)
                     '次に移行
                     _sendByte += 1
                     If _sendByte >= 4 Then
@@ -530,7 +526,7 @@ Partial Public Class PmotEasy
                         ' The nibble is first sent with bit 4 set (+16) and on the next tick
                         ' without it, forming a strobe. For example, nibble A is sent as 26 and
                         ' then 10.
-                        UsbEK.Instance().UsbDataSendPMOT(_sendData + 16)
+                        UsbEK.Instance().UsbDataSendPMOT(_sendData + _USB_SEND_STB_HI)
                     End If
                     _sendStatusOld = _SendStatusType.DataBusy
 
@@ -590,18 +586,16 @@ Partial Public Class PmotEasy
         Try
 
             'はじめＩＯを読込
-            Dim intReturn As Integer
             ' _intUsbMax is updated only when Info returns 0. Otherwise the value from the
             ' previous call is kept.
-            intReturn = UsbEK.Instance().Info
-            If intReturn = 0 Then
+            If UsbEK.Instance().Info = 0 Then
                 _intUsbMax = UsbEK.Instance().Length
             End If
 
             If _intUsbMax > 0 Then
-                cboUsbIo.Minimum = New Decimal(0)
+                cboUsbIo.Minimum = 0
                 ' Device numbers run from 0 to count-1. For example, 3 devices give the range 0-2.
-                cboUsbIo.Maximum = New Decimal(_intUsbMax - 1)
+                cboUsbIo.Maximum = _intUsbMax - 1
                 ' The device selector is hidden when there is exactly one device, or none.
                 If _intUsbMax = 1 Then
                     cboUsbIo.Visible = False
@@ -611,8 +605,8 @@ Partial Public Class PmotEasy
                     lblUsbNo.Visible = True
                 End If
             Else
-                cboUsbIo.Minimum = New Decimal(0)
-                cboUsbIo.Maximum = New Decimal(0)
+                cboUsbIo.Minimum = 0
+                cboUsbIo.Maximum = 0
                 cboUsbIo.Visible = False
                 lblUsbNo.Visible = False
             End If
@@ -658,14 +652,6 @@ Partial Public Class PmotEasy
             If _bolDirty Then
                 'ログ保存
                 '   言語設定
-                Dim strMessage As String
-                ' strMessage is built here, but the dialog below builds its own text through
-                ' GetMesJP_US.
-                If My.MySettings.Default.MV_LanguageType Then
-                    strMessage = My.Resources.Mes_PMP_SaveFile1US & vbCrLf & My.Resources.Mes_PMP_SaveFile2US
-                Else
-                    strMessage = My.Resources.Mes_PMP_SaveFile1 & vbCrLf & My.Resources.Mes_PMP_SaveFile2
-                End If
                 Dim result As Integer
                 result = MessageBox.Show(TextUtil.GetMesJP_US(My.Resources.Mes_PMP_SaveFile1 & vbCrLf & My.Resources.Mes_PMP_SaveFile2, _
                                                              My.Resources.Mes_PMP_SaveFile1US & vbCrLf & My.Resources.Mes_PMP_SaveFile2US), _
@@ -708,12 +694,12 @@ Partial Public Class PmotEasy
     ''' True locks every control except Send and shows Send as Stop during a transfer. False
     ''' restores the normal buttons and the Send image.
     ''' </summary>
-    Private Sub NotEnabledSendButton(ByVal ID As Boolean)
+    Private Sub NotEnabledSendButton(ByVal bolSending As Boolean)
         My.Application.Log.WriteEntry("NotEnabledSendButton", TraceEventType.Start)
 
         Try
 
-            If ID = True Then
+            If bolSending = True Then
                 Dim iCount As Integer
                 For iCount = 0 To _cmdFile.Length - 1
                     _cmdFile(iCount).Enabled = False
@@ -859,14 +845,12 @@ Partial Public Class PmotEasy
 
         Try
             Dim tempID As Integer
-            Dim tempTarget As Integer
             Dim pSelectedData As PmotProgramItem
-            Dim intWork As String
-            Dim intID As String
-            Dim intNo As String
+            Dim strWork As String
+            Dim strID As String
+            Dim strNo As String
 
             tempID = 0
-            tempTarget = 0
             _ForCount = 0
             _NextCount = 0
 
@@ -881,19 +865,19 @@ Partial Public Class PmotEasy
             'FORの挿入
             For I = 0 To lstList.Items.Count - 1
                 pSelectedData = lstList.Items(I)
-                intWork = pSelectedData.SendData
+                strWork = pSelectedData.SendData
                 '前1byte取得
-                intID = intWork.Substring(0, 2)
-                intNo = intWork.Substring(2, 2)
+                strID = strWork.Substring(0, 2)
+                strNo = strWork.Substring(2, 2)
                 ' Rows starting with "70" open a FOR, and their second byte is the loop count. The
                 ' number of FOR rows is limited by the first dimension of _ForData.
-                If intID = "70" Then
+                If strID = "70" Then
                     'For start
                     _ForData(tempID, 0) = I
                     'For 値保存
-                    _ForData(tempID, 2) = Convert.ToInt32(intNo, 16)
+                    _ForData(tempID, 2) = Convert.ToInt32(strNo, 16)
                     'Next 値保存
-                    _ForData(tempID, 3) = Convert.ToInt32(intNo, 16)
+                    _ForData(tempID, 3) = Convert.ToInt32(strNo, 16)
 
                     tempID += 1
                     _ForCount += 1
@@ -901,7 +885,7 @@ Partial Public Class PmotEasy
                 ' Rows starting with "71" close the most recent FOR still without a NEXT, scanning
                 ' backward, so nested loops pair innermost first. A NEXT before any FOR only
                 ' increases _NextCount.
-                If intID = "71" Then
+                If strID = "71" Then
                     'For Completion
                     'Next 値２つめ以降　カウント
                     _NextCount += 1
@@ -912,10 +896,6 @@ Partial Public Class PmotEasy
                         End If
                     Next
                 End If
-            Next
-
-            For I = 0 To _ForData.GetLength(0) - 1
-
             Next
 
 

@@ -8,7 +8,7 @@ Partial Public Class PmotEasy
             Dim IF_Condition As String
             Dim IF_ConditionData As String
             Dim ELSE_ConditionData As String
-            Dim strDataPoint As Integer
+            Dim intDataPoint As Integer
             'If
             IF_Condition = "E4"
             ' _inputDataPoint is checked before each read as the highest index of _inputData that
@@ -91,22 +91,22 @@ Partial Public Class PmotEasy
                 End If
             End If
 
-            strDataPoint = 6
+            intDataPoint = 6
             'Else.
             If _inputData(6) = "ELSE" Then
-                strDataPoint += 1
+                intDataPoint += 1
             End If
             ' Without an else value it stays "F".
             ELSE_ConditionData = "F"
-            If _inputDataPoint >= strDataPoint Then
-                If Asc(_inputData(strDataPoint)) >= Asc("0") And Asc(_inputData(strDataPoint)) <= Asc("9") Then
-                    ELSE_ConditionData = _inputData(strDataPoint)
+            If _inputDataPoint >= intDataPoint Then
+                If Asc(_inputData(intDataPoint)) >= Asc("0") And Asc(_inputData(intDataPoint)) <= Asc("9") Then
+                    ELSE_ConditionData = _inputData(intDataPoint)
                 End If
-                strDataPoint += 1
+                intDataPoint += 1
                 'Decade.
-                If _inputDataPoint >= strDataPoint Then
-                    If Asc(_inputData(strDataPoint)) >= Asc("0") And Asc(_inputData(strDataPoint)) <= Asc("9") Then
-                        ELSE_ConditionData &= _inputData(strDataPoint)
+                If _inputDataPoint >= intDataPoint Then
+                    If Asc(_inputData(intDataPoint)) >= Asc("0") And Asc(_inputData(intDataPoint)) <= Asc("9") Then
+                        ELSE_ConditionData &= _inputData(intDataPoint)
                     End If
                 End If
                 If ELSE_ConditionData <> "" Then
@@ -253,10 +253,10 @@ Partial Public Class PmotEasy
 
         lstList.BeginUpdate()
         If lstList.SelectedItems.Count >= 0 Then
-            Dim Data1 As Integer = 0
+            Dim intFirstSelected As Integer = 0
             If lstList.SelectedIndices.Count > 0 Then
-                ' Data1 stays 0 when nothing is selected.
-                Data1 = lstList.SelectedIndices(0)
+                ' intFirstSelected stays 0 when nothing is selected.
+                intFirstSelected = lstList.SelectedIndices(0)
             End If
             ' Lines are removed from the highest selected index down, so the lower selected
             ' indices still point at the right items after each removal.
@@ -270,17 +270,17 @@ Partial Public Class PmotEasy
 
                 ' When the deleted block reached the end of the list, the new last line is
                 ' selected instead.
-                If lstList.Items.Count <= Data1 Then
+                If lstList.Items.Count <= intFirstSelected Then
                     lstList.SetSelected(lstList.Items.Count - 1, True)
                 Else
-                    lstList.SetSelected(Data1, True)
+                    lstList.SetSelected(intFirstSelected, True)
                 End If
 
                 ' Only lines from the first deleted position onward move, so renumbering starts
                 ' there. IDs are the 1-based list position. Deleting indices 2 and 3 from six
                 ' lines selects index 2 (the old fifth line) and renumbers indices 2 and 3 to IDs
                 ' 3 and 4.
-                For i As Integer = Data1 To lstList.Items.Count - 1
+                For i As Integer = intFirstSelected To lstList.Items.Count - 1
                     NowItem = CType(lstList.Items(i), PmotProgramItem)
                     NowItem.ID = i + 1
                     ' Assigning the item back makes the list box redraw its text with the new ID.
@@ -297,7 +297,7 @@ Partial Public Class PmotEasy
     Private Sub cmdPaste_Click(ByVal sender As System.Object, _
                                ByVal e As System.EventArgs) Handles cmdPaste.Click
         If cmdPaste.NowMouseButtons <> MouseButtons.Left Then Exit Sub
-        Dim intDelSelect As Integer
+        Dim intPasteSelect As Integer
         Dim NowItem As PmotProgramItem
 
         '-----------
@@ -342,7 +342,7 @@ Partial Public Class PmotEasy
                 Next
                 lstList.EndUpdate()
                 ' After appending, the last pasted line becomes the selected line.
-                intDelSelect = lstList.Items.Count - 1
+                intPasteSelect = lstList.Items.Count - 1
 
                 '------------------
                 '2.Paste the specified line.
@@ -351,12 +351,12 @@ Partial Public Class PmotEasy
                 NowItem = CType(lstList.SelectedItems(0), PmotProgramItem)
                 ' The selected index is where the block goes, and afterwards it is the first
                 ' pasted line, which then gets selected.
-                intDelSelect = lstList.SelectedIndices(0)
+                intPasteSelect = lstList.SelectedIndices(0)
                 ' Each copied line is inserted at the same index in reverse order, so the block
                 ' keeps its order and the selected line moves down below it. Copying A, B, C
                 ' inserts C, then B, then A at that index, leaving A, B, C.
                 For i = _CopyItemMax - 1 To 0 Step -1
-                    lstList.Items.Insert(intDelSelect, _CopyItem(i).Clone())
+                    lstList.Items.Insert(intPasteSelect, _CopyItem(i).Clone())
                 Next
         End Select
 
@@ -377,10 +377,10 @@ Partial Public Class PmotEasy
         _bolDirty = True
 
         'Choose an item from the user world focus.
-        lstList.SetSelected(intDelSelect, True)
+        lstList.SetSelected(intPasteSelect, True)
 
         'Screens Page Display.
-        NowItem = CType(lstList.Items(intDelSelect), PmotProgramItem)
+        NowItem = CType(lstList.Items(intPasteSelect), PmotProgramItem)
         lblRowInfo.Text = NowItem.ViewInfoData
     End Sub
 #End Region
@@ -584,16 +584,15 @@ Partial Public Class PmotEasy
                                                MessageBoxButtons.YesNoCancel, _
                                                MessageBoxIcon.Exclamation, _
                                                MessageBoxDefaultButton.Button1)
-                ' 6 is DialogResult.Yes and 2 is Cancel. No (7) falls through and discards the
-                ' changes.
+                ' No falls through and discards the changes.
                 Select Case DialogReturn
-                    Case 6
+                    Case DialogResult.Yes
                         ' A save that was cancelled or failed leaves the flag set and keeps the
                         ' list, as Cancel does.
                         SaveFileData(_SaveFileName)
                         If _bolDirty Then Exit Sub
 
-                    Case 2
+                    Case DialogResult.Cancel
                         Exit Sub
                 End Select
 

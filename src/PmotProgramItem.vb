@@ -731,12 +731,10 @@ Public Class PmotProgramItem
     Private Sub SetIf()
         My.Application.Log.WriteEntry("SetIf", TraceEventType.Start)
         Try
-            Dim Data_E4 As String
             Dim Data_Num As String
 
             Dim Data_Num_Else As String
 
-            Data_E4 = "E4"
             Dim Data_E4_Num As String
             Dim Data_E4_Num_Else As String
             Dim intCnt As Integer

@@ -50,9 +50,9 @@ Partial Public Class PmotSelect
             Me.ClientSize = _img(_ButtonViewType.Image_Off).Size
 
             _rec(_ButtonNameViewType.LEFT) = New Rectangle(40, 60, 330, 280)
-            _recView(0) = New Rectangle(40, 340, 330, 30)
+            _recView(_ButtonNameViewType.LEFT) = New Rectangle(40, 340, 330, 30)
             _rec(_ButtonNameViewType.RIGHT) = New Rectangle(406, 60, 330, 280)
-            _recView(1) = New Rectangle(406, 340, 330, 30)
+            _recView(_ButtonNameViewType.RIGHT) = New Rectangle(406, 340, 330, 30)
             _rec(_ButtonNameViewType.BACK) = New Rectangle(40, 395, 200, 50)
             _rec(_ButtonNameViewType.QUIT) = New Rectangle(536, 395, 200, 50)
             My.Application.Log.WriteEntry("PmotSelect_Load", TraceEventType.Stop)

@@ -231,7 +231,6 @@ Public Class PmotSimulation
             OpenFileDialog1.Filter = TextUtil.GetMesJP_US(My.Resources.FileTypePM_Open, My.Resources.FileTypePM_Open_US)
             OpenFileDialog1.FilterIndex = 1
             OpenFileDialog1.FileName = ""
-            Dim strName As String = ""
             If OpenFileDialog1.ShowDialog = DialogResult.OK Then
                 My.Settings.EndSelectPas = Path.GetDirectoryName(OpenFileDialog1.FileName)
                 Dim strExt As String = Path.GetExtension(OpenFileDialog1.FileName)
@@ -408,7 +407,7 @@ Public Class PmotSimulation
             _RunCount = 0
             _RunPass = False
             ' The death left by the last run is reset here, otherwise the first tick would stop
-            ' again at once. The same applies at 757.
+            ' again at once.
             PmotSimulationArea1.PmotDeath = PmotSimulationArea._DeathID.Non
 
             Timer2.Interval = 100
@@ -455,8 +454,8 @@ Public Class PmotSimulation
             Dim s As String = pi.SendData
             Dim a As String = s.Substring(0, 1)
             If a = "E" Then
-                Dim b As New Integer
-                Dim c As New Integer
+                Dim b As Integer
+                Dim c As Integer
                 b = Convert.ToInt32(s.Substring(2, 1), 16)
                 c = Convert.ToInt32(s.Substring(3, 1), 16)
 
@@ -523,7 +522,6 @@ Public Class PmotSimulation
         My.Application.Log.WriteEntry("InitForNext", TraceEventType.Start)
         Try
             Dim ix As Integer = 0
-            Dim row As Integer
             _ForCount = 0
             _NextCount = 0
 
@@ -559,8 +557,6 @@ Public Class PmotSimulation
                 End If
             Next
 
-            For i As Integer = 0 To _ForData.GetLength(0) - 1
-            Next
             My.Application.Log.WriteEntry("InitForNext", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.[Error], ":InitForNext")
@@ -576,7 +572,6 @@ Public Class PmotSimulation
         My.Application.Log.WriteEntry("InitLabel", TraceEventType.Start)
         Try
             Dim ix As Integer = 0
-            Dim row As Integer
 
             For i As Integer = 0 To _LabelData.GetLength(0) - 1
                 For j As Integer = 0 To _LabelData.GetLength(1) - 1
@@ -597,9 +592,6 @@ Public Class PmotSimulation
                 End If
             Next
 
-
-            For i As Integer = 0 To _LabelData.GetLength(0) - 1
-            Next
             My.Application.Log.WriteEntry("InitLabel", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.[Error], ":InitLabel")
@@ -1079,11 +1071,10 @@ Public Class PmotSimulation
                 End If
             End If
 
-            Dim strFileName As String = TextUtil.GetMesJP_US(My.Resources.Mes_PMSWall_FileTitle, My.Resources.Mes_PMSWall_FileTitleUS)
+            Dim strDefaultTitle As String = TextUtil.GetMesJP_US(My.Resources.Mes_PMSWall_FileTitle, My.Resources.Mes_PMSWall_FileTitleUS)
             ' A title still at the placeholder is replaced by the file name.
-            If txtWallTitle.Text = strFileName Then
-                Dim strFileName2 As String = Path.GetFileNameWithoutExtension(FileName)
-                If strFileName2 <> strFileName Then
+            If txtWallTitle.Text = strDefaultTitle Then
+                If Path.GetFileNameWithoutExtension(FileName) <> strDefaultTitle Then
                     txtWallTitle.Text = Path.GetFileNameWithoutExtension(FileName)
                 End If
             End If
@@ -1102,9 +1093,6 @@ Public Class PmotSimulation
             Line(5) = ""
             For i As Integer = 0 To SuY - 1
                 Line(6 + i) = PmotSimulationArea1.GetWallInfo(i)
-            Next
-
-            For i As Integer = 0 To Line.Length - 1
             Next
 
 
@@ -1142,7 +1130,6 @@ Public Class PmotSimulation
             OpenFileDialog1.Filter = TextUtil.GetMesJP_US(My.Resources.FileTypePMWall_Open, My.Resources.FileTypePMWall_Open_US)
             OpenFileDialog1.FilterIndex = 1
             OpenFileDialog1.FileName = ""
-            Dim strName As String = ""
             If OpenFileDialog1.ShowDialog = DialogResult.OK Then
                 My.Settings.EndSelectPas = Path.GetDirectoryName(OpenFileDialog1.FileName)
                 Dim strExt As String = Path.GetExtension(OpenFileDialog1.FileName)

@@ -107,8 +107,7 @@ Partial Public Class PmotSimulationArea
     '床の設定,壁の設定
     Public ReadOnly Property FloorTypeSu() As Point
         Get
-            Dim p As New Point(_FloorType.GetLength(0), _FloorType.GetLength(1))
-            Return p
+            Return New Point(_FloorType.GetLength(0), _FloorType.GetLength(1))
         End Get
     End Property
 
@@ -554,7 +553,6 @@ Partial Public Class PmotSimulationArea
         'ロボットの外形のガイドの表示
         If _PmotGide Then
             Dim p As Pen = New Pen(Color.Red, 1)
-            Dim pF As Pen = New Pen(Color.Orange, 1)
             Dim pW As Pen = New Pen(Color.Black, 1)
             Dim i As Integer
 
@@ -589,7 +587,6 @@ Partial Public Class PmotSimulationArea
             'ロボットの車輪情報のガイドの表示
             g.DrawLine(pW, _PmotWheel(0), _PmotWheel(1))
             p.Dispose()
-            pF.Dispose()
             pW.Dispose()
         End If
     End Sub
@@ -683,8 +680,8 @@ Partial Public Class PmotSimulationArea
         My.Application.Log.WriteEntry("PmotRotate", TraceEventType.Start)
 
         Dim d As Double
-        Dim r, deg, deg2 As Double    '半径,角度
-        Dim l, le As Double     '下向きセンサーの中心から方形まで
+        Dim deg, deg2 As Double    '角度
+        Dim le As Double     '下向きセンサーの中心から方形まで
         Dim k As Double        '下向きセンサーの最初から最後まで
         Dim i As Integer
         Dim x, y As Double      '座標
@@ -694,9 +691,7 @@ Partial Public Class PmotSimulationArea
             ' le is half the side divided by sin 45, the distance from the centre to a corner of a
             ' square of side Height × _UnderSensor_d. Example: Height 40 and _UnderSensor_d 1 give
             ' le about 28.3. Corners lie at heading + 45, 135, 225 and 315.
-            r = 1 / Math.Sin(ToRadian(45)) * (_PmotSize.Width / 2)
             le = 1 / Math.Sin(ToRadian(45)) * (_UnderSensor.Height / 2) * _UnderSensor_d
-            l = _PmotSize.Width / 2
             k = _UnderSensor.Width / _Wheel_d
             deg = Degree + 45
             deg2 = Degree
@@ -743,7 +738,6 @@ Partial Public Class PmotSimulationArea
 
         Try
             Dim d = _intGridSize / 100
-            Dim u As Double
             Dim x(3), y(3) As Double    'センサー
             Dim w, h As Double        'ｾﾝｻｰー
 
@@ -810,8 +804,6 @@ Partial Public Class PmotSimulationArea
             End If
 
             '車輪の回転を作る
-            u = 4
-
             ' The two wheel points lie on the axle across the heading, Width / _Wheel_d either
             ' side of the centre. They run along Y at 0 and 180 and along X at 90 and 270.
             If Degree = 0 Or Degree = 180 Then
@@ -953,7 +945,7 @@ Partial Public Class PmotSimulationArea
     ' 戻り値:	なし
     '   備考	なし
     '-------------------------------------------------------------------------------
-    Public Sub MovePmot(Code As String, NextCosde As String)
+    Public Sub MovePmot(Code As String, NextCode As String)
         My.Application.Log.WriteEntry("MovePmot", TraceEventType.Start)
 
         Dim s As String
@@ -965,7 +957,7 @@ Partial Public Class PmotSimulationArea
             ' pair is used. Example: F0 followed by "00" moves 12 units, about an eighth of a
             ' cell. Codes not listed do nothing.
             s = Code.Substring(0, 2)
-            sn = NextCosde.Substring(0, 2)
+            sn = NextCode.Substring(0, 2)
 
             Select Case s
                 Case "F0"
@@ -1529,7 +1521,7 @@ Partial Public Class PmotSimulationArea
                 ' An empty field becomes −1 and takes the out-of-range branch. A non-numeric field
                 ' throws on the conversion to Integer.
                 v = IIf(d(j) = "", "-1", d(j))
-                If v < 0 Or v > 3 Then
+                If v < 0 Or v > _FloorID.FloorPaint Then
                     If i < 1 Or j < 1 Or i > _GridSu.Y Or j > _GridSu.X Then
                         _FloorType(j, i) = _FloorID.Floor
                     Else
