@@ -58,7 +58,6 @@ Public Class CounterView
 #Region "コンストラクタ"
     Public Sub New(ByVal img As Image, ByVal ketaIka As Integer)
         Dim sTrace As String = "New"
-        Dim ex As Exception
         My.Application.Log.WriteEntry(sTrace, TraceEventType.Start)
         Try
             _imgNumber = img
@@ -77,8 +76,7 @@ Public Class CounterView
 
             My.Application.Log.WriteEntry(sTrace, TraceEventType.Stop)
 
-        Catch exp As Exception
-            ex = exp
+        Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":" & sTrace)
             Throw ex
         End Try
@@ -95,13 +93,12 @@ Public Class CounterView
 
 #Region "メソッドsetCount"
     ''' <summary>
-    ''' The Y of ViewPint is the bottom edge of the glyphs. Left puts the first glyph's left edge on
-    ''' ViewPint, Right puts the last glyph's right edge there, and Center centers the string on it.
+    ''' The Y of ViewPoint is the bottom edge of the glyphs. Left puts the first glyph's left edge on
+    ''' ViewPoint, Right puts the last glyph's right edge there, and Center centers the string on it.
     ''' </summary>
-    Public Sub setCount(ByVal g As Graphics, ByVal ViewPint As Point, ByVal value As Integer, ByVal ViewAlign As CounterAlign)
+    Public Sub setCount(ByVal g As Graphics, ByVal ViewPoint As Point, ByVal value As Integer, ByVal ViewAlign As CounterAlign)
 
         Dim sTrace As String = "setCount"
-        Dim ex As Exception
         My.Application.Log.WriteEntry(sTrace, TraceEventType.Start)
 
         Try
@@ -149,8 +146,6 @@ Public Class CounterView
 #End Region
 
 #Region "サイズ計算(ImageFont使用)"
-            Dim rectSize As New Font("", 12, FontStyle.Regular)
-            rectSize.Dispose()
             Dim lngWidthBase As Integer
             ' Half the string's width, used for centering. Four glyphs of 20 px give 40. The
             ' division can give a half, which is rounded to the nearest even number on assignment.
@@ -177,9 +172,9 @@ Public Class CounterView
                         ViewX = -_imgInfinity.Width
                 End Select
 
-                ' Like the digits, the image sits above ViewPint.
+                ' Like the digits, the image sits above ViewPoint.
                 Dim rectFrame As New Rectangle(ViewX, -_imgInfinity.Height, _imgInfinity.Width, _imgInfinity.Height)
-                rectFrame.Offset(ViewPint.X, ViewPint.Y)
+                rectFrame.Offset(ViewPoint.X, ViewPoint.Y)
                 DrawImageFont(g, rectFrame, 0, True)
                 Return
             End If
@@ -202,7 +197,7 @@ Public Class CounterView
                 End Select
 
                 Dim rectFrame As New Rectangle(ViewX, -_intCounterHeight, _intCounterWidth1, _intCounterHeight)
-                rectFrame.Offset(ViewPint.X, ViewPint.Y)
+                rectFrame.Offset(ViewPoint.X, ViewPoint.Y)
 
                 Dim str As String
                 str = NumberStrings.Substring(LengthRoup - 1, 1)
@@ -219,8 +214,7 @@ Public Class CounterView
 
             My.Application.Log.WriteEntry(sTrace, TraceEventType.Stop)
 
-        Catch exp As Exception
-            ex = exp
+        Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":" & sTrace)
             Throw ex
         End Try
@@ -231,7 +225,6 @@ Public Class CounterView
 #Region "ImageFont"
     Private Sub DrawImageFont(ByVal g As Graphics, ByVal viewRect As Rectangle, ByVal intIndex As Integer, ByVal InfinityView As Boolean)
         Dim sTrace As String = "DrawImageFont"
-        Dim ex As Exception
         My.Application.Log.WriteEntry(sTrace, TraceEventType.Start)
 
         Try
@@ -248,8 +241,7 @@ Public Class CounterView
 
             My.Application.Log.WriteEntry(sTrace, TraceEventType.Stop)
 
-        Catch exp As Exception
-            ex = exp
+        Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":" & sTrace)
             Throw ex
         End Try

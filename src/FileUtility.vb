@@ -15,13 +15,11 @@ Module FileUtil
     ''' </summary>
     Public Function getFileCount(ByVal fileName As String) As Integer
         Dim sTrace As String = "getFileCount"
-        Dim ex As Exception
         My.Application.Log.WriteEntry(sTrace, TraceEventType.Start)
 
 
-        Dim ReadObj As StreamReader
+        Dim ReadObj As StreamReader = Nothing
         Dim readStr As String
-        Dim intIndex As Integer
 
         Try
 
@@ -30,8 +28,6 @@ Module FileUtil
             If fileName = "" Then
                 Return getFileCount
             End If
-
-            intIndex = 0
 
             ' Text is decoded with the system's default ANSI code page.
             ReadObj = New StreamReader(fileName, System.Text.Encoding.Default)
@@ -46,8 +42,7 @@ Module FileUtil
 
             My.Application.Log.WriteEntry(sTrace, TraceEventType.Stop)
 
-        Catch exp As Exception
-            ex = exp
+        Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":" & sTrace)
             Throw ex
         Finally

@@ -3,13 +3,9 @@ Public Class Form1
     Private intCount As Integer = 0
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         My.Application.Log.WriteEntry("Form1_Load")
-        Dim rtn As Integer
-        rtn = UsbEK.Instance.Info
         ' Info returns 0 when a device is found; any other value shows the not-connected message.
-        If rtn = 0 Then
-            Dim cnt As Integer
-            cnt = UsbEK.Instance.Length
-            Label2.Text = "USB-IO機器は　" & cnt & "台接続されています。"
+        If UsbEK.Instance.Info = 0 Then
+            Label2.Text = "USB-IO機器は　" & UsbEK.Instance.Length & "台接続されています。"
         Else
             Label2.Text = "USB-IO機器が接続されていません。"
         End If
@@ -35,9 +31,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim rtn As Integer
-        rtn = USBIO.uio_find()
-        Label1.Text = "uio_find:" & rtn
+        Label1.Text = "uio_find:" & USBIO.uio_find()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
@@ -119,13 +113,9 @@ Public Class Form1
 
     Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
 
-        Dim rtn0 As Integer
-        rtn0 = UsbEK.Instance.Sensor0
-        Label3.Text = "センサー０の状態:" & rtn0
+        Label3.Text = "センサー０の状態:" & UsbEK.Instance.Sensor0
 
-        Dim rtn1 As Integer
-        rtn1 = UsbEK.Instance.Sensor1
-        Label4.Text = "センサー１の状態:" & rtn1
+        Label4.Text = "センサー１の状態:" & UsbEK.Instance.Sensor1
     End Sub
 
     Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
@@ -142,19 +132,17 @@ Public Class Form1
     Private Sub RobotArmMoveButton1_ClickEvent(ByVal sender As Object, ByVal e As RobotArmMoveButtonEventArgs) Handles RobotArmMoveButton1.ClickEvent
         Dim ptype As Integer
 
-        Dim ptime As Double
         Dim pstart As Boolean
         ptype = e.moveType
-        ptime = e.moveTime
         pstart = e.moveStart
 
 
         ' On press, 1 maps to Left and -1 to Right; any other type sends nothing. Release always
         ' stops the base, whatever the type.
         If pstart = True Then
-            If ptype = 1 Then
+            If ptype = UsbEK.UnitMoveType.Left Then
                 UsbEK.Instance.Base = UsbEK.UnitMoveType.Left
-            ElseIf ptype = -1 Then
+            ElseIf ptype = UsbEK.UnitMoveType.Right Then
                 UsbEK.Instance.Base = UsbEK.UnitMoveType.Right
             End If
         Else

@@ -49,18 +49,17 @@ Public Class LanguageSelect
 
             _img(0) = My.Resources.LS_BacImageOff
             _img(1) = My.Resources.LS_BacImageOn
-            _imgItem(0) = _ButtonInfoType.NON
-            _imgItem(1) = _ButtonInfoType.NON
-            _imgRec(0) = PnlJP.Bounds
-            _imgRec(1) = PnlUS.Bounds
+            _imgItem(_ButtonNameType.JP) = _ButtonInfoType.NON
+            _imgItem(_ButtonNameType.US) = _ButtonInfoType.NON
+            _imgRec(_ButtonNameType.JP) = PnlJP.Bounds
+            _imgRec(_ButtonNameType.US) = PnlUS.Bounds
 
 
             Me.Text = My.Resources.WinTitelLanguage
 
             ' Only when Info returns 0, each device is selected in turn through DevsNo and its
             ' gripper stopped.
-            Dim infoId As Integer = UsbEK.Instance.Info
-            If (infoId = 0) Then
+            If (UsbEK.Instance.Info = 0) Then
                 Dim devCount As Integer = UsbEK.Instance.Length()
                 For i As Integer = 0 To devCount - 1
                     UsbEK.Instance.DevsNo = i
@@ -78,7 +77,6 @@ Public Class LanguageSelect
         My.Application.Log.WriteEntry("PnlJP_US_MouseEnter", TraceEventType.Start)
         Try
             Dim item As Panel = CType(sender, Panel)
-            Dim id As Integer
             Select Case item.Name
                 Case "PnlJP"
                     ' Only the state is stored here. Refresh repaints at once, and the Paint
@@ -99,7 +97,6 @@ Public Class LanguageSelect
         My.Application.Log.WriteEntry("PnlBasic_MouseLeave", TraceEventType.Start)
         Try
             Dim item As Panel = CType(sender, Panel)
-            Dim id As Integer
             Select Case item.Name
                 Case "PnlJP"
                     _imgItem(_ButtonNameType.JP) = _ButtonInfoType.MouseLeave
@@ -118,7 +115,6 @@ Public Class LanguageSelect
         My.Application.Log.WriteEntry("PnlBasic_Click", TraceEventType.Start)
         Try
             Dim item As Panel = CType(sender, Panel)
-            Dim id As Integer
             Select Case item.Name
                 Case "PnlJP"
                     ' False selects Japanese and True selects English.

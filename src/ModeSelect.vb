@@ -363,7 +363,7 @@ Partial Public Class ModeSelect
         ' the file name comes from either the Japanese or the English resource.
         Dim wHelpURL As String = "file://" & System.Windows.Forms.Application.StartupPath & _
             TextUtil.GetMesJP_US(My.Resources.FileHelp, My.Resources.FileHelpUS)
-        Help.ShowHelp(DirectCast(Me.cmdHelp, Control), wHelpURL)
+        Help.ShowHelp(Me.cmdHelp, wHelpURL)
     End Sub
 
 

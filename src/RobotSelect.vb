@@ -41,8 +41,7 @@ Public Class RobotSelect
     '*************************************************************************
     Private Enum _ButtonNameViewType
         ''' <summary>
-        ''' Order matches the _inRec indices and the Select Case numbers in PictureBox1_Click, so
-        ''' reordering changes which screen a click opens.
+        ''' Values are used directly as the _inRec index, so they must stay within 0 to 3.
         ''' </summary>
         ROBOT              '0：   ロボット選択
         PMOT               '1：   目的選択
@@ -158,8 +157,8 @@ Public Class RobotSelect
             Next
             ' Redraws only when the state changes, so moving within or outside a group repaints
             ' nothing.
-            If _inRec(0) <> wHover Then
-                _inRec(0) = wHover
+            If _inRec(_ButtonNameViewType.ROBOT) <> wHover Then
+                _inRec(_ButtonNameViewType.ROBOT) = wHover
                 DrawRobot()
                 Exit Sub
             End If
@@ -170,8 +169,8 @@ Public Class RobotSelect
                     Exit For
                 End If
             Next
-            If _inRec(1) <> wHover Then
-                _inRec(1) = wHover
+            If _inRec(_ButtonNameViewType.PMOT) <> wHover Then
+                _inRec(_ButtonNameViewType.PMOT) = wHover
                 DrawPMOT()
                 Exit Sub
             End If
@@ -180,8 +179,8 @@ Public Class RobotSelect
             If _recBack.Contains(e.Location) Then
                 wHover = _ButtonViewType.Image_On
             End If
-            If _inRec(2) <> wHover Then
-                _inRec(2) = wHover
+            If _inRec(_ButtonNameViewType.BACK) <> wHover Then
+                _inRec(_ButtonNameViewType.BACK) = wHover
                 DrawBack()
                 Exit Sub
             End If
@@ -190,8 +189,8 @@ Public Class RobotSelect
             If _recQuit.Contains(e.Location) Then
                 wHover = _ButtonViewType.Image_On
             End If
-            If _inRec(3) <> wHover Then
-                _inRec(3) = wHover
+            If _inRec(_ButtonNameViewType.QUIT) <> wHover Then
+                _inRec(_ButtonNameViewType.QUIT) = wHover
                 DrawQuit()
                 Exit Sub
             End If
@@ -205,18 +204,18 @@ Public Class RobotSelect
     Private Sub DrawRobot()
         My.Application.Log.WriteEntry("DrawRobot", TraceEventType.Start)
         Try
-            Dim _g As Graphics
-            _g = Me.PictureBox1.CreateGraphics
+            Dim g As Graphics
+            g = Me.PictureBox1.CreateGraphics
             For i As Integer = 0 To _recRA.Length - 1
                 ' Source and destination rectangles are the same, so both images in _img must be
                 ' laid out in PictureBox1's 776 x 468 pixel coordinates. A button at (100,50)
                 ' copies the pixels at (100,50) of the chosen image.
-                _g.DrawImage(_img(_inRec(0)), _recRA(i), _recRA(i), GraphicsUnit.Pixel)
+                g.DrawImage(_img(_inRec(_ButtonNameViewType.ROBOT)), _recRA(i), _recRA(i), GraphicsUnit.Pixel)
             Next
             For i As Integer = 0 To _recRAV.Length - 1
-                _g.DrawImage(_img(_inRec(0)), _recRAV(i), _recRAV(i), GraphicsUnit.Pixel)
+                g.DrawImage(_img(_inRec(_ButtonNameViewType.ROBOT)), _recRAV(i), _recRAV(i), GraphicsUnit.Pixel)
             Next
-            _g.Dispose()
+            g.Dispose()
             My.Application.Log.WriteEntry("DrawRobot", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":DrawRobot")
@@ -227,15 +226,15 @@ Public Class RobotSelect
     Private Sub DrawPMOT()
         My.Application.Log.WriteEntry("DrawPMOT", TraceEventType.Start)
         Try
-            Dim _g As Graphics
-            _g = Me.PictureBox1.CreateGraphics
+            Dim g As Graphics
+            g = Me.PictureBox1.CreateGraphics
             For i As Integer = 0 To _recPM.Length - 1
-                _g.DrawImage(_img(_inRec(1)), _recPM(i), _recPM(i), GraphicsUnit.Pixel)
+                g.DrawImage(_img(_inRec(_ButtonNameViewType.PMOT)), _recPM(i), _recPM(i), GraphicsUnit.Pixel)
             Next
             For i As Integer = 0 To _recPMV.Length - 1
-                _g.DrawImage(_img(_inRec(1)), _recPMV(i), _recPMV(i), GraphicsUnit.Pixel)
+                g.DrawImage(_img(_inRec(_ButtonNameViewType.PMOT)), _recPMV(i), _recPMV(i), GraphicsUnit.Pixel)
             Next
-            _g.Dispose()
+            g.Dispose()
             My.Application.Log.WriteEntry("DrawPMOT", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":DrawPMOT")
@@ -246,10 +245,10 @@ Public Class RobotSelect
     Private Sub DrawBack()
         My.Application.Log.WriteEntry("DrawBack", TraceEventType.Start)
         Try
-            Dim _g As Graphics
-            _g = Me.PictureBox1.CreateGraphics
-            _g.DrawImage(_img(_inRec(2)), _recBack, _recBack, GraphicsUnit.Pixel)
-            _g.Dispose()
+            Dim g As Graphics
+            g = Me.PictureBox1.CreateGraphics
+            g.DrawImage(_img(_inRec(_ButtonNameViewType.BACK)), _recBack, _recBack, GraphicsUnit.Pixel)
+            g.Dispose()
             My.Application.Log.WriteEntry("DrawBack", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":DrawBack")
@@ -260,10 +259,10 @@ Public Class RobotSelect
     Private Sub DrawQuit()
         My.Application.Log.WriteEntry("DrawQuit", TraceEventType.Start)
         Try
-            Dim _g As Graphics
-            _g = Me.PictureBox1.CreateGraphics
-            _g.DrawImage(_img(_inRec(3)), _recQuit, _recQuit, GraphicsUnit.Pixel)
-            _g.Dispose()
+            Dim g As Graphics
+            g = Me.PictureBox1.CreateGraphics
+            g.DrawImage(_img(_inRec(_ButtonNameViewType.QUIT)), _recQuit, _recQuit, GraphicsUnit.Pixel)
+            g.Dispose()
             My.Application.Log.WriteEntry("DrawQuit", TraceEventType.Stop)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":DrawQuit")
@@ -281,22 +280,22 @@ Public Class RobotSelect
             For i As Integer = 0 To _inRec.Length - 1
                 If _inRec(i) = _ButtonViewType.Image_On Then
                     Select Case i
-                        Case 0
+                        Case _ButtonNameViewType.ROBOT
                             ' A fresh ModeSelect is created each time before this form closes.
                             AppConfig.Instance().FrmModeSelect = New ModeSelect()
                             AppConfig.Instance().FrmModeSelect.Show()
                             Me.Close()
-                        Case 1
+                        Case _ButtonNameViewType.PMOT
                             AppConfig.Instance().FrmPmotSelect = New PmotSelect()
                             AppConfig.Instance().FrmPmotSelect.Show()
                             Me.Close()
-                        Case 2
+                        Case _ButtonNameViewType.BACK
                             ' Uses the My.Forms default instance, so an existing undisposed
                             ' LanguageSelect is reused rather than created anew.
                             AppConfig.Instance().FrmLanguageSelect = My.Forms.LanguageSelect
                             AppConfig.Instance().FrmLanguageSelect.Show()
                             Me.Close()
-                        Case 3
+                        Case _ButtonNameViewType.QUIT
                             Application.Exit()
                     End Select
                 End If
