@@ -20,11 +20,11 @@ Public Class RobotArmKeyDirect
     Private _intMoveCount(4) As Integer
     Private _intMoveCountMax(4) As Integer
     Private _intRun As Integer = -1
-    Private _ingGripper(2) As Image
-    Private _ingWrist(2) As Image
-    Private _ingElbow(2) As Image
-    Private _ingShoulder(2) As Image
-    Private _ingBase(2) As Image
+    Private _imgGripper(2) As Image
+    Private _imgWrist(2) As Image
+    Private _imgElbow(2) As Image
+    Private _imgShoulder(2) As Image
+    Private _imgBase(2) As Image
     ''' <summary>
     ''' Per-joint image index: 0 Right, 1 stopped, 2 Left.
     ''' </summary>
@@ -129,25 +129,25 @@ Public Class RobotArmKeyDirect
             'アーム画像
             '*****************
             'ハンドの開閉制御イメージ
-            _ingGripper(0) = My.Resources.RAKD_GripperRight
-            _ingGripper(1) = My.Resources.RAKD_GripperNormal
-            _ingGripper(2) = My.Resources.RAKD_GripperLeft
+            _imgGripper(0) = My.Resources.RAKD_GripperRight
+            _imgGripper(1) = My.Resources.RAKD_GripperNormal
+            _imgGripper(2) = My.Resources.RAKD_GripperLeft
             '手首の上下制御イメージ
-            _ingWrist(0) = My.Resources.RAKD_WristRight
-            _ingWrist(1) = My.Resources.RAKD_WristNormal
-            _ingWrist(2) = My.Resources.RAKD_WristLeft
+            _imgWrist(0) = My.Resources.RAKD_WristRight
+            _imgWrist(1) = My.Resources.RAKD_WristNormal
+            _imgWrist(2) = My.Resources.RAKD_WristLeft
             '肘の制御イメージ
-            _ingElbow(0) = My.Resources.RAKD_ElbowRight
-            _ingElbow(1) = My.Resources.RAKD_ElbowNormal
-            _ingElbow(2) = My.Resources.RAKD_ElbowLeft
+            _imgElbow(0) = My.Resources.RAKD_ElbowRight
+            _imgElbow(1) = My.Resources.RAKD_ElbowNormal
+            _imgElbow(2) = My.Resources.RAKD_ElbowLeft
             '肩の前後制御イメージ
-            _ingShoulder(0) = My.Resources.RAKD_ShoulderRight
-            _ingShoulder(1) = My.Resources.RAKD_ShoulderNormal
-            _ingShoulder(2) = My.Resources.RAKD_ShoulderLeft
+            _imgShoulder(0) = My.Resources.RAKD_ShoulderRight
+            _imgShoulder(1) = My.Resources.RAKD_ShoulderNormal
+            _imgShoulder(2) = My.Resources.RAKD_ShoulderLeft
             'ベースの上下制御イメージ
-            _ingBase(0) = My.Resources.RAKD_BaseRight
-            _ingBase(1) = My.Resources.RAKD_BaseNormal
-            _ingBase(2) = My.Resources.RAKD_BaseLeft
+            _imgBase(0) = My.Resources.RAKD_BaseRight
+            _imgBase(1) = My.Resources.RAKD_BaseNormal
+            _imgBase(2) = My.Resources.RAKD_BaseLeft
             ' Value 1 marks each joint as stopped. ViewButton enables the full button set only
             ' when all five joints are 1.
             For K As Integer = 0 To _intRobotType.Length - 1
@@ -366,7 +366,6 @@ Public Class RobotArmKeyDirect
         Try
             Dim udt As RobotArmMoveButton = CType(sender, RobotArmMoveButton)
             Dim intType As Integer = e.moveType
-            Dim dblTime As Double = e.moveTime
             Dim bolStart As Boolean = e.moveStart
             '******
             'ポート数取得
@@ -1191,14 +1190,13 @@ Public Class RobotArmKeyDirect
             If _bolDirty Then
                 Dim screen As Integer
                 screen = CInt(MessageBox.Show(TextUtil.GetMesJP_US(My.Resources.Mes_RAKD_SaveFile01 & vbCrLf & My.Resources.Mes_RAKD_SaveFile02, My.Resources.Mes_RAKD_SaveFile02US), My.Resources.MesBoxTitle_RAKD, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1))
-                ' 6 is DialogResult.Yes and 2 is DialogResult.Cancel. No falls through and closes
-                ' without saving.
-                If screen = 6 Then
+                ' No falls through and closes without saving.
+                If screen = DialogResult.Yes Then
                     '保存
                     SaveFileData(_SaveFileName)
                     ' A save that failed or was cancelled leaves the flag set: stay, as Cancel does.
                     If _bolDirty Then Exit Sub
-                ElseIf screen = 2 Then
+                ElseIf screen = DialogResult.Cancel Then
                     '中止
                     Exit Sub
                 End If
@@ -1220,7 +1218,7 @@ Public Class RobotArmKeyDirect
     End Sub
 #End Region
 #Region "アーム表示"
-    Private Sub DrawRobotArm2(ByVal intGripper As Integer, ByVal intWrist As Integer, ByVal intElbor As Integer, ByVal intShoulder As Integer, ByVal intBase As Integer)
+    Private Sub DrawRobotArm2(ByVal intGripper As Integer, ByVal intWrist As Integer, ByVal intElbow As Integer, ByVal intShoulder As Integer, ByVal intBase As Integer)
         My.Application.Log.WriteEntry("DrawRobotArm", TraceEventType.Start)
         Try
             My.Application.Log.WriteEntry("DrawRobotArm", TraceEventType.Stop)
@@ -1240,7 +1238,7 @@ Public Class RobotArmKeyDirect
             ''手首
             Dim pntWrist As New Point(64, 55)
             ''肘
-            Dim pntElbor As New Point(125, 70)
+            Dim pntElbow As New Point(125, 70)
             ''肩
             Dim pntShoulder As New Point(198, 104)
             ''ベース
@@ -1251,24 +1249,24 @@ Public Class RobotArmKeyDirect
             'ベースを描画
             g.DrawImage(Me.BackgroundImage, rectImageDest, rectImageDest, GraphicsUnit.Pixel)
 
-            g.DrawImage(_ingGripper(_intRobotType(0)), pntGripper.X, pntGripper.Y, _
-                New Rectangle(0, 0, _ingGripper(_intRobotType(0)).Width, _ingGripper(_intRobotType(0)).Height), _
+            g.DrawImage(_imgGripper(_intRobotType(0)), pntGripper.X, pntGripper.Y, _
+                New Rectangle(0, 0, _imgGripper(_intRobotType(0)).Width, _imgGripper(_intRobotType(0)).Height), _
                 GraphicsUnit.Pixel)
             ''手首を描画
-            g.DrawImage(_ingWrist(_intRobotType(1)), pntWrist.X, pntWrist.Y, _
-                    New Rectangle(0, 0, _ingWrist(_intRobotType(1)).Width, _ingWrist(_intRobotType(1)).Height), _
+            g.DrawImage(_imgWrist(_intRobotType(1)), pntWrist.X, pntWrist.Y, _
+                    New Rectangle(0, 0, _imgWrist(_intRobotType(1)).Width, _imgWrist(_intRobotType(1)).Height), _
                     GraphicsUnit.Pixel)
             ''肘を描画
-            g.DrawImage(_ingElbow(_intRobotType(2)), pntElbor.X, pntElbor.Y, _
-                    New Rectangle(0, 0, _ingElbow(_intRobotType(2)).Width, _ingElbow(_intRobotType(2)).Height), _
+            g.DrawImage(_imgElbow(_intRobotType(2)), pntElbow.X, pntElbow.Y, _
+                    New Rectangle(0, 0, _imgElbow(_intRobotType(2)).Width, _imgElbow(_intRobotType(2)).Height), _
                     GraphicsUnit.Pixel)
             ''ベース部分を描画
-            g.DrawImage(_ingBase(_intRobotType(4)), pntBase.X, pntBase.Y, _
-                    New Rectangle(0, 0, _ingBase(_intRobotType(4)).Width, _ingBase(_intRobotType(4)).Height), _
+            g.DrawImage(_imgBase(_intRobotType(4)), pntBase.X, pntBase.Y, _
+                    New Rectangle(0, 0, _imgBase(_intRobotType(4)).Width, _imgBase(_intRobotType(4)).Height), _
                     GraphicsUnit.Pixel)
             ''肩を描画
-            g.DrawImage(_ingShoulder(_intRobotType(3)), pntShoulder.X, pntShoulder.Y, _
-                    New Rectangle(0, 0, _ingShoulder(_intRobotType(3)).Width, _ingShoulder(_intRobotType(3)).Height), _
+            g.DrawImage(_imgShoulder(_intRobotType(3)), pntShoulder.X, pntShoulder.Y, _
+                    New Rectangle(0, 0, _imgShoulder(_intRobotType(3)).Width, _imgShoulder(_intRobotType(3)).Height), _
                     GraphicsUnit.Pixel)
             My.Application.Log.WriteEntry("DrawRobotArm", TraceEventType.Stop)
         Catch ex As Exception
@@ -1286,7 +1284,7 @@ Public Class RobotArmKeyDirect
         ''手首
         Dim pntWrist As New Point(64, 55)
         ''肘
-        Dim pntElbor As New Point(125, 70)
+        Dim pntElbow As New Point(125, 70)
         ''肩
         Dim pntShoulder As New Point(198, 104)
         ''ベース
@@ -1318,24 +1316,24 @@ Public Class RobotArmKeyDirect
         'ベースを描画
         g.DrawImage(Me.BackgroundImage, rectImageDest, rectImageDest, GraphicsUnit.Pixel)
 
-        g.DrawImage(_ingGripper(_intRobotType(0)), pntGripper.X, pntGripper.Y, _
-            New Rectangle(0, 0, _ingGripper(_intRobotType(0)).Width, _ingGripper(_intRobotType(0)).Height), _
+        g.DrawImage(_imgGripper(_intRobotType(0)), pntGripper.X, pntGripper.Y, _
+            New Rectangle(0, 0, _imgGripper(_intRobotType(0)).Width, _imgGripper(_intRobotType(0)).Height), _
             GraphicsUnit.Pixel)
         ''手首を描画
-        g.DrawImage(_ingWrist(_intRobotType(1)), pntWrist.X, pntWrist.Y, _
-                New Rectangle(0, 0, _ingWrist(_intRobotType(1)).Width, _ingWrist(_intRobotType(1)).Height), _
+        g.DrawImage(_imgWrist(_intRobotType(1)), pntWrist.X, pntWrist.Y, _
+                New Rectangle(0, 0, _imgWrist(_intRobotType(1)).Width, _imgWrist(_intRobotType(1)).Height), _
                 GraphicsUnit.Pixel)
         ''肘を描画
-        g.DrawImage(_ingElbow(_intRobotType(2)), pntElbor.X, pntElbor.Y, _
-                New Rectangle(0, 0, _ingElbow(_intRobotType(2)).Width, _ingElbow(_intRobotType(2)).Height), _
+        g.DrawImage(_imgElbow(_intRobotType(2)), pntElbow.X, pntElbow.Y, _
+                New Rectangle(0, 0, _imgElbow(_intRobotType(2)).Width, _imgElbow(_intRobotType(2)).Height), _
                 GraphicsUnit.Pixel)
         ''ベース部分を描画
-        g.DrawImage(_ingBase(_intRobotType(4)), pntBase.X, pntBase.Y, _
-                New Rectangle(0, 0, _ingBase(_intRobotType(4)).Width, _ingBase(_intRobotType(4)).Height), _
+        g.DrawImage(_imgBase(_intRobotType(4)), pntBase.X, pntBase.Y, _
+                New Rectangle(0, 0, _imgBase(_intRobotType(4)).Width, _imgBase(_intRobotType(4)).Height), _
                 GraphicsUnit.Pixel)
         ''肩を描画
-        g.DrawImage(_ingShoulder(_intRobotType(3)), pntShoulder.X, pntShoulder.Y, _
-                New Rectangle(0, 0, _ingShoulder(_intRobotType(3)).Width, _ingShoulder(_intRobotType(3)).Height), _
+        g.DrawImage(_imgShoulder(_intRobotType(3)), pntShoulder.X, pntShoulder.Y, _
+                New Rectangle(0, 0, _imgShoulder(_intRobotType(3)).Width, _imgShoulder(_intRobotType(3)).Height), _
                 GraphicsUnit.Pixel)
     End Sub
 #End Region
@@ -1350,7 +1348,7 @@ Public Class RobotArmKeyDirect
             If _bolDirty Then
                 Dim screen As Integer
                 screen = CInt(MessageBox.Show(TextUtil.GetMesJP_US(My.Resources.Mes_RAKD_SaveFile01 & vbCrLf & My.Resources.Mes_RAKD_SaveFile02, My.Resources.Mes_RAKD_SaveFile02US), My.Resources.MesBoxTitle_RAKD, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1))
-                If screen = 6 Then
+                If screen = DialogResult.Yes Then
                     '保存
                     SaveFileData(_SaveFileName)
                     ' A save that failed or was cancelled leaves the flag set: stay, as Cancel does.
@@ -1358,7 +1356,7 @@ Public Class RobotArmKeyDirect
                         e.Cancel = True
                         Exit Sub
                     End If
-                ElseIf screen = 2 Then
+                ElseIf screen = DialogResult.Cancel Then
                     '中止
                     e.Cancel = True
                     Exit Sub

@@ -35,8 +35,8 @@ Public Class RobotArmKeyDirectProguramu
     '''<summary>
     '''RobotArmKeyDirectProguramuをアクティブにする.
     '''</summary>
-    Public Sub ActivateRobotArmKeyDirectProguramu(ByVal ListNo As Integer, ByVal Counter As String)
-      Dim e As New RobotArmKeyDirectProguramuEventArgs(ListNo, Counter)
+    Public Sub ActivateRobotArmKeyDirectProguramu(ByVal ListNo As Integer, ByVal Second As String)
+      Dim e As New RobotArmKeyDirectProguramuEventArgs(ListNo, Second)
       RaiseEvent ClickEvent(Me, e)
     End Sub
     '''<summary>
@@ -50,7 +50,6 @@ Public Class RobotArmKeyDirectProguramu
         End Get
         Set(ByVal value As String)
             'プロパティの値が変更された時発生する
-            Dim strOldValue As String = strSecond         '古い値
             ' The raw string is kept as given, so the Second getter returns it unchanged rather
             ' than the rebuilt GetSecond form.
             strSecond = value  '新しい値
@@ -69,7 +68,6 @@ Public Class RobotArmKeyDirectProguramu
         End Get
         Set(ByVal value As Boolean)
             'プロパティの値が変更された時発生する
-            Dim oldValue As Boolean = blnSelect         '古い値
             ' Setting this only repaints. It never raises ClickEvent.
             blnSelect = value  '新しい値
             'プロパティの値が変更された時の処理

@@ -136,14 +136,12 @@ Partial Public Class RobotArmKeyDirectProguramuList
         My.Application.Log.WriteEntry("DrawPicList", TraceEventType.Start)
         Try
             Dim iDis, sda, drivNum As Integer
-            Dim fnt As New Font("", 8, FontStyle.Regular)
             Dim PosDraw As Point
             Dim pos As Rectangle
             Dim posNum As Rectangle
             Dim posView As Rectangle
-            Dim msg As String
             Dim posInsertY As Integer
-            Dim mvType, invmc As Integer
+            Dim invmc As Integer
             Dim Pointing As Point
 
             'ビュー
@@ -219,8 +217,6 @@ Partial Public Class RobotArmKeyDirectProguramuList
                             '描画
                             g.DrawImage(_imgMove, pos, posNum, GraphicsUnit.Pixel)
 
-                            msg = "(" & drivNum & "," & mo & "):" & intMoveType(drivNum, mo) & ":" & intMoveCount(drivNum, mo)
-
                             'カウント
                             invmc = intMoveCount(drivNum, mo)
                             ' The count is right-aligned inside the icon's bottom-right corner,
@@ -234,7 +230,6 @@ Partial Public Class RobotArmKeyDirectProguramuList
                 End If
 
             Next
-            fnt.Dispose()
 
             My.Application.Log.WriteEntry("DrawPicList", TraceEventType.Stop)
         Catch ex As Exception
@@ -272,12 +267,12 @@ Partial Public Class RobotArmKeyDirectProguramuList
             Call InitItemSize()
             Dim drivNum As Integer
             '全体のサイズを設定
-            Dim pictureBox As Size
+            Dim newSize As Size
             If _intMax < 0 Then
                 ' The width is always five icons. An empty list still keeps one row of height.
-                pictureBox = New Size(_ItemSize.Width * 5 + _PANEL_MARGIN.X * 5, _ItemSize.Height * 1 + _PANEL_MARGIN.Y * 1)
+                newSize = New Size(_ItemSize.Width * 5 + _PANEL_MARGIN.X * 5, _ItemSize.Height * 1 + _PANEL_MARGIN.Y * 1)
             Else
-                pictureBox = New Size(_ItemSize.Width * 5 + _PANEL_MARGIN.X * 5, _ItemSize.Height * (_intMax + 1) + _PANEL_MARGIN.Y * (_intMax + 1))
+                newSize = New Size(_ItemSize.Width * 5 + _PANEL_MARGIN.X * 5, _ItemSize.Height * (_intMax + 1) + _PANEL_MARGIN.Y * (_intMax + 1))
             End If
             If Not IsNothing(_root) Then
                 ''ルートが設定されていたら高さをここで調整する
@@ -290,15 +285,15 @@ Partial Public Class RobotArmKeyDirectProguramuList
                     drivNum = buf1 \ _root.Height
                     If buf1 Mod _root.Height > 0 Then drivNum = drivNum + 1
                 End If
-                pictureBox.Height = drivNum * _root.Height
+                newSize.Height = drivNum * _root.Height
                 ' Setting Size raises OnResize, which calls this method again. Comparing heights
                 ' stops the repeat once the height matches.
-                If pictureBox.Height <> Me.Height Then
-                    Me.Size = pictureBox
+                If newSize.Height <> Me.Height Then
+                    Me.Size = newSize
                 End If
             Else
                 '設定されていなければ自己の高さ
-                Me.Size = pictureBox
+                Me.Size = newSize
             End If
             My.Application.Log.WriteEntry("ReSizeListMax", TraceEventType.Stop)
         Catch ex As Exception
@@ -482,8 +477,8 @@ Partial Public Class RobotArmKeyDirectProguramuList
         Try
 
             Dim bl As Boolean
-            Dim _Temporary1(,) As Integer
-            Dim _Temporary2(,) As Integer
+            Dim savedType(,) As Integer
+            Dim savedCount(,) As Integer
             Dim sdat As Integer
             Dim dat() As String
             Dim vals1() As String
@@ -509,14 +504,14 @@ Partial Public Class RobotArmKeyDirectProguramuList
                 bl = False
             End If
 
-            ReDim _Temporary1(sdat, 4)
-            ReDim _Temporary2(sdat, 4)
+            ReDim savedType(sdat, 4)
+            ReDim savedCount(sdat, 4)
             If insertType = 1 Then
                 'バッファー保存
-                For i = 0 To _Temporary1.GetLength(0) - 1
+                For i = 0 To savedType.GetLength(0) - 1
                     For j = 0 To 4
-                        _Temporary1(i, j) = intMoveType(i + _intInsert, j)
-                        _Temporary2(i, j) = intMoveCount(i + _intInsert, j)
+                        savedType(i, j) = intMoveType(i + _intInsert, j)
+                        savedCount(i, j) = intMoveCount(i + _intInsert, j)
                     Next
                 Next
             End If
@@ -554,11 +549,11 @@ Partial Public Class RobotArmKeyDirectProguramuList
             If bl Then
                 ' Example: 5 entries with 2 selected saves rows 2 to 4. Two loaded lines fill rows
                 ' 2 and 3, and the saved rows move to 4 to 6, so _intMax becomes 6.
-                For i2 = 0 To _Temporary1.GetLength(0) - 1
+                For i2 = 0 To savedType.GetLength(0) - 1
                     _intMax = _intMax + 1
-                    For j2 = 0 To _Temporary1.GetLength(1) - 1
-                        intMoveType(_intMax, j2) = _Temporary1(i2, j2)
-                        intMoveCount(_intMax, j2) = _Temporary2(i2, j2)
+                    For j2 = 0 To savedType.GetLength(1) - 1
+                        intMoveType(_intMax, j2) = savedType(i2, j2)
+                        intMoveCount(_intMax, j2) = savedCount(i2, j2)
                     Next
                 Next
             End If

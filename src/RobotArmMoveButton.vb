@@ -21,7 +21,7 @@ Public Class RobotArmMoveButton
     Private imgOpenMax As Image                                 '開くときの画像
     Private imgCloseMax As Image                                '閉じるときの画像
 
-    Private blnSift As Boolean = False                          'SHIFTキー保存用
+    Private blnShift As Boolean = False                         'SHIFTキー保存用
     Private blnLeft As Boolean = False                          '左キー保存用
     Private blnRight As Boolean = False                         '右キー保存用
 
@@ -192,7 +192,7 @@ Public Class RobotArmMoveButton
             _intCounterWidth1 = CType(Int(_intCounterWidth / 13), Integer)
 
             'タイマーコントロール
-            Timer1.Interval = CInt(200)
+            Timer1.Interval = 200
             Timer1.Enabled = False
 
             '自コントロールの大きさ
@@ -217,7 +217,7 @@ Public Class RobotArmMoveButton
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub PictureBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub RobotArmMoveButton_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
 
         My.Application.Log.WriteEntry("Button_Robot_Move_MouseDown", TraceEventType.Start)
 
@@ -238,30 +238,30 @@ Public Class RobotArmMoveButton
 
     End Sub
 
-    Private Sub MoveDown(ByVal e As Integer)
+    Private Sub MoveDown(ByVal direction As Integer)
         My.Application.Log.WriteEntry("MoveDown", TraceEventType.Start)
 
         Try
-            ' A press stops the move instead of starting one in two cases: Esc (e = 0), and any
-            ' press without Shift while a Shift-started move is held. Both set blnMouseDownStop,
+            ' A press stops the move instead of starting one in two cases: Esc (direction = 0), and
+            ' any press without Shift while a Shift-started move is held. Both set blnMouseDownStop,
             ' so the next release is swallowed and raises no second stop; Esc sets it only on the
             ' button whose key or button is still held down. A press with Shift latches the move,
             ' so releasing the key or button leaves it running.
-            If e = 0 Then
+            If direction = 0 Then
                 blnMouseDownStop = intLRFlag <> 0 And Not blnHolding
                 MoveStop()
                 Exit Sub
-            ElseIf Not blnSift And blnHolding Then
+            ElseIf Not blnShift And blnHolding Then
                 MoveStop()
                 blnMouseDownStop = True
                 Exit Sub
-            ElseIf blnSift Then
+            ElseIf blnShift Then
                 blnHolding = True
             End If
 
-            If e = 1 Then
+            If direction = 1 Then
                 intLRFlag = 1
-            ElseIf e = -1 Then
+            ElseIf direction = -1 Then
                 intLRFlag = -1
             End If
 
@@ -281,7 +281,7 @@ Public Class RobotArmMoveButton
         End Try
     End Sub
 
-    Private Sub PictureBox1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
+    Private Sub RobotArmMoveButton_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
 
         My.Application.Log.WriteEntry("Button_Robot_Move_MouseUp", TraceEventType.Start)
 
@@ -301,7 +301,7 @@ Public Class RobotArmMoveButton
 
     End Sub
 
-    Private Sub MoveUp(ByVal e As Integer)
+    Private Sub MoveUp(ByVal direction As Integer)
         My.Application.Log.WriteEntry("MoveUp", TraceEventType.Start)
         Try
             ' A Shift-latched move ignores releases. It ends only on a later press without Shift,
@@ -396,7 +396,7 @@ Public Class RobotArmMoveButton
         My.Application.Log.WriteEntry("SetKeyDown", TraceEventType.Start)
         Try
             'キーボードの押下状態を保持する
-            blnKeyArray(CType(e.KeyCode, Integer)) = True
+            blnKeyArray(e.KeyCode) = True
 
             ' Esc stops the move whatever the MoveType.
             If e.KeyCode = Keys.Escape Then 'ESCキー
@@ -404,7 +404,7 @@ Public Class RobotArmMoveButton
             End If
 
             ' Read before the joint keys so MoveDown sees whether Shift was held with this key.
-            blnSift = e.Shift
+            blnShift = e.Shift
 
             ' Each instance acts only on the two keys of its MoveType: Z/A, X/S, C/D, V/F or B/G.
             ' The first of each pair moves with flag 1 and the second with -1.
@@ -475,9 +475,9 @@ Public Class RobotArmMoveButton
         My.Application.Log.WriteEntry("SetKeyUp", TraceEventType.Start)
         Try
             'キーボードの押下状態を保持する
-            blnKeyArray(CType(e.KeyCode, Integer)) = False
+            blnKeyArray(e.KeyCode) = False
 
-            blnSift = e.Shift
+            blnShift = e.Shift
 
             Select Case udtButtonType
                 Case ButtonType.Gripper
@@ -546,7 +546,7 @@ Public Class RobotArmMoveButton
 
         If key.Length > 0 Then
         End If
-        If blnSift Then
+        If blnShift Then
         End If
     End Sub
 
@@ -568,17 +568,17 @@ Public Class RobotArmMoveButton
     ''' left goes 400, 200, 0, then 200 to the left.
     ''' </summary>
     Private Sub CountUp()
-        intMoveTime = intMoveTime + CInt(Timer1.Interval)
+        intMoveTime = intMoveTime + Timer1.Interval
         If intLROldFlag = 0 Then
-            intMoveTimeMax = intMoveTimeMax + CInt(Timer1.Interval)
+            intMoveTimeMax = intMoveTimeMax + Timer1.Interval
             intLROldFlag = intLRFlag
         ElseIf intLROldFlag = intLRFlag Then
-            intMoveTimeMax = intMoveTimeMax + CInt(Timer1.Interval)
-        ElseIf intMoveTimeMax <= CInt(Timer1.Interval) Then
+            intMoveTimeMax = intMoveTimeMax + Timer1.Interval
+        ElseIf intMoveTimeMax <= Timer1.Interval Then
             intLROldFlag = 0
             intMoveTimeMax = 0
         Else
-            intMoveTimeMax = intMoveTimeMax - CInt(Timer1.Interval)
+            intMoveTimeMax = intMoveTimeMax - Timer1.Interval
         End If
         Me.Refresh()
     End Sub

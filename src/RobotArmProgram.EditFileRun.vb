@@ -292,14 +292,14 @@ Partial Public Class RobotArmProgram
                         MessageBox.Show(GetMesJP_US(My.Resources.Mes_RAP_001, My.Resources.Mes_RAP_001US), My.Resources.MesBoxTitle_RAP)
                         Exit Sub
                     End If
-                    Dim strFileDate(cnt - 1) As String
+                    Dim strFileData(cnt - 1) As String
                     Dim DataCount As Integer = 0
                     Dim stRead As New System.IO.StreamReader(OpenFileDialog1.FileName _
                         , System.Text.Encoding.Default)
                     Dim strTmp As String = stRead.ReadLine()
                     ' ファイルの最後まで読み込み
                     While Not strTmp Is Nothing
-                        strFileDate(DataCount) = strTmp
+                        strFileData(DataCount) = strTmp
                         DataCount = DataCount + 1
                         strTmp = stRead.ReadLine()
                     End While
@@ -312,7 +312,7 @@ Partial Public Class RobotArmProgram
                     ElseIf radLineOverride.Checked = True Then
                         ins = 0
                     End If
-                    picProgramList.AddItemFile(ins, strFileDate)
+                    picProgramList.AddItemFile(ins, strFileData)
                 End If
             End If
             ' Import marks the program dirty only when the row count changed.
@@ -468,14 +468,14 @@ Partial Public Class RobotArmProgram
                         MessageBox.Show(GetMesJP_US(My.Resources.Mes_RAP_001, My.Resources.Mes_RAP_001US), My.Resources.MesBoxTitle_RAP)
                         Exit Sub
                     End If
-                    Dim strFileDate(cnt - 1) As String
+                    Dim strFileData(cnt - 1) As String
                     Dim DataCount As Integer = 0
                     Dim stRead As New System.IO.StreamReader(OpenFileDialog1.FileName _
                         , System.Text.Encoding.Default)
                     Dim strTmp As String = stRead.ReadLine()
                     ' ファイルの最後まで読み込み
                     While Not strTmp Is Nothing
-                        strFileDate(DataCount) = strTmp
+                        strFileData(DataCount) = strTmp
                         DataCount = DataCount + 1
                         strTmp = stRead.ReadLine()
                     End While
@@ -483,8 +483,7 @@ Partial Public Class RobotArmProgram
                     ' Open replaces the program. The list is cleared, then the file is appended
                     ' with mode 2.
                     picProgramList.initData()
-                    Dim ins As Integer = 2
-                    picProgramList.AddItemFile(ins, strFileDate)
+                    picProgramList.AddItemFile(2, strFileData)
                 End If
             End If
             ' The panel is refreshed again so the import button reflects the new row count.
@@ -550,15 +549,14 @@ Partial Public Class RobotArmProgram
                 If _RunMoveCount(i) > 0 Then
                     ' A count above zero maps to a field value as (count - 200) / 1000. For
                     ' example, 3800 gives 3.6 and 200 or 100 gives 0.
-                    Dim dec1 As Decimal = Math.Max(0, (_RunMoveCount(i) - 200) / 1000)
-                    _nupMove(i).Value = dec1
+                    _nupMove(i).Value = Math.Max(0, (_RunMoveCount(i) - 200) / 1000)
                     If _radListMove(i, _RunMoveType(i)).Checked = False Then
                         _radListMove(i, _RunMoveType(i)).Checked = True
                     End If
                 Else
-                    ' A count of zero or less selects radio index 1 and clears the field.
-                    If _radListMove(i, 1).Checked = False Then
-                        _radListMove(i, 1).Checked = True
+                    ' A count of zero or less selects the stop radio button and clears the field.
+                    If _radListMove(i, RAP_Logical_Direction.Stop_).Checked = False Then
+                        _radListMove(i, RAP_Logical_Direction.Stop_).Checked = True
                     End If
                     _nupMove(i).Value = 0
                 End If

@@ -252,9 +252,7 @@ Partial Public Class RobotArmProgram
     End Sub
     Private Sub ProguramuListUp()
         Dim point As Point
-        Dim sList As Size
 
-        sList = picProgramList.Size
         If pnlList.AutoScroll Then
             point = New Point(-pnlList.AutoScrollPosition.X, -pnlList.AutoScrollPosition.Y)
             ' Stops at offset 0, the top of the list, instead of going negative.
@@ -278,9 +276,7 @@ Partial Public Class RobotArmProgram
     End Sub
     Private Sub ProguramuListLeft()
         Dim point As Point
-        Dim sList As Size
 
-        sList = picProgramList.Size
         If pnlList.AutoScroll Then
             point = New Point(-pnlList.AutoScrollPosition.X, -pnlList.AutoScrollPosition.Y)
             If (point.X - _CHANGING_LINE.X) >= 0 Then
@@ -357,7 +353,6 @@ Partial Public Class RobotArmProgram
         My.Application.Log.WriteEntry("picProgramList_ClickEvent", TraceEventType.Start)
         Try
             Dim jbsTemp As RobotArmProguramItem
-            Dim decTemp As Decimal
             jbsTemp = e.item
             Select Case jbsTemp.ViewType
                 Case RobotArmProguramItem.RAP_ViewType.RAP_Move
@@ -365,16 +360,15 @@ Partial Public Class RobotArmProgram
                     _RunMoveType = jbsTemp.MoveType
                     _RunMoveCount = jbsTemp.MoveCount
                     For i As Integer = 0 To _RunMoveType.Length - 1
-                        ' Counts are stored in thousandths of the displayed unit: 2500 shows as
-                        ' 2.5.
-                        decTemp = _RunMoveCount(i) / 1000
                         ' The second index of _radListMove is the move type, so every MoveType
                         ' value must be a valid column; the first index ties row i to _nupMove(i),
                         ' and MoveCount needs at least as many entries as MoveType.
                         Me._radListMove(i, _RunMoveType(i)).Checked = True
                         ' NumericUpDown.Value throws ArgumentOutOfRangeException outside Minimum
                         ' to Maximum, so the converted count must fit this control's range.
-                        Me._nupMove(i).Value = decTemp
+                        ' Counts are stored in thousandths of the displayed unit: 2500 shows as
+                        ' 2.5.
+                        Me._nupMove(i).Value = _RunMoveCount(i) / 1000
                     Next
                 Case RobotArmProguramItem.RAP_ViewType.RAP_FOR
                     ViewLogicalPanel(RAP_ViewLogicalType.RAP_FOR)

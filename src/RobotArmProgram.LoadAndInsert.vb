@@ -213,13 +213,11 @@ Partial Public Class RobotArmProgram
 
             'ラジオボタン用の配列の初期化
             '配列への登録
-            _chkLogical(4) = chkMove
-            ' The index order is 0 IF, 1 FOR, 2 GOTO, 3 LABEL, 4 MOVE. _plnLogical below uses the
-            ' same order.
-            _chkLogical(1) = chkFor
-            _chkLogical(0) = chkIF
-            _chkLogical(2) = chkGOTO
-            _chkLogical(3) = chkLabel
+            _chkLogical(RAP_ViewLogicalType.RAP_Move) = chkMove
+            _chkLogical(RAP_ViewLogicalType.RAP_FOR) = chkFor
+            _chkLogical(RAP_ViewLogicalType.RAP_IF) = chkIF
+            _chkLogical(RAP_ViewLogicalType.RAP_GOTO) = chkGOTO
+            _chkLogical(RAP_ViewLogicalType.RAP_LABEL) = chkLabel
             _cmdLogical(0) = cmdNext
             _cmdLogical(1) = cmdEndIf
             _cmdLogical(2) = cmdImport
@@ -236,12 +234,12 @@ Partial Public Class RobotArmProgram
             _radLine(2) = radLineOverride
 
             '配列への登録
-            _plnLogical(4) = pnlMove
+            _plnLogical(RAP_ViewLogicalType.RAP_Move) = pnlMove
             ' FOR, GOTO and LABEL share pnlFor, because all three take their number from numKaisu.
-            _plnLogical(1) = pnlFor
-            _plnLogical(0) = pnlIf
-            _plnLogical(2) = pnlFor
-            _plnLogical(3) = pnlFor
+            _plnLogical(RAP_ViewLogicalType.RAP_FOR) = pnlFor
+            _plnLogical(RAP_ViewLogicalType.RAP_IF) = pnlIf
+            _plnLogical(RAP_ViewLogicalType.RAP_GOTO) = pnlFor
+            _plnLogical(RAP_ViewLogicalType.RAP_LABEL) = pnlFor
             'SelectIfの可視化
             chkSelectIf.Checked = False
             'リストにStartとEndを置く
@@ -254,21 +252,21 @@ Partial Public Class RobotArmProgram
             'キャラクタービュー(ロボットアーム)用ラジオボタン
             '配列への登録(0>グリッパー、1>手首 2>肘 3>肩 4>ベース)
             'L>左 R>右 S>停止
-            _radListMove(0, 0) = radGripperR
-            _radListMove(0, 1) = radGripperS
-            _radListMove(0, 2) = radGripperL
-            _radListMove(1, 0) = radWristR
-            _radListMove(1, 1) = radWristS
-            _radListMove(1, 2) = radWristL
-            _radListMove(2, 0) = radElbowR
-            _radListMove(2, 1) = radElbowS
-            _radListMove(2, 2) = radElbowL
-            _radListMove(3, 0) = radShoulderR
-            _radListMove(3, 1) = radShoulderS
-            _radListMove(3, 2) = radShoulderL
-            _radListMove(4, 0) = radBaseR
-            _radListMove(4, 1) = radBaseS
-            _radListMove(4, 2) = radBaseL
+            _radListMove(0, RAP_Logical_Direction.Right) = radGripperR
+            _radListMove(0, RAP_Logical_Direction.Stop_) = radGripperS
+            _radListMove(0, RAP_Logical_Direction.Left) = radGripperL
+            _radListMove(1, RAP_Logical_Direction.Right) = radWristR
+            _radListMove(1, RAP_Logical_Direction.Stop_) = radWristS
+            _radListMove(1, RAP_Logical_Direction.Left) = radWristL
+            _radListMove(2, RAP_Logical_Direction.Right) = radElbowR
+            _radListMove(2, RAP_Logical_Direction.Stop_) = radElbowS
+            _radListMove(2, RAP_Logical_Direction.Left) = radElbowL
+            _radListMove(3, RAP_Logical_Direction.Right) = radShoulderR
+            _radListMove(3, RAP_Logical_Direction.Stop_) = radShoulderS
+            _radListMove(3, RAP_Logical_Direction.Left) = radShoulderL
+            _radListMove(4, RAP_Logical_Direction.Right) = radBaseR
+            _radListMove(4, RAP_Logical_Direction.Stop_) = radBaseS
+            _radListMove(4, RAP_Logical_Direction.Left) = radBaseL
             'キャラクタービュー(ロボットアーム)用トラックバーの初期設定
             ReDim _barMove(4)
             '配列への登録(0>グリッパー、1>手首 2>肘 3>肩 4>ベース)
@@ -458,15 +456,13 @@ Partial Public Class RobotArmProgram
             Dim i As Integer
             '5つの値を設定する
             For i = 0 To jobs.Length - 1
-                ' Column 1 must be the stop button and columns 0 and 2 the two directions, as
-                ' registered in the load handler. If none of the three is checked, jobs and times
-                ' keep 0.
-                If _radListMove(i, 1).Checked = True Then
+                ' If none of the three is checked, jobs and times keep 0.
+                If _radListMove(i, RAP_Logical_Direction.Stop_).Checked = True Then
                     jobs(i) = RAP_Logical_Direction.Stop_
                     ' A stop entry still keeps its time, so a pure pause can be stored. Stop with
                     ' a value of 3 gives times = 3000 and counts toward intTimeAll.
                     times(i) = _nupMove(i).Value * 1000
-                ElseIf _radListMove(i, 0).Checked = True Then
+                ElseIf _radListMove(i, RAP_Logical_Direction.Right).Checked = True Then
                     ' A direction with a zero value is stored as Stop_ with time 0, so a chosen
                     ' direction alone never makes a move.
                     If _nupMove(i).Value = 0 Then
@@ -478,7 +474,7 @@ Partial Public Class RobotArmProgram
                     ' The box range is 0 to 99, so a time lies between 0 and 99000. Five joints at
                     ' 99 total 495000, which stays within Integer.
                     times(i) = _nupMove(i).Value * 1000
-                ElseIf _radListMove(i, 2).Checked = True Then
+                ElseIf _radListMove(i, RAP_Logical_Direction.Left).Checked = True Then
                     If _nupMove(i).Value = 0 Then
                         jobs(i) = RAP_Logical_Direction.Stop_
                     Else

@@ -106,24 +106,24 @@ Public Class RobotArmProgramList
         _intMax = -1
         ' Images must be loaded before Start and End are built, because getViewSize reads their
         ' sizes.
-        _imgProList(0, 0) = My.Resources.RAP_ListItem_StartOff
-        _imgProList(0, 1) = My.Resources.RAP_ListItem_StartOn
-        _imgProList(1, 0) = My.Resources.RAP_ListItem_EndOff
-        _imgProList(1, 1) = My.Resources.RAP_ListItem_EndOn
-        _imgProList(4, 0) = My.Resources.RAP_ListItem_ForOff
-        _imgProList(4, 1) = My.Resources.RAP_ListItem_ForOn
-        _imgProList(5, 0) = My.Resources.RAP_ListItem_NextOff
-        _imgProList(5, 1) = My.Resources.RAP_ListItem_NextOn
-        _imgProList(6, 0) = My.Resources.RAP_ListItem_GotoOff
-        _imgProList(6, 1) = My.Resources.RAP_ListItem_GotoOn
-        _imgProList(7, 0) = My.Resources.RAP_ListItem_LabelOff
-        _imgProList(7, 1) = My.Resources.RAP_ListItem_LabelOn
-        _imgProList(2, 0) = My.Resources.RAP_ListItem_IfOff
-        _imgProList(2, 1) = My.Resources.RAP_ListItem_IfOn
-        _imgProList(3, 0) = My.Resources.RAP_ListItem_EndIfOff
-        _imgProList(3, 1) = My.Resources.RAP_ListItem_EndIfOn
-        _imgProList(8, 0) = My.Resources.RAP_ListItem_MoveOff
-        _imgProList(8, 1) = My.Resources.RAP_ListItem_MoveOn
+        _imgProList(RAP_ViewType.RAP_Start, 0) = My.Resources.RAP_ListItem_StartOff
+        _imgProList(RAP_ViewType.RAP_Start, 1) = My.Resources.RAP_ListItem_StartOn
+        _imgProList(RAP_ViewType.RAP_End, 0) = My.Resources.RAP_ListItem_EndOff
+        _imgProList(RAP_ViewType.RAP_End, 1) = My.Resources.RAP_ListItem_EndOn
+        _imgProList(RAP_ViewType.RAP_FOR, 0) = My.Resources.RAP_ListItem_ForOff
+        _imgProList(RAP_ViewType.RAP_FOR, 1) = My.Resources.RAP_ListItem_ForOn
+        _imgProList(RAP_ViewType.RAP_NEXT, 0) = My.Resources.RAP_ListItem_NextOff
+        _imgProList(RAP_ViewType.RAP_NEXT, 1) = My.Resources.RAP_ListItem_NextOn
+        _imgProList(RAP_ViewType.RAP_GOTO, 0) = My.Resources.RAP_ListItem_GotoOff
+        _imgProList(RAP_ViewType.RAP_GOTO, 1) = My.Resources.RAP_ListItem_GotoOn
+        _imgProList(RAP_ViewType.RAP_LABEL, 0) = My.Resources.RAP_ListItem_LabelOff
+        _imgProList(RAP_ViewType.RAP_LABEL, 1) = My.Resources.RAP_ListItem_LabelOn
+        _imgProList(RAP_ViewType.RAP_IF, 0) = My.Resources.RAP_ListItem_IfOff
+        _imgProList(RAP_ViewType.RAP_IF, 1) = My.Resources.RAP_ListItem_IfOn
+        _imgProList(RAP_ViewType.RAP_ENDIF, 0) = My.Resources.RAP_ListItem_EndIfOff
+        _imgProList(RAP_ViewType.RAP_ENDIF, 1) = My.Resources.RAP_ListItem_EndIfOn
+        _imgProList(RAP_ViewType.RAP_Move, 0) = My.Resources.RAP_ListItem_MoveOff
+        _imgProList(RAP_ViewType.RAP_Move, 1) = My.Resources.RAP_ListItem_MoveOn
 
         _imgSensor(0, 0) = My.Resources.RAP_ListItem_Sensor1OnOff
         _imgSensor(0, 1) = My.Resources.RAP_ListItem_Sensor1OnOn
@@ -598,12 +598,10 @@ Public Class RobotArmProgramList
     Public Function getData(ByVal no As Integer) As RobotArmProguramItem
         My.Application.Log.WriteEntry("getData", TraceEventType.Start)
         Try
-            Dim param As RobotArmProguramItem = Nothing
             ' The bounds are 0 to 1000 rather than _intMax, so an index past End returns whatever
             ' that slot holds.
             If no < 0 Or no > 1000 Then Return Nothing
-            param = _data(no)
-            Return param
+            Return _data(no)
         Catch ex As Exception
             My.Application.Log.WriteException(ex, TraceEventType.Error, ":getData")
             Throw ex
@@ -631,23 +629,23 @@ Public Class RobotArmProgramList
             Dim p As Point = New Point(100, 40)
             Select Case value
                 Case RAP_ViewType.RAP_Start
-                    p = _imgProList(0, 0).Size
+                    p = _imgProList(RAP_ViewType.RAP_Start, 0).Size
                 Case RAP_ViewType.RAP_End
-                    p = _imgProList(1, 0).Size
+                    p = _imgProList(RAP_ViewType.RAP_End, 0).Size
                 Case RAP_ViewType.RAP_Move
-                    p = _imgProList(8, 0).Size
+                    p = _imgProList(RAP_ViewType.RAP_Move, 0).Size
                 Case RAP_ViewType.RAP_FOR
-                    p = _imgProList(4, 0).Size
+                    p = _imgProList(RAP_ViewType.RAP_FOR, 0).Size
                 Case RAP_ViewType.RAP_NEXT
-                    p = _imgProList(5, 0).Size
+                    p = _imgProList(RAP_ViewType.RAP_NEXT, 0).Size
                 Case RAP_ViewType.RAP_GOTO
-                    p = _imgProList(6, 0).Size
+                    p = _imgProList(RAP_ViewType.RAP_GOTO, 0).Size
                 Case RAP_ViewType.RAP_LABEL
-                    p = _imgProList(7, 0).Size
+                    p = _imgProList(RAP_ViewType.RAP_LABEL, 0).Size
                 Case RAP_ViewType.RAP_IF
-                    p = _imgProList(2, 0).Size
+                    p = _imgProList(RAP_ViewType.RAP_IF, 0).Size
                 Case RAP_ViewType.RAP_ENDIF
-                    p = _imgProList(3, 0).Size
+                    p = _imgProList(RAP_ViewType.RAP_ENDIF, 0).Size
             End Select
             Return p
         Catch ex As Exception
@@ -717,7 +715,7 @@ Public Class RobotArmProgramList
         Try
             Dim insertNo As Integer = 0, startNo As Integer
             Dim commandLine(), strPram1(), strPram2() As String
-            Dim _dem() As RobotArmProguramItem
+            Dim savedItems() As RobotArmProguramItem
             Dim item As RobotArmProguramItem = Nothing
             Dim index, loopCount, jj, ii As Integer
             Dim prog1(), prog2() As Integer
@@ -746,11 +744,11 @@ Public Class RobotArmProgramList
             startNo = insertNo
             ' The items from the insert point through End are copied aside because the parsed
             ' lines overwrite those slots. They are written back after the new items.
-            ReDim _dem(_intMax - insertNo)
+            ReDim savedItems(_intMax - insertNo)
 
             '演算途中で挿入が消されるために
-            For index = 0 To _dem.Length - 1
-                _dem(index) = _data(index + insertNo)
+            For index = 0 To savedItems.Length - 1
+                savedItems(index) = _data(index + insertNo)
             Next
 
             '挿入データの作成
@@ -836,9 +834,9 @@ Public Class RobotArmProgramList
             ' insertNo steps back one so the first saved item goes into the first slot after the
             ' new items.
             insertNo -= 1
-            For ii = 0 To _dem.Length - 1
+            For ii = 0 To savedItems.Length - 1
                 insertNo += 1
-                _data(insertNo) = _dem(ii)
+                _data(insertNo) = savedItems(ii)
             Next
             _intMax = insertNo
 
@@ -950,7 +948,7 @@ Public Class RobotArmProgramList
             Dim img As Image
             Dim imgGroundNo As Integer
             Dim point As Point
-            Dim rectDraw, rect, rootRect As Rectangle
+            Dim rect, rootRect As Rectangle
 
             If Not IsNothing(_root) Then
                 If _root.AutoScroll Then
@@ -970,8 +968,7 @@ Public Class RobotArmProgramList
                 Dim item As RobotArmProguramItem = _data(_intInsert)
                 rect = item.ViewRect
                 If item.ViewType = RAP_ViewType.RAP_Move Then  '動作の場合は右側の移動量表示も含める
-                    Dim width As Integer = _imgMove.Width + _PANEL_MARGIN.X * 5
-                    rect.Width += width
+                    rect.Width += _imgMove.Width + _PANEL_MARGIN.X * 5
                 End If
 
                 '表示場所の取得
@@ -1160,8 +1157,7 @@ Public Class RobotArmProgramList
             If _LogicError Then Return True
             ' When every block is closed, End lands back on the start column X=10. Any other X
             ' means a FOR or IF was left open.
-            Dim xTmp As Integer = _data(_intMax).ViewPoint.X
-            If xTmp = _LOCATION.X Then
+            If _data(_intMax).ViewPoint.X = _LOCATION.X Then
                 Return False
             Else
                 Return True
@@ -1177,21 +1173,21 @@ Public Class RobotArmProgramList
     Public Function IsLogicErrorGoto() As Integer
         My.Application.Log.WriteEntry("IsLogicErrorGoto", TraceEventType.Start)
         Try
-            Dim fftw As Boolean = False
+            Dim blnLabelFound As Boolean = False
             Dim gotoTmp, index1, index2 As Integer
             For index1 = 0 To _intMax
                 If _data(index1).ViewType = RAP_ViewType.RAP_GOTO Then
                     gotoTmp = _data(index1).GotoNo
-                    fftw = False
+                    blnLabelFound = False
                     For index2 = 0 To _intMax
                         If _data(index2).ViewType = RAP_ViewType.RAP_LABEL Then
                             If _data(index2).LabelNo = gotoTmp Then
-                                fftw = True
+                                blnLabelFound = True
                                 Exit For
                             End If
                         End If
                     Next
-                    If Not fftw Then
+                    If Not blnLabelFound Then
                         Return index1
                     End If
                 End If

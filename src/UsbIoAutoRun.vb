@@ -300,7 +300,7 @@ Public Class UsbIoAutoRun
         Dim i As Integer
         Dim rowSub() As Integer
         Dim root As UsbIoAutoRun
-        Dim Chils As UsbIoAutoRun
+        Dim newChild As UsbIoAutoRun
         _log = "RefreshStart:Start(" & _row & "):" & GetViewTypeString(_viewType) & ":GoToNo:" & AppConfig.Instance.GoToNo
         If IsNothing(_child) Then
             _log = "RefreshStart(" & _row & "):No_child:" & GetViewTypeString(_viewType) & ":GoToNo:" & AppConfig.Instance.GoToNo
@@ -323,10 +323,10 @@ Public Class UsbIoAutoRun
                 For i = 0 To rowSub.Length - 1
                     ' Built in label mode, so FOR and IF rows on the path neither create their own
                     ' child nor read a sensor; this loop supplies each one's child instead.
-                    Chils = New UsbIoAutoRun(root, _proList, rowSub(i), True)
+                    newChild = New UsbIoAutoRun(root, _proList, rowSub(i), True)
                     root._child = Nothing       '元の親の子手段を削除
-                    root._child = Chils     'ロール（親）の子供としてクラスを登録
-                    root = Chils                '親子関係を子供にシフト
+                    root._child = newChild  'ロール（親）の子供としてクラスを登録
+                    root = newChild             '親子関係を子供にシフト
                 Next
                 ' Cleared after the rebuild so the same jump is not taken again on the next
                 ' refresh.
@@ -376,9 +376,9 @@ Public Class UsbIoAutoRun
             If _intMoveCount(i) <= 0 Then
                 UsbIoMove(i, UsbEK.UnitMoveType.Teisi)            'Dll
                 _intMoveCount(i) = 0
-            ElseIf _intMoveType(i) = 2 Then     '前進
+            ElseIf _intMoveType(i) = RobotArmProguramItem.RAP_MoveType.RAP_Left Then     '前進
                 UsbIoMove(i, UsbEK.UnitMoveType.Left)             'Dll
-            ElseIf _intMoveType(i) = 0 Then     '後進
+            ElseIf _intMoveType(i) = RobotArmProguramItem.RAP_MoveType.RAP_Right Then     '後進
                 UsbIoMove(i, UsbEK.UnitMoveType.Right)            'Dll
             End If
         Next

@@ -118,17 +118,14 @@ Public Class UsbIoAutoRun2
                 UsbIoMove(i, UsbEK.UnitMoveType.Teisi)
                 _intMoveCount(i) = 0
             Else
-                ' Type 2 drives Left and 0 drives Right. Any other type sends nothing while the
-                ' count lasts.
-                If (_intMoveType(i) = 2) Then
+                ' RAP_Left drives Left and RAP_Right drives Right. Any other type sends nothing
+                ' while the count lasts.
+                If (_intMoveType(i) = RobotArmProguramItem.RAP_MoveType.RAP_Left) Then
                     UsbIoMove(i, UsbEK.UnitMoveType.Left)
-                ElseIf (_intMoveType(i) = 0) Then
+                ElseIf (_intMoveType(i) = RobotArmProguramItem.RAP_MoveType.RAP_Right) Then
                     UsbIoMove(i, UsbEK.UnitMoveType.Right)
                 End If
             End If
-        Next
-        For j As Integer = 0 To _intMoveType.Length - 1
-
         Next
 
         Dim cnt As Integer = 0
@@ -260,14 +257,12 @@ Public Class UsbIoAutoRun2
     ''' <remarks></remarks>
     Private Sub initIF()
         Dim state As Integer
-        Dim nextIndex As Integer
         If (_item.SensorType = RobotArmProguramItem.RAP_SensorType.Sensor1) Then
             state = UsbEK.Instance().Sensor0
         Else
             state = UsbEK.Instance().Sensor1
         End If
 
-        nextIndex = -1
         ' When the sensor differs from SensorState, skip to the ENDIF with the same ViewPoint.X.
         ' When it matches, the body below runs. With no such ENDIF, execution continues at the
         ' next row.
@@ -276,7 +271,6 @@ Public Class UsbIoAutoRun2
                 Dim item As RobotArmProguramItem = _proList.getItem(i)
                 If (item.ViewType = RobotArmProguramItem.RAP_ViewType.RAP_ENDIF) Then
                     If (item.ViewPoint.X = _item.ViewPoint.X) Then
-                        nextIndex = i
                         _rowNext = i
                         Exit For
                     End If
@@ -292,7 +286,6 @@ Public Class UsbIoAutoRun2
     ''' <remarks></remarks>
     Private Sub initGOTO()
         Dim item As RobotArmProguramItem
-        Dim listIndex As Integer = -1
         ' Labels are searched from row 0 and the first matching LabelNo wins. With no match,
         ' execution continues at the next row.
         For i As Integer = 0 To _proList.ListMax
@@ -300,7 +293,6 @@ Public Class UsbIoAutoRun2
             If (item.ViewType = RobotArmProguramItem.RAP_ViewType.RAP_LABEL) Then
                 If (item.LabelNo = _item.GotoNo) Then
                     _rowNext = i
-                    listIndex = i
                     Exit For
                 End If
             End If
